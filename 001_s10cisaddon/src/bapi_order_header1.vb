@@ -1,0 +1,6 @@
+''' <summary>
+''' Adds no members; everything is inherited from S10_bapi_order_header1.
+''' </summary>
+Public Class bapi_order_header1
+    Inherits S10_bapi_order_header1
+End Class

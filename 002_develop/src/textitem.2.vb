@@ -1,0 +1,4 @@
+Public Class textitem
+    Inherits S10_textitem
+
+End Class
