@@ -135,8 +135,8 @@ End Class
 ''' S10_addon when fields change.
 ''' </summary>
 Public Class S10_Slots_addon
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property rfcmessages() As NormeLor.Slot

@@ -54,8 +54,8 @@ End Class
 ''' Gives the NormeLor.Slot behind each field rather than its value, using S10_addonaufk's indices.
 ''' </summary>
 Public Class S10_Slots_addonaufk
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property aufnr() As NormeLor.Slot

@@ -57,8 +57,8 @@ End Class
 ''' Slot accessors for the same three fields, reading S10_addondropdownitem's indices.
 ''' </summary>
 Public Class S10_Slots_addondropdownitem
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property keyfield() As NormeLor.Slot

@@ -112,8 +112,8 @@ End Class
 ''' Slot accessors that mirror S10_addonftind, including the slot for bdter.
 ''' </summary>
 Public Class S10_Slots_addonftind
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot

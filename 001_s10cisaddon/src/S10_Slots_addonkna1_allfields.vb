@@ -7,12 +7,12 @@ Public Class S10_Slots_addonkna1_allfields
    ''' those indices are assigned still returns the right slots once they are. Reassigning the
    ''' public ic field retargets every property at once.
    ''' </summary>
-   Public ic As NormeLor.obj
+   Public ic As NormeLor.SmaragdObject
    ''' <summary>
    ''' The constructor keeps the passed object and does no check. A Nothing argument only shows up
    ''' as a NullReferenceException when a property is first read and SlotByIndex is called on it.
    ''' </summary>
-   Sub New(myic As NormeLor.obj)
+   Sub New(myic As NormeLor.SmaragdObject)
       Me.ic = myic
    End Sub
    ''' <summary>

@@ -101,8 +101,8 @@ Public Class S10_addonknmt
     End Function
 End Class
 Public Class S10_Slots_addonknmt
-   Public ic As NormeLor.obj
-   Sub New(myic As NormeLor.obj)
+   Public ic As NormeLor.SmaragdObject
+   Sub New(myic As NormeLor.SmaragdObject)
       Me.ic = myic
    End Sub
    Public ReadOnly Property mandt() As NormeLor.Slot

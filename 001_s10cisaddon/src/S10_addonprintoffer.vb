@@ -53,8 +53,8 @@ Public Class S10_addonprintoffer
    End Function
 End Class
 Public Class S10_Slots_addonprintoffer
-   Public ic As NormeLor.obj
-   Sub New(myic As NormeLor.obj)
+   Public ic As NormeLor.SmaragdObject
+   Sub New(myic As NormeLor.SmaragdObject)
       Me.ic = myic
    End Sub
    Public ReadOnly Property vbeln() As NormeLor.Slot

@@ -98,8 +98,8 @@ End Class
 ''' first.
 ''' </summary>
 Public Class S10_Slots_addonqmel
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot

@@ -133,8 +133,8 @@ End Class
 ''' class's Initialize_slotindex has run.
 ''' </summary>
 Public Class S10_Slots_addonreportsales2
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property kunnr() As NormeLor.Slot

@@ -57,8 +57,8 @@ End Class
 ''' Keeps ic and looks up slots on each property read, using the indexes set by S10_addonrfcmsg.
 ''' </summary>
 Public Class S10_Slots_addonrfcmsg
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property id() As NormeLor.Slot

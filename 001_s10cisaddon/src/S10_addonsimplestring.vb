@@ -30,8 +30,8 @@ Public Class S10_addonsimplestring
 End Class
 
 Public Class S10_Slots_addonsimplestring
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property content() As NormeLor.Slot

@@ -69,8 +69,8 @@ End Class
 ''' so assigning it points this wrapper at another object.
 ''' </summary>
 Public Class S10_Slots_addontvfkt
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot

@@ -428,8 +428,8 @@ Public Class S10_Slots_bapi_order_component
     ''' Public and replaceable, so the wrapper reads whatever object this field holds at the moment
     ''' of each property read.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property reservation_number() As NormeLor.Slot

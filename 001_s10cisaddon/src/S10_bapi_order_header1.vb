@@ -561,13 +561,13 @@ Public Class S10_Slots_bapi_order_header1
     ''' This field is public and writable, so a caller can point the wrapper at another object after
     ''' construction. The shared indices are then applied to that object too.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' Stores the given reference as is. Nothing is accepted here and only fails, with a
     ''' NullReferenceException, when a property is read.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
 

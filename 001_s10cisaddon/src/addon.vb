@@ -3129,7 +3129,7 @@ LoopOverNewCustomer:
 	End Function
 
 	Private Sub add_report_selection(f As Folder, selname As String, low As String, Optional high As String = "", Optional inclexcl As String = "I", Optional eqbt As String = "")
-		Dim obj2 As obj
+		Dim obj2 As SmaragdObject
 		Dim tsing As String
 		If high = "" Then
 			tsing = "P"

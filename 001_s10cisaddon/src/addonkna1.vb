@@ -176,8 +176,8 @@ Public Class S10_Slots_addonkna1
     ''' This field is Public. The properties below read whichever obj it holds at the time of the
     ''' call.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property kunnr() As NormeLor.Slot

@@ -753,12 +753,12 @@ Public Class S10_Slots_bapi_order_operation1
     ''' This field is set by the constructor but is public and writable. Rebinding it makes every
     ''' property follow the new object, still using the operation class's indexes.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' myic is stored without a check. If it is Nothing, every property fails with a
     ''' NullReferenceException on first read.
     ''' </summary>
-    Public Sub New(byval myic As NormeLor.obj)
+    Public Sub New(byval myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 ''' <summary>

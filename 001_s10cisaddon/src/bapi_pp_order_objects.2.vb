@@ -151,8 +151,8 @@ End Class
 ''' to the constructor is not checked and fails on first property read.
 ''' </summary>
 Public Class S10_Slots_bapi_pp_order_objects
-    Public ic As NormeLor.obj
-    Public Sub New(byval myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(byval myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 Public ReadOnly Property header() As NormeLor.Slot

@@ -169,8 +169,8 @@ End Function
 End Class
 
 Public Class S10_Slots_bapiret
-Public ic As obj
-Sub New(ByVal myic As obj)
+Public ic As SmaragdObject
+Sub New(ByVal myic As SmaragdObject)
     ic = myic
 End Sub
 ' type As String
@@ -342,8 +342,8 @@ End Function
 End Class
 
 Public Class S10_Slots_rfc_bapi_prodord_get_detail
-Public ic As obj
-Sub New(ByVal myic As obj)
+Public ic As SmaragdObject
+Sub New(ByVal myic As SmaragdObject)
     ic = myic
 End Sub
 ' collective_order As String
@@ -449,8 +449,8 @@ End Function
 End Class
 
 Public Class S10_Slots_tj02t
-Public ic As obj
-Sub New(ByVal myic As obj)
+Public ic As SmaragdObject
+Sub New(ByVal myic As SmaragdObject)
     ic = myic
 End Sub
 ' istat As String

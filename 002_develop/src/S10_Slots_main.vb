@@ -10,12 +10,12 @@ Public Class S10_Slots_main
     ''' This field is public and read on every property access, so assigning another object
     ''' redirects every later lookup made through this wrapper.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' The object is stored as given and is not checked for Nothing. A null argument fails only at
     ''' the first property read, when SlotByIndex is called on it.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

@@ -2,8 +2,8 @@
 ''' Slot view of a profile. The index comes from S10_profile.
 ''' </summary>
 Public Class S10_Slots_profile
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property filename As NormeLor.Slot

@@ -4,8 +4,8 @@
 ''' for index 0.
 ''' </summary>
 Public Class S10_Slots_selattribute
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mark As NormeLor.Slot

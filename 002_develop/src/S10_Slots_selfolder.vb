@@ -3,8 +3,8 @@
 ''' resolved first.
 ''' </summary>
 Public Class S10_Slots_selfolder
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property classname As NormeLor.Slot

@@ -1,6 +1,6 @@
 Public Class S10_Slots_tview
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

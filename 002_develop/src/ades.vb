@@ -143,8 +143,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_ades
 
-  Public ic As NormeLor.obj
-  Public Sub New(myic As NormeLor.obj)
+  Public ic As NormeLor.SmaragdObject
+  Public Sub New(myic As NormeLor.SmaragdObject)
     ic = myic
   End Sub
 

@@ -274,8 +274,8 @@ Public Class S10_Slots_sessionstatus
     ''' Public and assignable, so pointing ic at another object retargets every property below. The
     ''' indexes still come from the sessionstatus layout.
     ''' </summary>
-    Public ic As obj
-    Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

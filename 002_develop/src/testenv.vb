@@ -99,8 +99,8 @@ End Class
 ''' initialized.
 ''' </summary>
 Public Class S10_Slots_testenv
-    Public ic As obj
-    Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property systemname As Slot

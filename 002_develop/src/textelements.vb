@@ -58,8 +58,8 @@ Public Class S10_textelements : Inherits Any
     End Function
 End Class
 Public Class S10_Slots_textelements
-    Public ic As obj
-    Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property filename As Slot

@@ -64,8 +64,8 @@ Public Class S10_textitem : Inherits Any
     End Function
 End Class
 Public Class S10_Slots_textitem
-    Public ic As obj
-    Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mark As Slot

@@ -109,8 +109,8 @@ End Class
 ''' Depends on the Shared indexes of S10_transport being initialized.
 ''' </summary>
 Public Class S10_Slots_transport
-    Public ic As obj
-    Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property sourcesystem As Slot

@@ -126,8 +126,8 @@ End Class
 ''' Uses the Shared indexes of S10_treemain and depends on that class having been initialized.
 ''' </summary>
 Public Class S10_Slots_treemain
-    Public ic As obj
-    Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property nodestatus As Slot

@@ -75,8 +75,8 @@ Public Class S10_versionfileinfo
 End Class
 
 Public Class S10_Slots_versionfileinfo
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -72,12 +72,12 @@ End Class
 ''' these indexes mean nothing for another class.
 ''' </summary>
 Public Class S10_Slots_t003o
- Public ic As NormeLor.obj
+ Public ic As NormeLor.SmaragdObject
  ''' <summary>
  ''' A Sub New with no modifier is Public, so any code can build this wrapper directly. The same
  ''' rule about myic applies then too.
  ''' </summary>
- Sub New(ByVal myic As NormeLor.obj)
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  ''' <summary>
@@ -160,8 +160,8 @@ End Class
 ''' must belong to a t003p object.
 ''' </summary>
 Public Class S10_Slots_t003p
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property spras() As NormeLor.Slot
@@ -288,8 +288,8 @@ End Class
 ''' t005 object first.
 ''' </summary>
 Public Class S10_Slots_t005
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -406,8 +406,8 @@ End Class
 ''' The indexes belong to S10_t006a, so only the ic of a t006a object fits here.
 ''' </summary>
 Public Class S10_Slots_t006a
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property spras() As NormeLor.Slot
@@ -498,8 +498,8 @@ End Class
 ''' This depends on S10_t016t.Initialize_slotindex having run, and myic must be a t016t object.
 ''' </summary>
 Public Class S10_Slots_t016t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -596,8 +596,8 @@ End Class
 ''' object.
 ''' </summary>
 Public Class S10_Slots_t023t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -688,8 +688,8 @@ End Class
 ''' This depends on S10_t040t's indexes and needs the ic of a t040t object.
 ''' </summary>
 Public Class S10_Slots_t040t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -775,8 +775,8 @@ End Class
 ''' This depends on S10_t173t's indexes and needs the ic of a t173t object.
 ''' </summary>
 Public Class S10_Slots_t173t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -863,8 +863,8 @@ End Class
 ''' This depends on S10_t176t's indexes and needs the ic of a t176t object.
 ''' </summary>
 Public Class S10_Slots_t176t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -950,8 +950,8 @@ End Class
 ''' This depends on S10_t178t's indexes and needs the ic of a t178t object.
 ''' </summary>
 Public Class S10_Slots_t178t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1032,8 +1032,8 @@ End Class
 ''' index is looked up separately.
 ''' </summary>
 Public Class S10_Slots_t179
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1115,8 +1115,8 @@ End Class
 ''' This depends on S10_t179t's indexes and needs the ic of a t179t object.
 ''' </summary>
 Public Class S10_Slots_t179t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1202,8 +1202,8 @@ End Class
 ''' This depends on S10_t188t's indexes and needs the ic of a t188t object.
 ''' </summary>
 Public Class S10_Slots_t188t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1289,8 +1289,8 @@ End Class
 ''' This depends on S10_t189t's indexes and needs the ic of a t189t object.
 ''' </summary>
 Public Class S10_Slots_t189t
- Public ic As NormeLor.obj
- Sub New(ByVal myic As NormeLor.obj)
+ Public ic As NormeLor.SmaragdObject
+ Sub New(ByVal myic As NormeLor.SmaragdObject)
   ic = myic
  End Sub
  Public ReadOnly Property mandt() As NormeLor.Slot

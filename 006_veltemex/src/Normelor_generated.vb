@@ -79,8 +79,8 @@ End Class
 ''' property returns slot 0.
 ''' </summary>
 Public Class S10_Slots_tvp4t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -174,8 +174,8 @@ End Class
 ''' class has been initialized.
 ''' </summary>
 Public Class S10_Slots_tvp5t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -267,8 +267,8 @@ End Class
 ''' Depends on S10_tvp6t's Shared indexes having been resolved already.
 ''' </summary>
 Public Class S10_Slots_tvp6t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -359,8 +359,8 @@ End Class
 ''' Reads S10_tvp7t's indexes, so it is only valid after that class's Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_tvp7t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -451,8 +451,8 @@ End Class
 ''' Takes its indexes from S10_tvp8t and does not resolve any itself.
 ''' </summary>
 Public Class S10_Slots_tvp8t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -543,8 +543,8 @@ End Class
 ''' Valid only after S10_tvp9t has resolved its Shared indexes.
 ''' </summary>
 Public Class S10_Slots_tvp9t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -636,8 +636,8 @@ End Class
 ''' Uses S10_tvpht's Shared indexes, so initialize that class first.
 ''' </summary>
 Public Class S10_Slots_tvpht
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -727,8 +727,8 @@ End Class
 ''' Reads S10_tvpvt's indexes. It is meaningful only after that class's Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_tvpvt
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -819,8 +819,8 @@ End Class
 ''' Depends on S10_tvsbt having been initialized, because it has no indexes of its own.
 ''' </summary>
 Public Class S10_Slots_tvsbt
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -911,8 +911,8 @@ End Class
 ''' Uses S10_tvstt's Shared indexes, so that class must be initialized first.
 ''' </summary>
 Public Class S10_Slots_tvstt
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -985,8 +985,8 @@ End Class
 ''' Exposes the two slots of tvv1 and relies on S10_tvv1's indexes being resolved first.
 ''' </summary>
 Public Class S10_Slots_tvv1
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1068,8 +1068,8 @@ End Class
 ''' Uses S10_tvv1t's indexes, not S10_tvv1's, even for the shared field names.
 ''' </summary>
 Public Class S10_Slots_tvv1t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1139,8 +1139,8 @@ End Class
 ''' Depends on S10_tvv2 having resolved its two indexes.
 ''' </summary>
 Public Class S10_Slots_tvv2
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1220,8 +1220,8 @@ End Class
 ''' Reads S10_tvv2t's indexes. Initialize that class first.
 ''' </summary>
 Public Class S10_Slots_tvv2t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1291,8 +1291,8 @@ End Class
 ''' Valid only after S10_tvv3 has resolved its indexes.
 ''' </summary>
 Public Class S10_Slots_tvv3
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot
@@ -1372,8 +1372,8 @@ End Class
 ''' Uses S10_tvv3t's Shared indexes, so that class must be initialized first.
 ''' </summary>
 Public Class S10_Slots_tvv3t
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt() As NormeLor.Slot

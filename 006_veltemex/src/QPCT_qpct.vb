@@ -152,9 +152,9 @@ End Class
 ''' Reads the Shared positions of S10_qpct, so S10_qpct.Initialize_slotindex must already have run.
 ''' </summary>
 Public Class S10_Slots_qpct
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandt() As Slot

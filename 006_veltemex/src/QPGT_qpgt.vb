@@ -106,9 +106,9 @@ End Class
 ''' Depends on S10_qpgt having been initialized, because it reuses that class's Shared positions.
 ''' </summary>
 Public Class S10_Slots_qpgt
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandant() As Slot

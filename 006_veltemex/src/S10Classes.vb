@@ -8,11 +8,11 @@ Public Class S10_Slots_customerhierarchy
     ''' Public and writable: assigning another object here redirects every property below to that
     ''' object.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Only stores the given object; no index lookup happens at construction.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandt As NormeLor.Slot

@@ -98,9 +98,9 @@ End Class
 ''' </summary>
 Public Class S10_Slots_contacttext
 
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -353,9 +353,9 @@ End Class
 ''' </summary>
 Public Class S10_Slots_contract
 
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -535,9 +535,9 @@ End Class
 ''' </summary>
 Public Class S10_Slots_cslt
 
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -90,12 +90,12 @@ End Class
 ''' objects instead of values.
 ''' </summary>
 Public Class S10_Slots_tvcct
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' myic is stored without a check. If it is Nothing, this only fails later, when a slot is
     ''' first read.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -199,8 +199,8 @@ End Class
 ''' Slot view of tvcdt. It depends on S10_tvcdt.Initialize_slotindex having run.
 ''' </summary>
 Public Class S10_Slots_tvcdt
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -301,8 +301,8 @@ End Class
 ''' Slot view of tvcet. It reads the indices held by S10_tvcet.
 ''' </summary>
 Public Class S10_Slots_tvcet
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -403,8 +403,8 @@ End Class
 ''' Slot view of tvcft. It reads the indices held by S10_tvcft.
 ''' </summary>
 Public Class S10_Slots_tvcft
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -504,8 +504,8 @@ End Class
 ''' Slot view of tvcgt. It reads the indices held by S10_tvcgt.
 ''' </summary>
 Public Class S10_Slots_tvcgt
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -605,8 +605,8 @@ End Class
 ''' Slot view of tvcht. It reads the indices held by S10_tvcht.
 ''' </summary>
 Public Class S10_Slots_tvcht
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -706,8 +706,8 @@ End Class
 ''' Slot view of tvcit. It reads the indices held by S10_tvcit.
 ''' </summary>
 Public Class S10_Slots_tvcit
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -808,8 +808,8 @@ End Class
 ''' Slot view of tvcjt. It reads the indices held by S10_tvcjt.
 ''' </summary>
 Public Class S10_Slots_tvcjt
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -939,8 +939,8 @@ End Class
 ''' Slot view of tvkk. It depends on S10_tvkk.Initialize_slotindex having run.
 ''' </summary>
 Public Class S10_Slots_tvkk
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -1307,8 +1307,8 @@ Public Class S10_Slots_vbka
     ''' ic is a public field, so it can be replaced after construction. Accessors read the current
     ''' value on every call.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -7,12 +7,12 @@ Public Class S10_Slots_bsid
     ''' Public and writable, so changing it later makes every following property address the new
     ''' object.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Keeps the reference that is passed in and does not check it for Nothing, so a missing object
     ''' only shows up when a property is first read.
     ''' </summary>
-    Sub New(myic As NormeLor.obj)
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -10,12 +10,12 @@ Public Class S10_Slots_cisconfig
     ''' Public and writable. Assigning another object to ic changes which object every property
     ''' reads from the next time it is accessed, because nothing is copied at construction.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Stores the reference without checking it. Passing Nothing does not fail here; it makes the
     ''' first property access throw a NullReferenceException instead.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -10,12 +10,12 @@ Public Class S10_Slots_clist
     ''' positions must therefore be resolved before any getter is used; until then each is 0 and
     ''' every getter addresses position 0.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' myic is stored without a check. Each getter calls SlotByIndex on it only when the getter
     ''' runs.
     ''' </summary>
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 	Public ReadOnly Property id As Slot

@@ -9,12 +9,12 @@ Public Class S10_Slots_consignment
     ''' Public and writable, so it can be replaced after construction. Each property reads it at
     ''' call time, so every later lookup goes to the new object.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Keeps the reference only and does no lookup. A Nothing argument is accepted here and fails
     ''' only when a property is first read.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -8,13 +8,13 @@ Public Class S10_Slots_contact
     ''' Public and writable, so reassigning it sends every later property read to the new object.
     ''' The wrapper holds no earlier slots of its own.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' The object passed in is stored without any check, so a problem with it only shows up when a
     ''' property is first read.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -7,12 +7,12 @@ Public Class S10_Slots_customerinquiry
     ''' Every property reads through this field. Replacing it points all later lookups at the new
     ''' object, while Slot objects already handed out stay as they were returned.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' The argument is not checked. Passing Nothing only fails later, with a NullReferenceException
     ''' on the first property access.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -13,7 +13,7 @@ Public Class S10_Slots_customeroffer
     ''' The reference is stored as given, with no check. Passing Nothing only fails later, on the
     ''' first property access.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -22,7 +22,7 @@ Public Class S10_Slots_customeroffer
     ''' obj here therefore redirects all slot properties at once. If it holds Nothing, every
     ''' property throws NullReferenceException when accessed, not when the object is built.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Each property returns ic.SlotByIndex for the S10_customeroffer constant of the same name.
     ''' The property name and the constant must stay matched. Pointing a property at another

@@ -10,12 +10,12 @@ Public Class S10_Slots_customerorder
 	''' Public and writable. If ic is replaced, every property then reads the new object with the
 	''' same shared indices, which fit only if that object has the same slot layout.
 	''' </summary>
-	Public ic As NormeLor.obj
+	Public ic As NormeLor.SmaragdObject
 	''' <summary>
 	''' Nothing is accepted here. The first property access after that fails with a
 	''' NullReferenceException.
 	''' </summary>
-	Public Sub New(myic As obj)
+	Public Sub New(myic As SmaragdObject)
 		ic = myic
 	End Sub
 	''' <summary>

@@ -6,8 +6,8 @@ Public Class S10_Slots_debitor
     ''' Holds the runtime object that each property reads from. The object is passed in by the
     ''' caller and is never replaced inside this class.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

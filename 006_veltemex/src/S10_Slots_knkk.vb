@@ -3,9 +3,9 @@
 ''' index S10_knkk holds at that moment.
 ''' </summary>
 Public Class S10_Slots_knkk
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandt As NormeLor.Slot

@@ -11,12 +11,12 @@ Public Class S10_Slots_materialorder
     ''' Public and writable. Assigning another object here redirects every later property call,
     ''' because nothing in this class caches a slot.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' There is no check for Nothing. A null object only shows up as a NullReferenceException on
     ''' the first property read.
     ''' </summary>
-    Sub New(myic As NormeLor.obj)
+    Sub New(myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     ''' <summary>

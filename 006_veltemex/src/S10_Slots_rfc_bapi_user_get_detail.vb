@@ -3,9 +3,9 @@
 ''' resolved before any handle here is read.
 ''' </summary>
 Public Class S10_Slots_rfc_bapi_user_get_detail
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -9,12 +9,12 @@ Public Class S10_Slots_spesen
   ''' Public and writable. Assigning another object here redirects every property below to that
   ''' object's slots, using the same indexes.
   ''' </summary>
-  Public ic As NormeLor.obj
+  Public ic As NormeLor.SmaragdObject
   ''' <summary>
   ''' The object is stored as given. A Nothing argument is accepted here and only surfaces when a
   ''' property calls through ic.
   ''' </summary>
-  Public Sub New(ByVal myic As NormeLor.obj)
+  Public Sub New(ByVal myic As NormeLor.SmaragdObject)
     ic = myic
   End Sub
   ''' <summary>

@@ -7,8 +7,8 @@ Public Class S10_Slots_spesenbeleg
   ''' <summary>
   ''' Writable. Pointing it at another object redirects every property to that object's slots.
   ''' </summary>
-  Public ic As NormeLor.obj
-  Public Sub New(ByVal myic As NormeLor.obj)
+  Public ic As NormeLor.SmaragdObject
+  Public Sub New(ByVal myic As NormeLor.SmaragdObject)
     ic = myic
   End Sub
   ''' <summary>

@@ -7,11 +7,11 @@ Imports System.Web
 ''' read.
 ''' </summary>
 Public Class S10_Slots_ticket
-	Public ic As obj
+	Public ic As SmaragdObject
 	''' <summary>
 	''' Only stores the reference. No index lookup or check runs here.
 	''' </summary>
-	Public Sub New(ByVal myic As normelor.obj)
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

@@ -5,8 +5,8 @@ Imports System.Web
 ''' value. It uses the indexes set by S10_tile.Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_tile
-	Public ic As obj
-	Public Sub New(ByVal myic As normelor.obj)
+	Public ic As SmaragdObject
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

@@ -5,8 +5,8 @@ Imports System.Web
 ''' S10_tinct.Initialize_slotindex first.
 ''' </summary>
 Public Class S10_Slots_tinct
-	Public ic As obj
-	Public Sub New(ByVal myic As normelor.obj)
+	Public ic As SmaragdObject
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

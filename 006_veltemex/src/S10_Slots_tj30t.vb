@@ -5,8 +5,8 @@ Imports System.Web
 ''' Initialize_slotindex must run first.
 ''' </summary>
 Public Class S10_Slots_tj30t
-	Public ic As obj
-	Public Sub New(ByVal myic As normelor.obj)
+	Public ic As SmaragdObject
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

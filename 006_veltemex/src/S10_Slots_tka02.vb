@@ -4,8 +4,8 @@ Imports System.Web
 ''' Slot access for tka02 fields. It needs S10_tka02.Initialize_slotindex first.
 ''' </summary>
 Public Class S10_Slots_tka02
-	Public ic As obj
-	Public Sub New(ByVal myic As normelor.obj)
+	Public ic As SmaragdObject
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

@@ -4,8 +4,8 @@ Imports System.Web
 ''' Slot access for tpart fields. It needs S10_tpart.Initialize_slotindex to have set the indexes.
 ''' </summary>
 Public Class S10_Slots_tpart
-	Public ic As obj
-	Public Sub New(ByVal myic As normelor.obj)
+	Public ic As SmaragdObject
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

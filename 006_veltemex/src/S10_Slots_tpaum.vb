@@ -4,8 +4,8 @@ Imports System.Web
 ''' Slot access for tpaum fields. It relies on S10_tpaum.Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_tpaum
-	Public ic As obj
-	Public Sub New(ByVal myic As normelor.obj)
+	Public ic As SmaragdObject
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

@@ -4,8 +4,8 @@ Imports System.Web
 ''' Slot access for tpfkt fields. It needs S10_tpfkt.Initialize_slotindex to have set the indexes.
 ''' </summary>
 Public Class S10_Slots_tpfkt
-	Public ic As obj
-	Public Sub New(ByVal myic As normelor.obj)
+	Public ic As SmaragdObject
+	Public Sub New(ByVal myic As normelor.SmaragdObject)
 		ic = myic
 	End Sub
 

@@ -9,11 +9,11 @@ Public Class S10_Slots_tq80
     ''' Public and writable: assigning another object here redirects every property below without
     ''' building a new view.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' The object is stored as given; nothing checks it until a property calls into it.
     ''' </summary>
-    Sub New(ByVal myic As obj)
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Client </summary>

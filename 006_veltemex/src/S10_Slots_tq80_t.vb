@@ -5,8 +5,8 @@ Imports NormeLor
 ''' Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_tq80_t
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Language Key </summary>

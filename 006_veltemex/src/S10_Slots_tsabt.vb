@@ -5,8 +5,8 @@ Imports NormeLor
 ''' object.
 ''' </summary>
 Public Class S10_Slots_tsabt
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Client </summary>

@@ -5,8 +5,8 @@ Imports NormeLor
 ''' from S10_tsad3t and must be set first.
 ''' </summary>
 Public Class S10_Slots_tsad3t
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Language Key </summary>

@@ -5,8 +5,8 @@ Imports NormeLor
 ''' before tcode or ttext is read.
 ''' </summary>
 Public Class S10_Slots_tstct
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Language key in original language (SY-LANGU)</summary>

@@ -5,8 +5,8 @@ Imports NormeLor
 ''' made on it.
 ''' </summary>
 Public Class S10_Slots_ttxit
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Language Code (Language of Text) </summary>

@@ -8,8 +8,8 @@ Public Class S10_Slots_tvagt
     ''' <summary>
     ''' Reassigning this retargets every property.
     ''' </summary>
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Language Key </summary>

@@ -5,8 +5,8 @@ Imports NormeLor
 ''' index 0.
 ''' </summary>
 Public Class S10_Slots_tvakt
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Language Key </summary>

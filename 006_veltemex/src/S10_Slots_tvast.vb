@@ -7,8 +7,8 @@ Public Class S10_Slots_tvast
     ''' <summary>
     ''' Reassigning retargets all three properties.
     ''' </summary>
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Language Key </summary>

@@ -4,8 +4,8 @@ Imports NormeLor
 ''' Slot view for tvaut over the object given to the constructor, stored without any check.
 ''' </summary>
 Public Class S10_Slots_tvaut
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Client </summary>

@@ -8,8 +8,8 @@ Public Class S10_Slots_tvavt
     ''' <summary>
     ''' Reassigning retargets all four properties.
     ''' </summary>
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Client </summary>

@@ -5,8 +5,8 @@ Imports NormeLor
 ''' S10_tvbrt.
 ''' </summary>
 Public Class S10_Slots_tvbrt
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Client </summary>

@@ -7,8 +7,8 @@ Public Class S10_Slots_tvc1t
     ''' <summary>
     ''' Reassigning retargets both properties.
     ''' </summary>
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Account Assignment Category </summary>

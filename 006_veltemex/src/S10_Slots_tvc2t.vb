@@ -4,8 +4,8 @@ Imports NormeLor
 ''' Slot view for tvc2t; indexes come from S10_tvc2t and must be set before use.
 ''' </summary>
 Public Class S10_Slots_tvc2t
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Account Group </summary>

@@ -5,8 +5,8 @@ Imports NormeLor
 ''' S10_tvc3t.
 ''' </summary>
 Public Class S10_Slots_tvc3t
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary> Account Assignment Group: Subassignment </summary>

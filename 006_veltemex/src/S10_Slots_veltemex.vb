@@ -14,14 +14,14 @@ Public Class S10_Slots_veltemex
   ''' lookup to that object. A Slot reference a caller already holds is not changed by the
   ''' reassignment.
   ''' </summary>
-  Public ic As obj
+  Public ic As SmaragdObject
 
   ''' <summary>
   ''' The constructor only stores the reference and performs no lookup. A wrong or Nothing object
   ''' therefore goes unnoticed until the first property read. With Nothing, that first read throws a
   ''' NullReferenceException, because SlotByIndex is called on ic.
   ''' </summary>
-  Public Sub New(myic As obj)
+  Public Sub New(myic As SmaragdObject)
     ic = myic
   End Sub
 

@@ -343,9 +343,9 @@ End Class
 ''' Shared indexes, so Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_calvisit
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

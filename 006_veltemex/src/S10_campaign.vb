@@ -279,8 +279,8 @@ Public Class S10_campaign : Inherits NormeLor.Any
 
 End Class
 Public Class S10_Slots_campaign
-    Public ic As NormeLor.obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

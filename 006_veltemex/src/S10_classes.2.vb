@@ -11,8 +11,8 @@ Public Class S10_Slots_t356_t
     ''' This field is public and reassignable. Every property reads it afresh, so assigning another
     ''' obj retargets all of them.
     ''' </summary>
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property mandt As NormeLor.Slot
@@ -120,8 +120,8 @@ End Class
 ''' initialized first.
 ''' </summary>
 Public Class S10_Slots_t502t
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property mandt As NormeLor.Slot
@@ -241,8 +241,8 @@ End Class
 ''' Slot accessor for t685t, tied to S10_t685t's shared indexes.
 ''' </summary>
 Public Class S10_Slots_t685t
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property mandt As NormeLor.Slot
@@ -336,8 +336,8 @@ End Class
 ''' Slot accessor for tb027t. It holds the ic it was given and does not copy it.
 ''' </summary>
 Public Class S10_Slots_tb027t
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property spras As NormeLor.Slot
@@ -454,8 +454,8 @@ End Class
 ''' Slot accessor for tb038b, reading S10_tb038b's shared indexes.
 ''' </summary>
 Public Class S10_Slots_tb038b
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property client As NormeLor.Slot
@@ -548,8 +548,8 @@ End Class
 ''' Slot accessor for tb911, bound to the ic passed in.
 ''' </summary>
 Public Class S10_Slots_tb911
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property spras As NormeLor.Slot
@@ -628,8 +628,8 @@ End Class
 ''' Slot accessor for tb913, reading S10_tb913's shared indexes.
 ''' </summary>
 Public Class S10_Slots_tb913
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property spras As NormeLor.Slot
@@ -707,8 +707,8 @@ End Class
 ''' Slot accessor for tb915, bound to the ic passed in.
 ''' </summary>
 Public Class S10_Slots_tb915
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property spras As NormeLor.Slot
@@ -786,8 +786,8 @@ End Class
 ''' Slot accessor for tb917, reading S10_tb917's shared indexes.
 ''' </summary>
 Public Class S10_Slots_tb917
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property spras As NormeLor.Slot
@@ -855,8 +855,8 @@ End Class
 ''' Slot accessor for tbmot, bound to the ic passed in.
 ''' </summary>
 Public Class S10_Slots_tbmot
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property mandt As NormeLor.Slot
@@ -944,8 +944,8 @@ End Class
 ''' Slot accessor for tbmotx, reading S10_tbmotx's shared indexes.
 ''' </summary>
 Public Class S10_Slots_tbmotx
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property mandt As NormeLor.Slot
@@ -1028,8 +1028,8 @@ End Class
 ''' Slot accessor for tbrct, bound to the ic passed in.
 ''' </summary>
 Public Class S10_Slots_tbrct
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property spras As NormeLor.Slot
@@ -1132,8 +1132,8 @@ End Class
 ''' Slot accessor for tbslt, reading S10_tbslt's shared indexes.
 ''' </summary>
 Public Class S10_Slots_tbslt
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property mandt As NormeLor.Slot
@@ -1221,8 +1221,8 @@ End Class
 ''' Slot accessor for tfact, bound to the ic passed in.
 ''' </summary>
 Public Class S10_Slots_tfact
-    Public ic As obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property ident As NormeLor.Slot

@@ -8,13 +8,13 @@ Public Class S10_Slots_rs02
     ''' This field is public and writable. Assigning another object redirects every property of this
     ''' wrapper, because none of them keeps a slot from an earlier read.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' The object is stored exactly as given. Passing Nothing is accepted here and only fails, with
     ''' a NullReferenceException, on the first property read.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>
@@ -833,11 +833,11 @@ Public Class S10_Slots_rs03
     ''' Public and reassignable. Every property below reads through whatever object this field holds
     ''' at the time of the read.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' No check on myic. A Nothing here surfaces only on the first property access.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property aufnr As NormeLor.Slot
@@ -1010,8 +1010,8 @@ End Class
 ''' its own.
 ''' </summary>
 Public Class S10_Slots_rs04
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property werks As NormeLor.Slot
@@ -1135,8 +1135,8 @@ End Class
 ''' access, so it sees the latest values set by Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_rs05
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property arbplhead As NormeLor.Slot
@@ -1261,8 +1261,8 @@ Public Class S10_Slots_rs06
     ''' <summary>
     ''' Public and writable. Replacing it redirects every slot property below at once.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property parnr As NormeLor.Slot

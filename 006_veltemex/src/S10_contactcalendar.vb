@@ -158,9 +158,9 @@ End Class
 ''' initialized first.
 ''' </summary>
 Public Class S10_Slots_contactcalendar
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

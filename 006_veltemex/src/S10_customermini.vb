@@ -140,8 +140,8 @@ End Class
 ''' has to have run before any property here is read.
 ''' </summary>
 Public Class S10_Slots_customermini
-    Public ic As NormeLor.obj
-    Public Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ' The argument is not checked here, so a Nothing value fails with a NullReferenceException
         ' only on the first property access.
         ic = myic

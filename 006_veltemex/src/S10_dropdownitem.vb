@@ -80,8 +80,8 @@ End Class
 ''' Klasse til slots: dropdownitem
 ''' </summary>
 Public Class S10_Slots_dropdownitem
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property keyfield As NormeLor.Slot

@@ -592,8 +592,8 @@ Public Class S10_Slots_eban
     ''' Holds the runtime object that the slot properties read from. It is public and can be
     ''' reassigned, and later reads then use the new object.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

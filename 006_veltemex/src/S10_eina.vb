@@ -105,8 +105,8 @@ End Class
 ''' Klasse til slots: eina
 ''' </summary>
 Public Class S10_Slots_eina
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

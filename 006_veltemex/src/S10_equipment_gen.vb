@@ -320,12 +320,12 @@ End Class
 ''' first, or every property returns the slot at position 0.
 ''' </summary>
 Public Class S10_Slots_equipment
-Public ic As NormeLor.obj
+Public ic As NormeLor.SmaragdObject
 ''' <summary>
 ''' The ic passed in is kept as given and not checked. If it is Nothing, the error only appears when
 ''' a property is read.
 ''' </summary>
-Sub New(myic As NormeLor.obj)
+Sub New(myic As NormeLor.SmaragdObject)
    ic = myic
 End Sub
 Public ReadOnly Property equnr As NormeLor.Slot

@@ -101,8 +101,8 @@ End Class
 ''' Raw field handles for a faktura record, addressed by the indexes stored on S10_faktura.
 ''' </summary>
 Public Class S10_Slots_faktura
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -203,8 +203,8 @@ End Class
 ''' no indexes of its own.
 ''' </summary>
 Public Class S10_Slots_fordlul
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

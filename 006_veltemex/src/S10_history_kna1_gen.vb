@@ -86,8 +86,8 @@ End Class
 ''' Relies on S10_history_kna1's shared positions, so that class must be initialized first.
 ''' </summary>
 Public Class S10_Slots_history_kna1
-Public ic As NormeLor.obj
-Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Sub New(myic As NormeLor.SmaragdObject)
    ic = myic
 End Sub
 Public ReadOnly Property kunnr As NormeLor.Slot

@@ -223,12 +223,12 @@ End Class
 ''' S10_iclass.Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_iclass
-Public ic As NormeLor.obj
+Public ic As NormeLor.SmaragdObject
 ''' <summary>
 ''' The given ic is kept without a check for Nothing. A Nothing ic fails only when a property is
 ''' read.
 ''' </summary>
-Sub New(myic As NormeLor.obj)
+Sub New(myic As NormeLor.SmaragdObject)
    ic = myic
 End Sub
 Public ReadOnly Property [class] As NormeLor.Slot

@@ -829,8 +829,8 @@ End Class
 ''' construction, and the properties then use the new object.
 ''' </summary>
 Public Class S10_Slots_knc1
-    Public ic As obj
-    Public Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 

@@ -91,8 +91,8 @@ End Class
 ''' names the two classes share.
 ''' </summary>
 Public Class S10_Slots_knc1period
-    Public ic As obj
-    Public Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 

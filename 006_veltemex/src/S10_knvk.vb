@@ -740,13 +740,13 @@ End Class
 ''' also needs Initialize_slotindex to have run.
 ''' </summary>
 Public Class S10_Slots_knvk
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' myic is not checked. The handles come from whatever object is passed, and the indices from
     ''' S10_knvk are applied to it whatever its class.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

@@ -133,8 +133,8 @@ End Class
 ''' once Initialize_slotindex has run.
 ''' </summary>
 Public Class S10_Slots_matmini
-    Public ic As NormeLor.obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property mandt As NormeLor.Slot

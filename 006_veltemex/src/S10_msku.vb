@@ -90,8 +90,8 @@ Public Class S10_msku
     End Function
 End Class
 Public Class S10_Slots_msku
-    Public ic As NormeLor.obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property matnr As NormeLor.Slot

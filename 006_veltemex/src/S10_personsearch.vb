@@ -75,9 +75,9 @@ End Class
 ''' already have run.
 ''' </summary>
 Public Class S10_Slots_personsearch
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property pernr() As Slot

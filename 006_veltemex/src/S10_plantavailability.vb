@@ -79,9 +79,9 @@ Public Class S10_plantavailability
 End Class
 
 Public Class S10_Slots_plantavailability
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property werks() As Slot

@@ -75,9 +75,9 @@ End Class
 ''' Initialize_slotindex must have run before any handle is read.
 ''' </summary>
 Public Class S10_Slots_rs00
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ' The argument is stored as given with no check for Nothing, so a Nothing argument fails
         ' only when a handle is read.
         ic = myic

@@ -296,13 +296,13 @@ End Class
 ''' Initialize_slotindex must have run before any handle is taken.
 ''' </summary>
 Public Class S10_Slots_rs01
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' Stores the argument with no check for Nothing, so a Nothing argument fails only when a
     ''' handle property is read.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -58,9 +58,9 @@ End Class
 ''' Returns the Slot entries that hold the folders, not the folders themselves.
 ''' </summary>
 Public Class S10_Slots_testremote
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

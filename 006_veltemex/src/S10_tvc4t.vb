@@ -74,9 +74,9 @@ End Class
 ''' Reads S10_tvc4t's Shared indexes, so initialize that class before use.
 ''' </summary>
 Public Class S10_Slots_tvc4t
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

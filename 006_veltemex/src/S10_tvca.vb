@@ -44,9 +44,9 @@ End Class
 ''' Reads S10_tvca's Shared indexes, so initialize that class first.
 ''' </summary>
 Public Class S10_Slots_tvca
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -74,9 +74,9 @@ End Class
 ''' Reads S10_tvcat's Shared indexes, so initialize that class before use.
 ''' </summary>
 Public Class S10_Slots_tvcat
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

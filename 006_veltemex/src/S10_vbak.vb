@@ -677,8 +677,8 @@ Public Class S10_Slots_user
     ''' Nothing is passed in, every property below throws NullReferenceException on first use.
     ''' Reassigning ic makes later reads use the new object.
     ''' </summary>
-    Public ic As NormeLor.obj = Nothing
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject = Nothing
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

@@ -660,12 +660,12 @@ End Class
  ''' Initialize_slotindex must have run there before any slot is fetched.
  ''' </summary>
  Public Class S10_Slots_mycustomer
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Stores myic with no check for Nothing. If myic is Nothing, the failure surfaces only when a
     ''' property is read.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property kunnr As NormeLor.Slot
@@ -1076,11 +1076,11 @@ End Class
  ''' first.
  ''' </summary>
  Public Class S10_Slots_m_premv
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Stores myic with no check for Nothing. A Nothing fails only when a property is read.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property pernrkunnr As NormeLor.Slot
@@ -1155,11 +1155,11 @@ End Class
  ''' wrapper is used.
  ''' </summary>
  Public Class S10_Slots_offerconditions
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Stores myic with no check for Nothing.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property conditions As NormeLor.Slot
@@ -1247,11 +1247,11 @@ End Class
  ''' there first.
  ''' </summary>
  Public Class S10_Slots_offerpartner
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Stores myic with no check for Nothing. A Nothing fails only when a property is read.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property partner As NormeLor.Slot

@@ -11,8 +11,8 @@ Public Class S10_Slots_remoteservice
     ''' Every property reads through this field, so it must not be Nothing when a property is used.
     ''' It is public, and assigning it points all properties at another object.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New( myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New( myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property para As NormeLor.Slot
@@ -618,8 +618,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_report
 
-    Public ic As NormeLor.obj
-    Public Sub New( myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New( myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property id As NormeLor.Slot
@@ -710,8 +710,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_rfcmsg
 
-    Public ic As NormeLor.obj
-    Public Sub New( myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New( myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property id As NormeLor.Slot
@@ -826,8 +826,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_rfc_bapisdorder_getdetailedlist
 
-    Public ic As NormeLor.obj
-    Public Sub New( myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New( myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property i_bapi_view As NormeLor.Slot
@@ -950,8 +950,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_rfc_bapi_customer_getcontactlist
 
-    Public ic As NormeLor.obj
-    Public Sub New( myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New( myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property maxrows As NormeLor.Slot
@@ -1122,8 +1122,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_rfc_bapi_cust_sareas_materials_get
 
-    Public ic As NormeLor.obj
-    Public Sub New( myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New( myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property customerno As NormeLor.Slot
@@ -1270,8 +1270,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_rfc_bapi_salesorder_getstatus
 
-    Public ic As NormeLor.obj
-    Public Sub New( myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New( myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property salesdocument As NormeLor.Slot

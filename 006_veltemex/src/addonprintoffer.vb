@@ -43,8 +43,8 @@ Public Class S10_addonprintoffer
     End Function
 End Class
 Public Class S10_Slots_addonprintoffer
-    Public ic As obj
-    Public Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property vbeln As Slot

@@ -63,8 +63,8 @@ Public Class S10_addonprintofferposition
     End Function
 End Class
 Public Class S10_Slots_addonprintofferposition
-    Public ic As obj
-    Public Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property vbeln As Slot

@@ -170,8 +170,8 @@ End Class
 ''' S10_adr12.Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_adr12
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property client As Slot

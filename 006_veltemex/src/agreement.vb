@@ -117,8 +117,8 @@ End Class
 ''' Initialize_slotindex there must have run first.
 ''' </summary>
 Public Class S10_Slots_agreement
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property knuma As Slot

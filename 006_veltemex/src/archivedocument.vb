@@ -164,8 +164,8 @@ End Class
 ''' Initialize_slotindex there must have run first.
 ''' </summary>
 Public Class S10_Slots_archivedocument
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property docid As Slot

@@ -354,12 +354,12 @@ End Class
 ''' Initialize_slotindex there must have run first.
 ''' </summary>
 Public Class S10_Slots_attachment
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' Holds the ic passed in, so the handles reach the same underlying object as the
     ''' S10_attachment that created this wrapper.
     ''' </summary>
-    Sub New(ByVal myic As obj)
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

@@ -227,13 +227,13 @@ End Class
 ''' </summary>
 Public Class S10_Slots_bapisdstat
 
-    Public ic As obj
+    Public ic As SmaragdObject
 
     ''' <summary>
     ''' myic should be the ic of a bapisdstat record, because the indices used below are the ones
     ''' looked up for that layout.
     ''' </summary>
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -490,9 +490,9 @@ End Class
 ''' </summary>
 Public Class S10_Slots_bapi_salesorder_getlist
 
-    Public ic As obj
+    Public ic As SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -784,9 +784,9 @@ End Class
 ''' </summary>
 Public Class S10_Slots_bsad
 
-    Public ic As obj
+    Public ic As SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
 

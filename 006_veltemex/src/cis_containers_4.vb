@@ -57,8 +57,8 @@ End Class
 ''' has no initializer of its own, so S10_tvv4.Initialize_slotindex must run first.
 ''' </summary>
 Public Class S10_Slots_tvv4
-	Public ic As NormeLor.obj
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 	Public ReadOnly Property mandt() As NormeLor.Slot
@@ -131,8 +131,8 @@ Public Class S10_tvv4t
 	End Function
 End Class
 Public Class S10_Slots_tvv4t
-	Public ic As NormeLor.obj
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 	Public ReadOnly Property mandt() As NormeLor.Slot
@@ -191,8 +191,8 @@ Public Class S10_tvv5
 	End Function
 End Class
 Public Class S10_Slots_tvv5
-	Public ic As NormeLor.obj
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 	Public ReadOnly Property mandt() As NormeLor.Slot
@@ -261,8 +261,8 @@ Public Class S10_tvv5t
 	End Function
 End Class
 Public Class S10_Slots_tvv5t
-	Public ic As NormeLor.obj
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 	Public ReadOnly Property mandt() As NormeLor.Slot
@@ -342,8 +342,8 @@ Public Class S10_tvzbt
 	End Function
 End Class
 Public Class S10_Slots_tvzbt
-	Public ic As NormeLor.obj
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 	Public ReadOnly Property mandt() As NormeLor.Slot

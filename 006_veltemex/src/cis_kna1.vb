@@ -431,11 +431,11 @@ End Class
 ''' same name.
 ''' </summary>
 Public Class S10_Slots_kna1
-	Public ic As NormeLor.obj
+	Public ic As NormeLor.SmaragdObject
 	''' <summary>
 	''' No check is made on myic; the accessors below use it as given.
 	''' </summary>
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 

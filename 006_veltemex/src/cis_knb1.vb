@@ -187,8 +187,8 @@ End Class
 ''' S10_knb1.Initialize_slotindex having run.
 ''' </summary>
 Public Class S10_Slots_knb1
-	Public ic As NormeLor.obj
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 

@@ -161,8 +161,8 @@ End Class
 ''' before that, every accessor uses index 0.
 ''' </summary>
 Public Class S10_Slots_knb5
-	Public ic As NormeLor.obj
-	Public Sub New(ByVal myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 		ic = myic
 	End Sub
 

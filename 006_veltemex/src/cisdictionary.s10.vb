@@ -14,8 +14,8 @@ Public Class S10_cisdictionary : Inherits NormeLor.Any
     End Function
 End Class
 Public Class S10_Slots_cisdictionary
-    Public ic As NormeLor.obj
-    Sub new(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub new(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -171,8 +171,8 @@ End Class
 ''' Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_cisuser
-    Public ic As NormeLor.obj
-    Sub new(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub new(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -10,12 +10,12 @@ Public Class S10_Slots_mara
     ''' The public field is read on every property call, so assigning a different object here
     ''' redirects every property to it. The slot indices stay the shared ones from S10_mara.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' The reference is stored without a check. If it is Nothing, the constructor still succeeds
     ''' and the first property read fails instead.
     ''' </summary>
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>
@@ -396,8 +396,8 @@ Public Class S10_Slots_maramini
     ''' The wrapper only holds this reference. Every read goes through whatever object is assigned
     ''' here at the time of the call.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>
@@ -633,8 +633,8 @@ Public Class S10_Slots_mard
     ''' The wrapper only holds this reference. Every read goes through whatever object is assigned
     ''' here at the time of the call.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>
@@ -808,8 +808,8 @@ Public Class S10_Slots_marm
     ''' The wrapper only holds this reference. Every read goes through whatever object is assigned
     ''' here at the time of the call.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>

@@ -291,11 +291,11 @@ Public Class S10_Slots_clistadmin
     ''' This class returns Slot objects rather than values, for callers that need the slot itself.
     ''' Every getter uses S10_clistadmin's shared positions, so those must be resolved first.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' myic is stored without a check. Nothing is read from it until a getter runs.
     ''' </summary>
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property clist_update_count As Slot

@@ -96,8 +96,8 @@ End Class
 ''' have been resolved.
 ''' </summary>
 Public Class S10_Slots_clistcla
-    Public ic As obj
-    Public Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property atinn As Slot

@@ -78,8 +78,8 @@ End Class
 ''' resolved.
 ''' </summary>
 Public Class S10_Slots_clistddfield
-    Public ic As obj
-    Public Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property fieldname As Slot

@@ -73,8 +73,8 @@ End Class
 ''' Slot access for the three partner slots, using S10_clistpartners' shared positions.
 ''' </summary>
 Public Class S10_Slots_clistpartners
-    Public ic As obj
-    Public Sub New(myic As obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property parvw As Slot

@@ -126,11 +126,11 @@ Public Class S10_Slots_com_code_f4
     ''' <summary>
     ''' Lookup container for numeric slot-access (get only index-nr)
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' Every property calls a method on this store, so passing Nothing makes each access throw.
     ''' </summary>
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property katalogart() As Slot

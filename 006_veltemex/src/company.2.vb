@@ -149,12 +149,12 @@ Public Class S10_Slots_company
     ''' <summary>
     ''' Lookup container for numeric slot-access (get only index-nr)
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' Every property calls a method on this store, so passing Nothing makes each later access
     ''' throw.
     ''' </summary>
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property firmenname() As Slot

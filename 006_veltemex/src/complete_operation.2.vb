@@ -279,11 +279,11 @@ Public Class S10_Slots_complete_operation
     ''' <summary>
     ''' Lookup container for numeric slot-access (get only index-nr)
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' Every property calls a method on this store, so a Nothing store makes each access throw.
     ''' </summary>
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property aufnr() As Slot

@@ -61,8 +61,8 @@ Public Class S10_customerordermsg
 End Class
 
 Public Class S10_Slots_customerordermsg
-	Public ic As NormeLor.obj
-	Public Sub New(myic As obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(myic As SmaragdObject)
 		ic = myic
 	End Sub
 	ReadOnly Property anzeigepos As NormeLor.Slot

@@ -255,8 +255,8 @@ End Class
 ''' Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_customerorderpos
-	Public ic As NormeLor.obj
-	Public Sub New(myic As obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(myic As SmaragdObject)
 		ic = myic
 	End Sub
 	ReadOnly Property posnr As NormeLor.Slot

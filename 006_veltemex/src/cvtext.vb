@@ -96,9 +96,9 @@ Public Class S10_cvtext : Inherits Any
 End Class
 
 Public Class S10_Slots_cvtext
-  Public ic As obj
+  Public ic As SmaragdObject
 
-  Public Sub New(ByVal myic As obj)
+  Public Sub New(ByVal myic As SmaragdObject)
     ic = myic
   End Sub
 

@@ -145,9 +145,9 @@ End Class
 ''' strings.
 ''' </summary>
 Public Class S10_Slots_dd04t
-  Public ic As obj
+  Public ic As SmaragdObject
 
-  Public Sub New(ByVal myic As obj)
+  Public Sub New(ByVal myic As SmaragdObject)
     ic = myic
   End Sub
 

@@ -81,9 +81,9 @@ End Class
 ''' has run.
 ''' </summary>
 Public Class S10_Slots_dd07v
-  Public ic As obj
+  Public ic As SmaragdObject
 
-  Public Sub New(ByVal myic As obj)
+  Public Sub New(ByVal myic As SmaragdObject)
     ic = myic
   End Sub
 

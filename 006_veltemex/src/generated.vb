@@ -4,8 +4,8 @@
 ''' is read.
 ''' </summary>
 Public Class S10_Slots_vbapmini1
-Public ic As NormeLor.obj
-Public Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Public Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 Public ReadOnly Property audat() As NormeLor.Slot
@@ -158,8 +158,8 @@ Return New S10_Slots_vbapmini2(ic)
 End Function
 End Class
 Public Class S10_Slots_vbapmini2
-Public ic As NormeLor.obj
-Public Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Public Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 Public ReadOnly Property vbeln() As NormeLor.Slot
@@ -364,8 +364,8 @@ End Class
 ''' is read.
 ''' </summary>
 Public Class S10_Slots_vbep
-Public ic As NormeLor.obj
-Public Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Public Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 Public ReadOnly Property mandt() As NormeLor.Slot
@@ -543,8 +543,8 @@ Return New S10_Slots_vbkpa(ic)
 End Function
 End Class
 Public Class S10_Slots_vbkpa
-Public ic As NormeLor.obj
-Public Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Public Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 Public ReadOnly Property mandt() As NormeLor.Slot
@@ -755,8 +755,8 @@ End Class
 ''' S10_vbpa properties give.
 ''' </summary>
 Public Class S10_Slots_vbpa
-Public ic As NormeLor.obj
-Public Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Public Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 Public ReadOnly Property mandt() As NormeLor.Slot

@@ -10,12 +10,12 @@ Public Class S10_Slots_iclassattr
     ''' Holds the object passed to the constructor. The handles stay bound to that object even if
     ''' the creating wrapper later points at another one.
     ''' </summary>
-    Public ic As Obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' myic is stored as given. If it is Nothing, the constructor does not fail, but reading any
     ''' handle later raises a NullReferenceException.
     ''' </summary>
-    Public Sub New(myic As Obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property atinn() As Slot
@@ -492,8 +492,8 @@ End Class
 ''' so a handle and its typed property address the same slot.
 ''' </summary>
 Public Class S10_Slots_iclassattrval
-    Public ic As Obj
-    Public Sub New(myic As Obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property atwtb as Slot
@@ -740,8 +740,8 @@ End Class
 ''' strings.
 ''' </summary>
 Public Class S10_Slots_iclassmeta
-    Public ic As Obj
-    Public Sub New(myic As Obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>
@@ -896,8 +896,8 @@ End Class
 ''' Slot handles for imrg. They share the indices resolved by S10_imrg.Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_imrg
-    Public ic As Obj
-    Public Sub New(myic As Obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property point as Slot
@@ -974,8 +974,8 @@ End Class
 ''' Slot handle for the single conditions folder.
 ''' </summary>
 Public Class S10_Slots_inquiryconditions
-    Public ic As Obj
-    Public Sub New(myic As Obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property conditions as Slot
@@ -1042,8 +1042,8 @@ End Class
 ''' Slot handles for inquirypartner. The same indices back the typed properties.
 ''' </summary>
 Public Class S10_Slots_inquirypartner
-    Public ic As Obj
-    Public Sub New(myic As Obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property partner as Slot
@@ -1139,8 +1139,8 @@ End Class
 ''' Slot handles for jest. They share the indices resolved by S10_jest.Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_jest
-    Public ic As Obj
-    Public Sub New(myic As Obj)
+    Public ic As SmaragdObject
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property mandt as Slot

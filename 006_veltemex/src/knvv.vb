@@ -547,8 +547,8 @@ Public Class S10_Slots_knvv
     ''' Public and writable. Reassigning it redirects every property to another object while keeping
     ''' the knvv positions.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "slots of table knvv"

@@ -168,8 +168,8 @@ Public Class S10_Slots_komv
     ''' Public and writable. Reassigning it points every property at another object while still
     ''' using the komv positions.
     ''' </summary>
-    Public ic As NormeLor.obj
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "slots of table komv"

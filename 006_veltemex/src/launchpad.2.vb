@@ -90,8 +90,8 @@ Public Class S10_launchpad
     End Function
 End Class
 Public Class S10_Slots_launchpad
-    Public ic As NormeLor.obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -293,8 +293,8 @@ End Class
 ''' reassign it after construction.
 ''' </summary>
 Public Class S10_Slots_lipsmini
-    Public ic As NormeLor.obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -93,8 +93,8 @@ End Class
 ''' Reads S10_makt's indexes, so the same initialization order applies here.
 ''' </summary>
 Public Class S10_Slots_makt
-    Public ic As NormeLor.obj
-    Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -55,9 +55,9 @@ Public Class S10_orderpartner
 End Class
 
 Public Class S10_Slots_orderpartner
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

@@ -111,8 +111,8 @@ End Class
 ''' shared indexes of S10_partnerinfo, so they must be initialized first.
 ''' </summary>
 Public Class S10_Slots_partnerinfo
-    Public ic As NormeLor.obj
-    Public Sub New(myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ReadOnly Property parvw() As NormeLor.Slot

@@ -8,9 +8,9 @@ Public Class S10_Slots_viqmel
     ''' Held by reference, not copied, so every Slot returned reads the live object that created
     ''' this wrapper.
     ''' </summary>
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -515,9 +515,9 @@ End Class
 ''' Slot view of S10_viqmelequi. It depends on that class's Shared indexes having been initialized.
 ''' </summary>
 Public Class S10_Slots_viqmelequi
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -776,9 +776,9 @@ End Class
 ''' Slot view of S10_viqmsm. Here the folder fields are also returned as plain Slot objects.
 ''' </summary>
 Public Class S10_Slots_viqmsm
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 
@@ -965,9 +965,9 @@ End Class
 ''' Slot view of S10_vperson. It depends on that class's Shared indexes having been initialized.
 ''' </summary>
 Public Class S10_Slots_vperson
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(myic As NormeLor.obj)
+    Public Sub New(myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 

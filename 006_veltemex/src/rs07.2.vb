@@ -112,13 +112,13 @@ End Class
 Public Class S10_Slots_rs07
 
     ' Object
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' myic is stored without a check. A Nothing here raises a NullReferenceException only when a
     ''' slot is first read.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 
         ic = myic
 

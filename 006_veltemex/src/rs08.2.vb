@@ -99,12 +99,12 @@ End Class
 Public Class S10_Slots_rs08
 
     ' Object
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' myic is stored unchecked. A Nothing fails only on the first slot access.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 
         ic = myic
 

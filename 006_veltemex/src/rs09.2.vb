@@ -613,12 +613,12 @@ End Class
 Public Class S10_Slots_rs09
 
     ' Object
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
     ''' <summary>
     ''' myic is stored unchecked. A Nothing fails only when a slot is first read.
     ''' </summary>
-    Public Sub New(ByVal myic As NormeLor.obj)
+    Public Sub New(ByVal myic As NormeLor.SmaragdObject)
 
         ic = myic
 

@@ -10,13 +10,13 @@ Public Class S10_Slots_customervisit
   ''' This is a public field. Reassigning it redirects every later property call to the new object
   ''' without building a new wrapper.
   ''' </summary>
-  Public ic As obj
+  Public ic As SmaragdObject
 
   ''' <summary>
   ''' The object is kept as given and Nothing is not rejected. A Nothing argument only shows up as a
   ''' NullReferenceException on the first property read.
   ''' </summary>
-  Public Sub New(ByVal myic As obj)
+  Public Sub New(ByVal myic As SmaragdObject)
     ic = myic
   End Sub
 

@@ -77,9 +77,9 @@ End Class
 ''' Depends on the Shared positions of S10_prodrevenue, so that class must be initialized first.
 ''' </summary>
 Public Class S10_Slots_prodrevenue
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property prodtype() As Slot

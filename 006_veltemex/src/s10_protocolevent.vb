@@ -104,9 +104,9 @@ End Class
 ''' Uses the Shared positions of S10_protocolevent, which must already be initialized.
 ''' </summary>
 Public Class S10_Slots_protocolevent
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property name() As Slot

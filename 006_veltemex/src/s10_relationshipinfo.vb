@@ -79,9 +79,9 @@ End Class
 ''' Uses the Shared positions of S10_relationshipinfo, which must already be initialized.
 ''' </summary>
 Public Class S10_Slots_relationshipinfo
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
 
-    Public Sub New(ByVal myic As obj)
+    Public Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property reltyp() As Slot

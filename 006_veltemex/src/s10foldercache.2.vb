@@ -65,8 +65,8 @@ End Class
 ''' that class's Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_s10foldercache
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property folderkey() As NormeLor.Slot

@@ -501,13 +501,13 @@ Public Class S10_Slots_order
     ''' Public and writable: reassigning it redirects every slot property of this wrapper to a
     ''' different ic.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
 
     ''' <summary>
     ''' Keeps the ic it was given. If the data object's ic changes later, this wrapper does not
     ''' follow.
     ''' </summary>
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -814,9 +814,9 @@ End Class
 ''' having run.
 ''' </summary>
 Public Class S10_Slots_orderconditions
-    Public ic As obj
+    Public ic As SmaragdObject
 
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -1074,9 +1074,9 @@ End Class
 ''' Slot access for S10_order_view, reading its Friend Shared indexes.
 ''' </summary>
 Public Class S10_Slots_order_view
-    Public ic As obj
+    Public ic As SmaragdObject
 
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -1262,9 +1262,9 @@ End Class
 ''' Slot access for S10_pa0001, reading its Friend Shared indexes.
 ''' </summary>
 Public Class S10_Slots_pa0001
-    Public ic As obj
+    Public ic As SmaragdObject
 
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -1328,9 +1328,9 @@ End Class
 ''' Slot access for S10_params. It depends on S10_params.Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_params
-    Public ic As obj
+    Public ic As SmaragdObject
 
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -1532,9 +1532,9 @@ End Class
 ''' S10_pdfdocument.Initialize_slotindex.
 ''' </summary>
 Public Class S10_Slots_pdfdocument
-    Public ic As obj
+    Public ic As SmaragdObject
 
-    Public Sub New(myic As obj)
+    Public Sub New(myic As SmaragdObject)
         ic = myic
     End Sub
 

@@ -24,8 +24,8 @@ Public Class S10_sales_key
     End Function
 End Class
 Public Class S10_Slots_sales_key
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property vbeln() As NormeLor.Slot

@@ -99,8 +99,8 @@ End Class
 ''' slot 0.
 ''' </summary>
 Public Class S10_Slots_salesarea
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property vkorg() As NormeLor.Slot

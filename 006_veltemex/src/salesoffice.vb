@@ -154,8 +154,8 @@ End Class
 ''' slots are reachable the same way here.
 ''' </summary>
 Public Class S10_Slots_salesoffice
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property firmenname() As NormeLor.Slot

@@ -7,11 +7,11 @@ Public Class S10_Slots_bapiaddr3
 ''' Public and writable: assigning another object here makes every property below read from that
 ''' object from then on.
 ''' </summary>
-Public ic As NormeLor.obj
+Public ic As NormeLor.SmaragdObject
 ''' <summary>
 ''' myic must not be Nothing, because every property calls a member on it.
 ''' </summary>
-Sub New(myic As NormeLor.obj)
+Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 ReadOnly Property fullname As NormeLor.Slot
@@ -187,11 +187,11 @@ End Class
 ''' S10_bapireturn caches.
 ''' </summary>
 Public Class S10_Slots_bapireturn
-Public ic As NormeLor.obj
+Public ic As NormeLor.SmaragdObject
 ''' <summary>
 ''' myic must not be Nothing, because every property calls a member on it.
 ''' </summary>
-Sub New(myic As NormeLor.obj)
+Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 ReadOnly Property type As NormeLor.Slot
@@ -383,8 +383,8 @@ End Class
 ''' Slot-level counterpart of S10_bapireturn1, addressed by the indices S10_bapireturn1 caches.
 ''' </summary>
 Public Class S10_Slots_bapireturn1
-Public ic As NormeLor.obj
-Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 ReadOnly Property type As NormeLor.Slot
@@ -536,8 +536,8 @@ End Class
 ''' Slot-level counterpart of S10_bapisdbusi. price_date is returned as a Slot here, not as a Date.
 ''' </summary>
 Public Class S10_Slots_bapisdbusi
-Public ic As NormeLor.obj
-Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 ReadOnly Property incoterms1 As NormeLor.Slot
@@ -739,8 +739,8 @@ End Class
 ''' Slot-level counterpart of S10_bapisdhd. Date fields are returned as Slot objects like the rest.
 ''' </summary>
 Public Class S10_Slots_bapisdhd
-Public ic As NormeLor.obj
-Sub New(myic As NormeLor.obj)
+Public ic As NormeLor.SmaragdObject
+Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 ReadOnly Property ord_reason As NormeLor.Slot
@@ -1114,11 +1114,11 @@ End Class
 ''' Slot-level counterpart of S10_bapisdpart, addressed by the indices S10_bapisdpart caches.
 ''' </summary>
 Public Class S10_Slots_bapisdpart
-Public ic As NormeLor.obj
+Public ic As NormeLor.SmaragdObject
 ''' <summary>
 ''' myic must not be Nothing, because every property calls a member on it.
 ''' </summary>
-Sub New(myic As NormeLor.obj)
+Sub New(myic As NormeLor.SmaragdObject)
 ic = myic
 End Sub
 ReadOnly Property operation As NormeLor.Slot

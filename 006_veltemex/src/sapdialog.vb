@@ -166,8 +166,8 @@ End Class
 ''' ones.
 ''' </summary>
 Public Class S10_Slots_sapdialog
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property title() As NormeLor.Slot

@@ -84,8 +84,8 @@ End Class
 ''' ask for slot 0.
 ''' </summary>
 Public Class S10_Slots_schedule
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property etdat() As NormeLor.Slot

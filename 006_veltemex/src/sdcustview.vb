@@ -249,8 +249,8 @@ End Class
 ''' S10_sdcustview's shared indexes. That class's Initialize_slotindex must have run first.
 ''' </summary>
 Public Class S10_Slots_sdcustview
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         Me.ic = myic
     End Sub
     Public ReadOnly Property kunnr() As NormeLor.Slot

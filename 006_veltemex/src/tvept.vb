@@ -83,11 +83,11 @@ End Class
 ''' Reads the shared indexes of S10_tvept, so it depends on Initialize_slotindex having run.
 ''' </summary>
 Public Class S10_Slots_tvept
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' The given ic is kept as is. A Nothing here fails only when a property is read.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

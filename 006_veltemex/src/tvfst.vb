@@ -82,11 +82,11 @@ End Class
 ''' Gives the NormeLor.Slot objects rather than values, using the shared indexes held by S10_tvfst.
 ''' </summary>
 Public Class S10_Slots_tvfst
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Stores the reference without a check. A Nothing fails only on first property access.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

@@ -81,11 +81,11 @@ End Class
 ''' Returns NormeLor.Slot objects rather than values. It reads the shared indexes of S10_tvkbt.
 ''' </summary>
 Public Class S10_Slots_tvkbt
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Keeps the reference unchecked. A Nothing fails only on first property access.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

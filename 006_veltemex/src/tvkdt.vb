@@ -82,11 +82,11 @@ End Class
 ''' Gives the NormeLor.Slot objects instead of values, using the indexes held by S10_tvkdt.
 ''' </summary>
 Public Class S10_Slots_tvkdt
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Stores the given reference without a check. A Nothing fails only when a property is read.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

@@ -67,8 +67,8 @@ End Class
 ''' Returns NormeLor.Slot objects rather than values. It depends on the indexes resolved in S10_tvkkt.
 ''' </summary>
 Public Class S10_Slots_tvkkt
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

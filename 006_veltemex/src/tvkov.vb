@@ -136,11 +136,11 @@ End Class
 ''' depends on Initialize_slotindex having run.
 ''' </summary>
 Public Class S10_Slots_tvkov
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' The reference is stored unchecked. A Nothing fails only on first property access.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

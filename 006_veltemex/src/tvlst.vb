@@ -81,11 +81,11 @@ End Class
 ''' Hands out NormeLor.Slot objects, not values. It relies on the indexes held by S10_tvlst.
 ''' </summary>
 Public Class S10_Slots_tvlst
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' No check on the reference. A Nothing fails only when a property is read.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

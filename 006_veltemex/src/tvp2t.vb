@@ -82,11 +82,11 @@ End Class
 ''' Gives the NormeLor.Slot objects rather than values, using the shared indexes of S10_tvp2t.
 ''' </summary>
 Public Class S10_Slots_tvp2t
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' Keeps the reference unchecked. A Nothing fails only when a property is read.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

@@ -80,11 +80,11 @@ End Class
 ''' Returns NormeLor.Slot objects rather than values. It reads the indexes resolved in S10_tvp3t.
 ''' </summary>
 Public Class S10_Slots_tvp3t
-    Public ic As NormeLor.obj
+    Public ic As NormeLor.SmaragdObject
     ''' <summary>
     ''' The given reference is kept as is. A Nothing fails only when a property is read.
     ''' </summary>
-    Sub New(ByVal myic As NormeLor.obj)
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
 #Region "Visual Basic Properties zur Abkürzung von Slot-Namen: S10-Feldname -> VB-Propertyname: Slot file->Property:"

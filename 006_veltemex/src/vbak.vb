@@ -10,13 +10,13 @@ Public Class S10_Slots_vbak
     ''' This is a public field, so it can be reassigned. Every later property call then resolves
     ''' against the new object, using indices computed for the "vbak" layout.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
 
     ''' <summary>
     ''' Keeps the object reference as given, with no null check. A Nothing here only fails later, on
     ''' the first property access.
     ''' </summary>
-    Sub New(ByVal myic As obj)
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -743,12 +743,12 @@ Public Class S10_Slots_vbap
     ''' This is a public field, so it can be reassigned. Later lookups then target the new object,
     ''' still with S10_vbap's indices.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
 
     ''' <summary>
     ''' Keeps the object reference as given, with no null check.
     ''' </summary>
-    Sub New(ByVal myic As obj)
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
 

@@ -546,8 +546,8 @@ End Class 'S10_vbkpaka
 ''' public field, and every property follows whatever it currently refers to.
 ''' </summary>
 Public Class S10_Slots_vbkpaka
-	Public ic As NormeLor.obj
-	Public Sub New(myic As NormeLor.obj)
+	Public ic As NormeLor.SmaragdObject
+	Public Sub New(myic As NormeLor.SmaragdObject)
 		' The object is stored as given. If it is Nothing, the error appears only at the first
 		' property read.
 		ic = myic

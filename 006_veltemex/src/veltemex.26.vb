@@ -9,11 +9,11 @@ Public Class S10_Slots_serviceorder
     ''' <summary>
     ''' This is the only state the wrapper holds. Every property goes through it.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' myic is stored without a check, so a bad reference only shows up at the first property read.
     ''' </summary>
-    Sub New(ByVal myic As obj)
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property aufnr As Slot
@@ -1037,11 +1037,11 @@ Public Class S10_Slots_sessionstatus
     ''' <summary>
     ''' Holds only ic. There is no copy of any slot value.
     ''' </summary>
-    Public ic As obj
+    Public ic As SmaragdObject
     ''' <summary>
     ''' myic is not checked here.
     ''' </summary>
-    Sub New(ByVal myic As obj)
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
 
@@ -1238,8 +1238,8 @@ End Class
 ''' </summary>
 Public Class S10_Slots_simplestring
 
-    Public ic As obj
-    Sub New(ByVal myic As obj)
+    Public ic As SmaragdObject
+    Sub New(ByVal myic As SmaragdObject)
         ic = myic
     End Sub
 

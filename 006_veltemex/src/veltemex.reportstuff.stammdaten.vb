@@ -7,8 +7,8 @@ Imports NormeLor
 ''' Nothing only fails on the first property access.
 ''' </summary>
 Public Class S10_Slots_rs10
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     ''' <summary>
@@ -341,8 +341,8 @@ End Class
 ''' made earlier. The ic passed in is not checked.
 ''' </summary>
 Public Class S10_Slots_rs11
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property rsnum As NormeLor.Slot
@@ -475,8 +475,8 @@ End Class
 ''' initialized first. The ic passed in is not checked.
 ''' </summary>
 Public Class S10_Slots_rs12
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property hocid As NormeLor.Slot
@@ -628,8 +628,8 @@ End Class
 ''' they must be initialized first. The ic passed in is not checked.
 ''' </summary>
 Public Class S10_Slots_s001display
-    Public ic As NormeLor.obj
-    Sub New(ByVal myic As NormeLor.obj)
+    Public ic As NormeLor.SmaragdObject
+    Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
     Public ReadOnly Property text As NormeLor.Slot
