@@ -140,6 +140,8 @@ End Sub
 Sub open_view(newfilename As String)
  Dim e As htmlview
  Dim z As Integer
+ ' Under Mono the tree's FileSystemInfo.FullName paths use "/"; the lookups below need "\".
+ newfilename = newfilename.Replace("/", "\")
  For Each e In views
   If Not e.isEmpty Then
    If e.filename = newfilename Then

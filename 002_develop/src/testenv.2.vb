@@ -39,10 +39,10 @@ Public Class testenv
     End Sub
 
     Private Function is_in_recorder_folder(filepath As String) As Boolean
-        Dim basefolder As String = IO.Path.GetFullPath(ic.session().RootPath + "\recorder").TrimEnd("\"c) + "\"
+        Dim basefolder As String = IO.Path.GetFullPath(ic.session().RootPath + "\recorder").TrimEnd(IO.Path.DirectorySeparatorChar) + IO.Path.DirectorySeparatorChar
         Dim fullpath As String = IO.Path.GetFullPath(filepath)
-        If Not fullpath.EndsWith("\") Then
-            fullpath = fullpath + "\"
+        If Not fullpath.EndsWith(IO.Path.DirectorySeparatorChar) Then
+            fullpath = fullpath + IO.Path.DirectorySeparatorChar
         End If
         Return fullpath.StartsWith(basefolder, StringComparison.OrdinalIgnoreCase)
     End Function

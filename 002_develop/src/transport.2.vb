@@ -221,7 +221,8 @@ Public Class transport
         Dim data() As Byte
         For Each ci As filecompareinfo In tf
             If ci.exclude = False Then
-                source = New Uri(ci.filename, UriKind.Relative)
+                ' Part names use "/" (Mono's CreatePartUri keeps a "\" as it is).
+                source = New Uri(ci.filename.Replace("\", "/"), UriKind.Relative)
                 target = PackUriHelper.CreatePartUri(source)
                 part = CType(zip.CreatePart(target, "application/zip", CompressionOption.Normal), ZipPackagePart)
                 If ci.delfile = False Then
@@ -346,7 +347,7 @@ Public Class transport
                         fi.Delete()
                     End If
                 Else
-                    Dim target = PackUriHelper.CreatePartUri(New Uri(ci.filename, UriKind.Relative))
+                    Dim target = PackUriHelper.CreatePartUri(New Uri(ci.filename.Replace("\", "/"), UriKind.Relative))
                     Dim part As ZipPackagePart = CType(zip.GetPart(target), ZipPackagePart)
                     Dim zipstream As Stream = part.GetStream
                     Dim buffer(-1) As Byte
@@ -384,7 +385,7 @@ Public Class transport
         Dim data() As Byte
         For Each ci As filecompareinfo In tf
             If ci.exclude = False Then
-                source = New Uri(ci.filename, UriKind.Relative)
+                source = New Uri(ci.filename.Replace("\", "/"), UriKind.Relative)
                 target = PackUriHelper.CreatePartUri(source)
                 part = CType(reverse.CreatePart(target, "application/zip", CompressionOption.Normal), ZipPackagePart)
                 sourcepath = sourcesystem + ci.filename
@@ -404,7 +405,7 @@ Public Class transport
     End Sub
 
     Private Sub create_directory(path As String)
-        Dim index As Integer = path.LastIndexOf("\")
+        Dim index As Integer = path.LastIndexOf(IO.Path.DirectorySeparatorChar)
         If index < 2 Then
             Return
         End If

@@ -11,8 +11,8 @@ Public Class Folder
     ''' rds and attrno together identify this folder in the native runtime; every member passes them
     ''' on, so OnCreate must set them first.
     ''' </summary>
-    Dim rds As IntPtr  'por valor
-    Dim attrno As Integer
+    Friend rds As IntPtr  'por valor
+    Friend attrno As Integer
 
     ''' <summary>
     ''' These private-use characters separate records and fields in ToString and FromString text; a
@@ -118,7 +118,7 @@ Public Class Folder
         punk = S10folder_appendnewitem(rds, attrno)
         If punk = CType(0, IntPtr) Then Return Nothing
         ' The caller receives the managed wrapper carried by the native object, not a new wrapper.
-        Dim instance As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(punk, GetType(SmaragdObject)), SmaragdObject)
+        Dim instance As SmaragdObject = CType(Marshal.GetObjectForIUnknown(punk), SmaragdObject)
         Return instance.S10Netobject
     End Function
 
@@ -129,7 +129,7 @@ Public Class Folder
 
         If pbstring = CType(0, IntPtr) Then Return Nothing
 
-        Dim instance As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(pbstring, GetType(SmaragdObject)), SmaragdObject)
+        Dim instance As SmaragdObject = CType(Marshal.GetObjectForIUnknown(pbstring), SmaragdObject)
 
         Return instance.S10Netobject
 
@@ -217,7 +217,7 @@ Public Class Folder
 
             pbstring = S10folder_getitem(rds, attrno, index)
             If pbstring = CType(0, IntPtr) Then Return Nothing
-            Dim instance As SmaragdObject = CType(System.Runtime.InteropServices.Marshal.GetTypedObjectForIUnknown(pbstring, GetType(SmaragdObject)), SmaragdObject)
+            Dim instance As SmaragdObject = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(pbstring), SmaragdObject)
             Return instance.S10Netobject
         End Get
         Set(ByVal value As Any)
@@ -510,7 +510,7 @@ Public Class Folder
 
         If pbstring = CType(0, IntPtr) Then Return Nothing
 
-        Dim instance As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(pbstring, GetType(SmaragdObject)), SmaragdObject)
+        Dim instance As SmaragdObject = CType(Marshal.GetObjectForIUnknown(pbstring), SmaragdObject)
 
         Return instance.S10Netobject
     End Function

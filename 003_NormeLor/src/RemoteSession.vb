@@ -773,7 +773,7 @@ exit_:
         Else
             ' en-US makes "." the decimal separator, and NumberStyles.Any also allows group
             ' separators, e.g. "1,234.50" gives 1234.50.
-            Return Decimal.Parse(s, Globalization.NumberStyles.Any, New Globalization.CultureInfo("en-US"))
+            Return Decimal.Parse(s, System.Globalization.NumberStyles.Any, New System.Globalization.CultureInfo("en-US"))
         End If
 
     End Function

@@ -132,7 +132,7 @@ Public Class SmaragdObject
             S10Netobject = Nothing
             Return
         End If
-        ComFactory = CType(Marshal.GetTypedObjectForIUnknown(myfactory, GetType(Factory)), Factory)
+        ComFactory = CType(Marshal.GetObjectForIUnknown(myfactory), Factory)
         ' Returns before Handle is set, so the wrapper stays unbound until the factory is
         ' initialized.
         If ComFactory.initialized = False Then
@@ -209,7 +209,7 @@ Public Class SmaragdObject
     Public Property StringByIndex(index As Integer) As String
         Get
             Dim b As IntPtr = S10getstringbyindex(Handle, index)
-            Select Case b.ToInt32()
+            Select Case b.ToInt64()
                 Case 0
                     Return ""
                 Case 1
@@ -290,7 +290,7 @@ Public Class SmaragdObject
             If ref = IntPtr.Zero Then
                 Return Nothing
             Else
-                Dim x As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(ref, GetType(SmaragdObject)), SmaragdObject)
+                Dim x As SmaragdObject = CType(Marshal.GetObjectForIUnknown(ref), SmaragdObject)
                 Return x.S10Netobject
             End If
         End Get
@@ -309,14 +309,14 @@ Public Class SmaragdObject
             If ref = IntPtr.Zero Then
                 Return Nothing
             Else
-                Return CType(Marshal.GetTypedObjectForIUnknown(ref, GetType(Folder)), Folder)
+                Return CType(Marshal.GetObjectForIUnknown(ref), Folder)
             End If
         End Get
         Set(ByVal g As Folder)
             Dim ref As IntPtr = S10getfolderbyindex(Handle, index)
             ' When the host has no folder at index, the assignment does nothing.
             If ref = IntPtr.Zero Then Return
-            Dim f As Folder = CType(Marshal.GetTypedObjectForIUnknown(ref, GetType(Folder)), Folder)
+            Dim f As Folder = CType(Marshal.GetObjectForIUnknown(ref), Folder)
             ' The existing host folder is cleared in place; the host's folder reference at index
             ' is not replaced.
             f.Clear()
@@ -335,7 +335,7 @@ Public Class SmaragdObject
         If tp = IntPtr.Zero Then
             Return Nothing
         Else
-            Dim x As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(tp, GetType(SmaragdObject)), SmaragdObject)
+            Dim x As SmaragdObject = CType(Marshal.GetObjectForIUnknown(tp), SmaragdObject)
             Return x.S10Netobject
         End If
     End Function
@@ -358,7 +358,7 @@ Public Class SmaragdObject
     Function InSync() As Boolean Implements ISmaragdObject.InSync
         Return S10db_insync(Handle)
     End Function
-    Function SetInSync(b As Boolean) As Boolean Implements ISmaragdObject.SetInSync
+    Function SetInSync(Optional b As Boolean = True) As Boolean Implements ISmaragdObject.SetInSync
         Return S10db_setinsync(Handle, b)
     End Function
     Function DatabaseCommand(command As String) As Boolean Implements ISmaragdObject.DatabaseCommand
@@ -458,16 +458,16 @@ Public Class SmaragdObject
     End Function
     ''' <summary>
     ''' The host returns a pointer to a record holding the object's IUnknown at offset 0 and the
-    ''' attribute index as Int32 at offset 4. These offsets match a 32-bit process, where a pointer
-    ''' takes 4 bytes. Returns Nothing when there is no feedback slot at that level.
+    ''' attribute index as Int32 right after it (offset 4 in a 32-bit process, 8 in a 64-bit one).
+    ''' Returns Nothing when there is no feedback slot at that level.
     ''' </summary>
     Function FeedbackSlot(Optional leveldiff As Integer = 0) As Slot Implements ISmaragdObject.FeedbackSlot
         Dim b As IntPtr = S10feedbackslot(leveldiff)
         If b = IntPtr.Zero Then Return Nothing
         Dim dataptr As IntPtr = Marshal.ReadIntPtr(b, 0)
-        Dim Index As Integer = Marshal.ReadInt32(b, 4)
+        Dim Index As Integer = Marshal.ReadInt32(b, IntPtr.Size)
         Dim s As New Slot
-        s.slot_ic = CType(Marshal.GetTypedObjectForIUnknown(dataptr, GetType(SmaragdObject)), SmaragdObject)
+        s.slot_ic = CType(Marshal.GetObjectForIUnknown(dataptr), SmaragdObject)
         s.slot_index = Index
         Return s
     End Function
@@ -499,7 +499,7 @@ Public Class SmaragdObject
         If ref = IntPtr.Zero Then
             Return Nothing
         Else
-            Dim x As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(ref, GetType(SmaragdObject)), SmaragdObject)
+            Dim x As SmaragdObject = CType(Marshal.GetObjectForIUnknown(ref), SmaragdObject)
             Return x.S10Netobject
         End If
     End Function
@@ -508,7 +508,7 @@ Public Class SmaragdObject
         If ref = IntPtr.Zero Then
             Return Nothing
         Else
-            Dim x As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(ref, GetType(SmaragdObject)), SmaragdObject)
+            Dim x As SmaragdObject = CType(Marshal.GetObjectForIUnknown(ref), SmaragdObject)
             Return x.S10Netobject
         End If
     End Function
@@ -531,7 +531,7 @@ Public Class SmaragdObject
         If ref = IntPtr.Zero Then
             Return Nothing
         Else
-            Dim x As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(ref, GetType(SmaragdObject)), SmaragdObject)
+            Dim x As SmaragdObject = CType(Marshal.GetObjectForIUnknown(ref), SmaragdObject)
             Return x.S10Netobject
         End If
     End Function
@@ -554,7 +554,7 @@ Public Class SmaragdObject
         If ref = IntPtr.Zero Then
             Return Nothing
         Else
-            Dim x As SmaragdObject = CType(Marshal.GetTypedObjectForIUnknown(ref, GetType(SmaragdObject)), SmaragdObject)
+            Dim x As SmaragdObject = CType(Marshal.GetObjectForIUnknown(ref), SmaragdObject)
             Return x.S10Netobject
         End If
 
@@ -586,7 +586,7 @@ Public Class SmaragdObject
     ''' BSTRs actually allocated are freed, since comparing an IntPtr with Nothing tests for
     ''' IntPtr.Zero.
     ''' </summary>
-    Function InfoMessage(msgid As String, Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As Boolean Implements ISmaragdObject.InfoMessage
+    Function InfoMessage(Optional msgid As String = "", Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As Boolean Implements ISmaragdObject.InfoMessage
         Dim b As IntPtr = Marshal.StringToBSTR(msgid)
         Dim b1, b2, b3, b4, b5, b6, b7, b8, b9 As IntPtr
         If par1 IsNot Nothing Then b1 = Marshal.StringToBSTR(MyToString(par1))
@@ -615,7 +615,7 @@ Public Class SmaragdObject
     ''' name, a dot and msgid; "E1" on class "Order" gives "Order.E1". Text and explanation keep
     ''' their HTML form, and CallByName later passes them to ErrorMessageInt.
     ''' </summary>
-    Function ErrorMessage(msgid As String, Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As Boolean Implements ISmaragdObject.ErrorMessage
+    Function ErrorMessage(Optional msgid As String = "", Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As Boolean Implements ISmaragdObject.ErrorMessage
         Dim txt As String = Me.MessageTextHTML(msgid, par1, par2, par3, par4, par5, par6, par7, par8, par9)
         Dim expl As String = Me.MessageExplanationHTML(msgid, par1, par2, par3, par4, par5, par6, par7, par8, par9)
         ' Storing the exception before throwing lets Validate rethrow it after CallByName has
@@ -728,7 +728,7 @@ Public Class SmaragdObject
     End Function
     ''' <summary>
     ''' Same record layout as FeedbackSlot: the object's IUnknown at offset 0 and the index as Int32
-    ''' at offset 4. Returns Nothing for an unknown name.
+    ''' after it. Returns Nothing for an unknown name.
     ''' </summary>
     Function SlotByName(name As String) As Slot Implements ISmaragdObject.SlotByName
         Dim b As IntPtr = Marshal.StringToBSTR(name)
@@ -736,9 +736,9 @@ Public Class SmaragdObject
         If ref = IntPtr.Zero Then Return Nothing
         Marshal.FreeBSTR(b)
         Dim dataptr As IntPtr = Marshal.ReadIntPtr(ref, 0)
-        Dim Index As Integer = Marshal.ReadInt32(ref, 4)
+        Dim Index As Integer = Marshal.ReadInt32(ref, IntPtr.Size)
         Dim s As New Slot
-        s.slot_ic = CType(Marshal.GetTypedObjectForIUnknown(dataptr, GetType(SmaragdObject)), SmaragdObject)
+        s.slot_ic = CType(Marshal.GetObjectForIUnknown(dataptr), SmaragdObject)
         s.slot_index = Index
         Return s
     End Function
@@ -931,7 +931,7 @@ Public Class SmaragdObject
         <DispId(18)>
         Function InSync() As [Boolean]
         <DispId(19)>
-        Function SetInSync(b As Boolean) As [Boolean]
+        Function SetInSync(Optional b As Boolean = True) As [Boolean]
         <DispId(20)>
         Function DatabaseCommand(command As [String]) As [Boolean]
         <DispId(21)>
@@ -977,9 +977,9 @@ Public Class SmaragdObject
         <DispId(44)>
         Function IndexByName(name As [String]) As Integer
         <DispId(45)>
-        Function InfoMessage(msgid As [String], Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As [Boolean]
+        Function InfoMessage(Optional msgid As [String] = "", Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As [Boolean]
         <DispId(46)>
-        Function ErrorMessage(msgid As [String], Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As [Boolean]
+        Function ErrorMessage(Optional msgid As [String] = "", Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As [Boolean]
         <DispId(47)>
         Function MessageText(msgid As [String], Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As [String]
         <DispId(48)>

@@ -2,7 +2,7 @@ Imports NormeLor
 Imports Newtonsoft.Json
 Imports Microsoft.Exchange.WebServices.Autodiscover
 Imports Microsoft.Exchange.WebServices.Data
-Imports Interop.SAPFEWSELib
+'Imports Interop.SAPFEWSELib
 
 ''' <summary>
 ''' Typed access to the customervisit slots. Every property is a one-line read or write through a

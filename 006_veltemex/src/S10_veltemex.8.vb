@@ -398,15 +398,15 @@ Partial Public Class S10_veltemex
         End Set
     End Property
     ' ------------------------------------------------------------- iAddonprintoffer printoffer ---------------------------------------------- 
-    Public Property printoffer() As addonprintoffer
+    Public Property printoffer() As s10cisaddon.addonprintoffer
         Get
-            Dim ret As addonprintoffer
+            Dim ret As s10cisaddon.addonprintoffer
             ' The slot value is handed back as an addonprintoffer. Nothing comes back as Nothing
             ' when no offer is set.
             ret = ic.ObjectByIndex(slotindex_printoffer)
             Return ret
         End Get
-        Set(ByVal nc_value As addonprintoffer)
+        Set(ByVal nc_value As s10cisaddon.addonprintoffer)
             ic.ObjectByIndex(slotindex_printoffer) = nc_value
         End Set
     End Property

@@ -69,7 +69,7 @@ Public Class campaign
         Dim isdirect As Boolean = False
         Dim isempty As Boolean = False
 
-        mys10cis.myclistadmin.validate_clist(clistid, isdirect, , isempty)
+        mys10cis.myclistadmin.validate_clist(clistid, isdirect, False, isempty)
 
         rfc_input.Clear()
         rfc_output.Clear()

@@ -142,11 +142,11 @@ Public Class S10_cisuser : Inherits NormeLor.Any
     ''' This slot holds a nested object rather than a plain value, and is typed here as
     ''' rfc_bapi_user_get_detail.
     ''' </summary>
-    Property rfcuserdetail As veltemex.rfc_bapi_user_get_detail
+    Property rfcuserdetail As Global.veltemex.rfc_bapi_user_get_detail
         Get
             Return ic.ObjectByIndex(slotindex_rfcuserdetail)
         End Get
-        Set(value As veltemex.rfc_bapi_user_get_detail)
+        Set(value As Global.veltemex.rfc_bapi_user_get_detail)
             ic.ObjectByIndex(slotindex_rfcuserdetail) = value
         End Set
     End Property

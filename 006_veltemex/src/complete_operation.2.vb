@@ -240,11 +240,11 @@ Public Class S10_complete_operation
     ''' The only object-typed slot in this class. Unlike the folders it can be replaced through the
     ''' setter. The getter assigns to the property name, which VB returns at End Get.
     ''' </summary>
-    Public Property mysapdialog() As veltemex.sapdialog
+    Public Property mysapdialog() As Global.veltemex.sapdialog
         Get
             mysapdialog = ic.ObjectByIndex(slotindex_mysapdialog)
         End Get
-        Set(value As veltemex.sapdialog)
+        Set(value As Global.veltemex.sapdialog)
             ic.ObjectByIndex(slotindex_mysapdialog) = value
         End Set
     End Property

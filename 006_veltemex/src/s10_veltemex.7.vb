@@ -225,11 +225,11 @@ Partial Public Class S10_veltemex
     ''' type, CType throws InvalidCastException in the getter, not in the setter. The setter only
     ''' accepts veltemex.contact, so a mismatch can only come from a slot filled some other way.
     ''' </summary>
-    Public Property newcontact() As veltemex.contact
+    Public Property newcontact() As Global.veltemex.contact
         Get
-            Return CType(ic.ObjectByIndex(slotindex_newcontact), veltemex.contact)
+            Return CType(ic.ObjectByIndex(slotindex_newcontact), Global.veltemex.contact)
         End Get
-        Set(ByVal Value As veltemex.contact)
+        Set(ByVal Value As Global.veltemex.contact)
             ic.ObjectByIndex(slotindex_newcontact) = Value
         End Set
     End Property
@@ -264,11 +264,11 @@ Partial Public Class S10_veltemex
     ''' order and campaign. All current-attachment slots share the type veltemex.attachment. The
     ''' compiler will not catch an attachment stored in the wrong area's slot.
     ''' </summary>
-    Public Property mycustomerattachment() As veltemex.attachment
+    Public Property mycustomerattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_mycustomerattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_mycustomerattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_mycustomerattachment) = Value
         End Set
     End Property
@@ -279,11 +279,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property mymaterialattachment() As veltemex.attachment
+    Public Property mymaterialattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_mymaterialattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_mymaterialattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_mymaterialattachment) = Value
         End Set
     End Property
@@ -303,11 +303,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property myequipmentattachment() As veltemex.attachment
+    Public Property myequipmentattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_myequipmentattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_myequipmentattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_myequipmentattachment) = Value
         End Set
     End Property
@@ -327,11 +327,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property myvisitattachment() As veltemex.attachment
+    Public Property myvisitattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_myvisitattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_myvisitattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_myvisitattachment) = Value
         End Set
     End Property
@@ -351,11 +351,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property mycomplaintattachment() As veltemex.attachment
+    Public Property mycomplaintattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_mycomplaintattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_mycomplaintattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_mycomplaintattachment) = Value
         End Set
     End Property
@@ -379,11 +379,11 @@ Partial Public Class S10_veltemex
     ''' The current activity is typed veltemex.viqmsm, not a type named after activities. An object of
     ''' any other type in this slot makes the getter throw.
     ''' </summary>
-    Public Property myactivity() As veltemex.viqmsm
+    Public Property myactivity() As Global.veltemex.viqmsm
         Get
-            Return CType(ic.ObjectByIndex(slotindex_myactivity), veltemex.viqmsm)
+            Return CType(ic.ObjectByIndex(slotindex_myactivity), Global.veltemex.viqmsm)
         End Get
-        Set(ByVal Value As veltemex.viqmsm)
+        Set(ByVal Value As Global.veltemex.viqmsm)
             ic.ObjectByIndex(slotindex_myactivity) = Value
         End Set
     End Property
@@ -421,11 +421,11 @@ Partial Public Class S10_veltemex
         End Set
     End Property
 
-    Public Property mycampaign() As veltemex.campaign
+    Public Property mycampaign() As Global.veltemex.campaign
         Get
-            Return CType(ic.ObjectByIndex(slotindex_mycampaign), veltemex.campaign)
+            Return CType(ic.ObjectByIndex(slotindex_mycampaign), Global.veltemex.campaign)
         End Get
-        Set(ByVal Value As veltemex.campaign)
+        Set(ByVal Value As Global.veltemex.campaign)
             ic.ObjectByIndex(slotindex_mycampaign) = Value
         End Set
     End Property
@@ -573,11 +573,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property mynotificationattachment() As veltemex.attachment
+    Public Property mynotificationattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_mynotificationattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_mynotificationattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_mynotificationattachment) = Value
         End Set
     End Property
@@ -597,11 +597,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property mycontractattachment() As veltemex.attachment
+    Public Property mycontractattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_mycontractattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_mycontractattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_mycontractattachment) = Value
         End Set
     End Property
@@ -621,11 +621,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property myagreementattachment() As veltemex.attachment
+    Public Property myagreementattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_myagreementattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_myagreementattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_myagreementattachment) = Value
         End Set
     End Property
@@ -645,11 +645,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property myinquiryattachment() As veltemex.attachment
+    Public Property myinquiryattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_myinquiryattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_myinquiryattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_myinquiryattachment) = Value
         End Set
     End Property
@@ -669,11 +669,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property myofferattachment() As veltemex.attachment
+    Public Property myofferattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_myofferattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_myofferattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_myofferattachment) = Value
         End Set
     End Property
@@ -693,11 +693,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property myorderattachment() As veltemex.attachment
+    Public Property myorderattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_myorderattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_myorderattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_myorderattachment) = Value
         End Set
     End Property
@@ -717,11 +717,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property mycampaignattachment() As veltemex.attachment
+    Public Property mycampaignattachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_mycampaignattachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_mycampaignattachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_mycampaignattachment) = Value
         End Set
     End Property
@@ -739,11 +739,11 @@ Partial Public Class S10_veltemex
     ''' attachment reads its own slotindex_attachment. It is not derived from any of the per-area
     ''' current attachments, so setting one does not update the other through this class.
     ''' </summary>
-    Public Property attachment() As veltemex.attachment
+    Public Property attachment() As Global.veltemex.attachment
         Get
-            Return CType(ic.ObjectByIndex(slotindex_attachment), veltemex.attachment)
+            Return CType(ic.ObjectByIndex(slotindex_attachment), Global.veltemex.attachment)
         End Get
-        Set(ByVal Value As veltemex.attachment)
+        Set(ByVal Value As Global.veltemex.attachment)
             ic.ObjectByIndex(slotindex_attachment) = Value
         End Set
     End Property
@@ -888,11 +888,11 @@ Partial Public Class S10_veltemex
     ''' position_detail is typed veltemex.vbap, while the order, offer, inquiry and contract detail
     ''' slots are all veltemex.vbak. A vbak assigned here does not compile.
     ''' </summary>
-    Public Property position_detail() As veltemex.vbap
+    Public Property position_detail() As Global.veltemex.vbap
         Get
-            Return CType(ic.ObjectByIndex(slotindex_position_detail), veltemex.vbap)
+            Return CType(ic.ObjectByIndex(slotindex_position_detail), Global.veltemex.vbap)
         End Get
-        Set(ByVal Value As veltemex.vbap)
+        Set(ByVal Value As Global.veltemex.vbap)
             ic.ObjectByIndex(slotindex_position_detail) = Value
         End Set
     End Property
@@ -902,11 +902,11 @@ Partial Public Class S10_veltemex
     ''' type alone does not tell which kind of document an instance belongs to. Only the slot it
     ''' sits in does, and the compiler allows an offer to be stored as order_detail.
     ''' </summary>
-    Public Property order_detail() As veltemex.vbak
+    Public Property order_detail() As Global.veltemex.vbak
         Get
-            Return CType(ic.ObjectByIndex(slotindex_order_detail), veltemex.vbak)
+            Return CType(ic.ObjectByIndex(slotindex_order_detail), Global.veltemex.vbak)
         End Get
-        Set(ByVal Value As veltemex.vbak)
+        Set(ByVal Value As Global.veltemex.vbak)
             ic.ObjectByIndex(slotindex_order_detail) = Value
         End Set
     End Property
@@ -915,38 +915,38 @@ Partial Public Class S10_veltemex
     ''' order_conditions and orderpos_conditions share the type veltemex.orderconditions. Each has its
     ''' own slot, so the two can hold different objects, and mixing them up compiles.
     ''' </summary>
-    Public Property order_conditions() As veltemex.orderconditions
+    Public Property order_conditions() As Global.veltemex.orderconditions
         Get
-            Return CType(ic.ObjectByIndex(slotindex_order_conditions), veltemex.orderconditions)
+            Return CType(ic.ObjectByIndex(slotindex_order_conditions), Global.veltemex.orderconditions)
         End Get
-        Set(ByVal Value As veltemex.orderconditions)
+        Set(ByVal Value As Global.veltemex.orderconditions)
             ic.ObjectByIndex(slotindex_order_conditions) = Value
         End Set
     End Property
 
-    Public Property order_partner() As veltemex.orderpartner
+    Public Property order_partner() As Global.veltemex.orderpartner
         Get
-            Return CType(ic.ObjectByIndex(slotindex_order_partner), veltemex.orderpartner)
+            Return CType(ic.ObjectByIndex(slotindex_order_partner), Global.veltemex.orderpartner)
         End Get
-        Set(ByVal Value As veltemex.orderpartner)
+        Set(ByVal Value As Global.veltemex.orderpartner)
             ic.ObjectByIndex(slotindex_order_partner) = Value
         End Set
     End Property
 
-    Public Property orderpos_conditions() As veltemex.orderconditions
+    Public Property orderpos_conditions() As Global.veltemex.orderconditions
         Get
-            Return CType(ic.ObjectByIndex(slotindex_orderpos_conditions), veltemex.orderconditions)
+            Return CType(ic.ObjectByIndex(slotindex_orderpos_conditions), Global.veltemex.orderconditions)
         End Get
-        Set(ByVal Value As veltemex.orderconditions)
+        Set(ByVal Value As Global.veltemex.orderconditions)
             ic.ObjectByIndex(slotindex_orderpos_conditions) = Value
         End Set
     End Property
 
-    Public Property offer_detail() As veltemex.vbak
+    Public Property offer_detail() As Global.veltemex.vbak
         Get
-            Return CType(ic.ObjectByIndex(slotindex_offer_detail), veltemex.vbak)
+            Return CType(ic.ObjectByIndex(slotindex_offer_detail), Global.veltemex.vbak)
         End Get
-        Set(ByVal Value As veltemex.vbak)
+        Set(ByVal Value As Global.veltemex.vbak)
             ic.ObjectByIndex(slotindex_offer_detail) = Value
         End Set
     End Property
@@ -956,47 +956,47 @@ Partial Public Class S10_veltemex
     ''' offerpartner, inquiryconditions and inquirypartner. An orderconditions or orderpartner
     ''' object does not fit these slots without a conversion.
     ''' </summary>
-    Public Property offer_conditions() As veltemex.offerconditions
+    Public Property offer_conditions() As Global.veltemex.offerconditions
         Get
-            Return CType(ic.ObjectByIndex(slotindex_offer_conditions), veltemex.offerconditions)
+            Return CType(ic.ObjectByIndex(slotindex_offer_conditions), Global.veltemex.offerconditions)
         End Get
-        Set(ByVal Value As veltemex.offerconditions)
+        Set(ByVal Value As Global.veltemex.offerconditions)
             ic.ObjectByIndex(slotindex_offer_conditions) = Value
         End Set
     End Property
 
-    Public Property offer_partner() As veltemex.offerpartner
+    Public Property offer_partner() As Global.veltemex.offerpartner
         Get
-            Return CType(ic.ObjectByIndex(slotindex_offer_partner), veltemex.offerpartner)
+            Return CType(ic.ObjectByIndex(slotindex_offer_partner), Global.veltemex.offerpartner)
         End Get
-        Set(ByVal Value As veltemex.offerpartner)
+        Set(ByVal Value As Global.veltemex.offerpartner)
             ic.ObjectByIndex(slotindex_offer_partner) = Value
         End Set
     End Property
 
-    Public Property inquiry_detail() As veltemex.vbak
+    Public Property inquiry_detail() As Global.veltemex.vbak
         Get
-            Return CType(ic.ObjectByIndex(slotindex_inquiry_detail), veltemex.vbak)
+            Return CType(ic.ObjectByIndex(slotindex_inquiry_detail), Global.veltemex.vbak)
         End Get
-        Set(ByVal Value As veltemex.vbak)
+        Set(ByVal Value As Global.veltemex.vbak)
             ic.ObjectByIndex(slotindex_inquiry_detail) = Value
         End Set
     End Property
 
-    Public Property inquiry_conditions() As veltemex.inquiryconditions
+    Public Property inquiry_conditions() As Global.veltemex.inquiryconditions
         Get
-            Return CType(ic.ObjectByIndex(slotindex_inquiry_conditions), veltemex.inquiryconditions)
+            Return CType(ic.ObjectByIndex(slotindex_inquiry_conditions), Global.veltemex.inquiryconditions)
         End Get
-        Set(ByVal Value As veltemex.inquiryconditions)
+        Set(ByVal Value As Global.veltemex.inquiryconditions)
             ic.ObjectByIndex(slotindex_inquiry_conditions) = Value
         End Set
     End Property
 
-    Public Property inquiry_partner() As veltemex.inquirypartner
+    Public Property inquiry_partner() As Global.veltemex.inquirypartner
         Get
-            Return CType(ic.ObjectByIndex(slotindex_inquiry_partner), veltemex.inquirypartner)
+            Return CType(ic.ObjectByIndex(slotindex_inquiry_partner), Global.veltemex.inquirypartner)
         End Get
-        Set(ByVal Value As veltemex.inquirypartner)
+        Set(ByVal Value As Global.veltemex.inquirypartner)
             ic.ObjectByIndex(slotindex_inquiry_partner) = Value
         End Set
     End Property
@@ -1202,11 +1202,11 @@ Partial Public Class S10_veltemex
         End Get
     End Property
 
-    Public Property contract_detail() As veltemex.vbak
+    Public Property contract_detail() As Global.veltemex.vbak
         Get
-            Return CType(ic.ObjectByIndex(slotindex_contract_detail), veltemex.vbak)
+            Return CType(ic.ObjectByIndex(slotindex_contract_detail), Global.veltemex.vbak)
         End Get
-        Set(ByVal Value As veltemex.vbak)
+        Set(ByVal Value As Global.veltemex.vbak)
             ic.ObjectByIndex(slotindex_contract_detail) = Value
         End Set
     End Property
@@ -1260,11 +1260,11 @@ Partial Public Class S10_veltemex
     ''' agreement_detail is typed veltemex.agreement rather than veltemex.vbak, unlike contract_detail.
     ''' Code shared between contracts and agreements cannot pass one detail object for the other.
     ''' </summary>
-    Public Property agreement_detail() As veltemex.agreement
+    Public Property agreement_detail() As Global.veltemex.agreement
         Get
-            Return CType(ic.ObjectByIndex(slotindex_agreement_detail), veltemex.agreement)
+            Return CType(ic.ObjectByIndex(slotindex_agreement_detail), Global.veltemex.agreement)
         End Get
-        Set(ByVal Value As veltemex.agreement)
+        Set(ByVal Value As Global.veltemex.agreement)
             ic.ObjectByIndex(slotindex_agreement_detail) = Value
         End Set
     End Property

@@ -7,7 +7,7 @@ Imports guinet
 Imports System.Web.Script.Serialization
 
 Public Class sapdialog
-    Inherits veltemex.S10_sapdialog
+    Inherits Global.veltemex.S10_sapdialog
     Public sapgui As sapguisession = Nothing
 
     'converts sap-coords to pixel

@@ -65,7 +65,7 @@ Partial Public Class veltemex
             If (campaign.vondt > d2) Or (campaign.bisdt < d1) Then include = False
             If include AndAlso (allcampaigns_search <> "") AndAlso (allcampaigns_search <> "*") Then
                 Dim found = False
-                For Each sitem In allcampaigns_search.ToLower.Split(" ", ",")
+                For Each sitem In allcampaigns_search.ToLower.Split(" "c, ","c)
                     If (sitem <> "") AndAlso (campaign.kschl.ToLower.Contains(sitem.Trim)) Then
                         found = True
                         Exit For

@@ -244,151 +244,151 @@ Partial Class veltemex
     End Sub
 
     Public Sub goto_upload_customerattachment()
-        veltemex.mycustomerattachment.ic.Clear()
-        veltemex.mycustomerattachment.kunnr = kunnr
-        veltemex.mycustomerattachment.mys10cis = Me
-        veltemex.mycustomerattachment.objecttype = "customer"
+        Me.mycustomerattachment.ic.Clear()
+        Me.mycustomerattachment.kunnr = kunnr
+        Me.mycustomerattachment.mys10cis = Me
+        Me.mycustomerattachment.objecttype = "customer"
         ic.NextScreen("customerattachment", "")
     End Sub
 
     Public Sub goto_upload_materialattachment()
-        veltemex.mymaterialattachment.ic.Clear()
+        Me.mymaterialattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.matnr = veltemex.dictionary.GetItem("MATNR")
-        veltemex.mymaterialattachment.matnr = veltemex.matnr
-        veltemex.mymaterialattachment.mys10cis = Me
-        veltemex.mymaterialattachment.objecttype = "material"
+        Me.matnr = veltemex.dictionary.GetItem("MATNR")
+        Me.mymaterialattachment.matnr = Me.matnr
+        Me.mymaterialattachment.mys10cis = Me
+        Me.mymaterialattachment.objecttype = "material"
         ic.NextScreen("materialattachment", "")
     End Sub
 
     Public Sub goto_upload_equipmentattachment()
-        veltemex.myequipmentattachment.ic.Clear()
+        Me.myequipmentattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.equnr = veltemex.dictionary.GetItem("EQUNR")
-        veltemex.myequipmentattachment.equnr = veltemex.equnr
-        veltemex.myequipmentattachment.mys10cis = Me
-        veltemex.myequipmentattachment.objecttype = "equipment"
+        Me.equnr = veltemex.dictionary.GetItem("EQUNR")
+        Me.myequipmentattachment.equnr = Me.equnr
+        Me.myequipmentattachment.mys10cis = Me
+        Me.myequipmentattachment.objecttype = "equipment"
         ic.NextScreen("equipmentattachment", "")
     End Sub
 
     Public Sub goto_upload_visitattachment()
-        veltemex.myvisitattachment.ic.Clear()
+        Me.myvisitattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.visit = veltemex.dictionary.GetItem("VISIT")
-        veltemex.myvisitattachment.visit = veltemex.visit
-        veltemex.myvisitattachment.mys10cis = Me
-        veltemex.myvisitattachment.objecttype = "visit"
+        Me.visit = veltemex.dictionary.GetItem("VISIT")
+        Me.myvisitattachment.visit = Me.visit
+        Me.myvisitattachment.mys10cis = Me
+        Me.myvisitattachment.objecttype = "visit"
         ic.NextScreen("visitattachment", "")
     End Sub
 
     Public Sub goto_upload_complaintattachment()
-        veltemex.mycomplaintattachment.ic.Clear()
+        Me.mycomplaintattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.qmnum = veltemex.dictionary.GetItem("QMNUM")
-        veltemex.mycomplaintattachment.qmnum = veltemex.qmnum
-        veltemex.mycomplaintattachment.mys10cis = Me
-        veltemex.mycomplaintattachment.objecttype = "complaint"
+        Me.qmnum = veltemex.dictionary.GetItem("QMNUM")
+        Me.mycomplaintattachment.qmnum = Me.qmnum
+        Me.mycomplaintattachment.mys10cis = Me
+        Me.mycomplaintattachment.objecttype = "complaint"
         ic.NextScreen("complaintattachment", "")
     End Sub
 
     Public Sub goto_upload_notificationattachment()
-        veltemex.mynotificationattachment.ic.Clear()
+        Me.mynotificationattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.qmnum = veltemex.dictionary.GetItem("QMNUM")
-        veltemex.mynotificationattachment.qmnum = veltemex.qmnum
-        veltemex.mynotificationattachment.mys10cis = Me
-        veltemex.mynotificationattachment.objecttype = "notification"
+        Me.qmnum = veltemex.dictionary.GetItem("QMNUM")
+        Me.mynotificationattachment.qmnum = Me.qmnum
+        Me.mynotificationattachment.mys10cis = Me
+        Me.mynotificationattachment.objecttype = "notification"
         ic.NextScreen("notificationattachment", "")
     End Sub
 
     Public Sub goto_upload_contractattachment()
-        veltemex.mycontractattachment.ic.Clear()
+        Me.mycontractattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.vbeln = veltemex.dictionary.GetItem("VBELN")
-        veltemex.mycontractattachment.vbeln = veltemex.vbeln
-        veltemex.mycontractattachment.mys10cis = Me
-        veltemex.mycontractattachment.objecttype = "contract"
+        Me.vbeln = veltemex.dictionary.GetItem("VBELN")
+        Me.mycontractattachment.vbeln = Me.vbeln
+        Me.mycontractattachment.mys10cis = Me
+        Me.mycontractattachment.objecttype = "contract"
         ic.NextScreen("contractattachment", "")
     End Sub
 
     Public Sub goto_upload_agreementattachment()
-        veltemex.myagreementattachment.ic.Clear()
+        Me.myagreementattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.knuma = veltemex.dictionary.GetItem("KNUMA")
-        veltemex.myagreementattachment.knuma = veltemex.knuma
-        veltemex.myagreementattachment.mys10cis = Me
-        veltemex.myagreementattachment.objecttype = "agreement"
+        Me.knuma = veltemex.dictionary.GetItem("KNUMA")
+        Me.myagreementattachment.knuma = Me.knuma
+        Me.myagreementattachment.mys10cis = Me
+        Me.myagreementattachment.objecttype = "agreement"
         ic.NextScreen("agreementattachment", "")
     End Sub
 
     Public Sub goto_upload_inquiryattachment()
-        veltemex.myinquiryattachment.ic.Clear()
+        Me.myinquiryattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.vbeln = veltemex.dictionary.GetItem("VBELN")
-        veltemex.myinquiryattachment.vbeln = veltemex.vbeln
-        veltemex.myinquiryattachment.mys10cis = Me
-        veltemex.myinquiryattachment.objecttype = "inquiry"
+        Me.vbeln = veltemex.dictionary.GetItem("VBELN")
+        Me.myinquiryattachment.vbeln = Me.vbeln
+        Me.myinquiryattachment.mys10cis = Me
+        Me.myinquiryattachment.objecttype = "inquiry"
         ic.NextScreen("inquiryattachment", "")
     End Sub
 
     Public Sub goto_upload_offerattachment()
-        veltemex.myofferattachment.ic.Clear()
+        Me.myofferattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.vbeln = veltemex.dictionary.GetItem("VBELN")
-        veltemex.myofferattachment.vbeln = veltemex.vbeln
-        veltemex.myofferattachment.mys10cis = Me
-        veltemex.myofferattachment.objecttype = "offer"
+        Me.vbeln = veltemex.dictionary.GetItem("VBELN")
+        Me.myofferattachment.vbeln = Me.vbeln
+        Me.myofferattachment.mys10cis = Me
+        Me.myofferattachment.objecttype = "offer"
         ic.NextScreen("offerattachment", "")
     End Sub
 
     Public Sub goto_upload_orderattachment()
-        veltemex.myorderattachment.ic.Clear()
+        Me.myorderattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.vbeln = veltemex.dictionary.GetItem("VBELN")
-        veltemex.myorderattachment.vbeln = veltemex.vbeln
-        veltemex.myorderattachment.mys10cis = Me
-        veltemex.myorderattachment.objecttype = "order"
+        Me.vbeln = veltemex.dictionary.GetItem("VBELN")
+        Me.myorderattachment.vbeln = Me.vbeln
+        Me.myorderattachment.mys10cis = Me
+        Me.myorderattachment.objecttype = "order"
         ic.NextScreen("orderattachment", "")
     End Sub
 
     Public Sub goto_upload_campaignattachment()
-        veltemex.mycampaignattachment.ic.Clear()
+        Me.mycampaignattachment.ic.Clear()
         veltemex.dictionary.keydictionary(ic.ActionParameter)
-        veltemex.clint = veltemex.dictionary.GetItem("CLINT")
-        veltemex.mycampaignattachment.clint = veltemex.clint
-        veltemex.mycampaignattachment.mys10cis = Me
-        veltemex.mycampaignattachment.objecttype = "campaign"
+        Me.clint = veltemex.dictionary.GetItem("CLINT")
+        Me.mycampaignattachment.clint = Me.clint
+        Me.mycampaignattachment.mys10cis = Me
+        Me.mycampaignattachment.objecttype = "campaign"
         ic.NextScreen("campaignattachment", "")
     End Sub
 
     Public Sub RequestUser()
         Dim ticketuserid As String = veltemex.dictionary.GetItem("TICKETUSER")
         If ticketuserid = "" Then Exit Sub
-        veltemex.ticketuser.username = ticketuserid
-        veltemex.ticketuser.read_details()
-        veltemex.ticketuser.changelevel += 1
+        Me.ticketuser.username = ticketuserid
+        Me.ticketuser.read_details()
+        Me.ticketuser.changelevel += 1
     End Sub
 
     Public Sub RequestComplaint()
         Dim qmnum As String = veltemex.dictionary.GetItem("QMNUM")
         If qmnum = "" Then Exit Sub
-        veltemex.complaint.Read(qmnum)
-        veltemex.viqmel_detail_changelevel += 1
+        Me.complaint.Read(qmnum)
+        Me.viqmel_detail_changelevel += 1
     End Sub
 
     Public Sub create_customer_complaint()
-        veltemex.complaint.init_notification()
-        veltemex.complaint.qmart = dictionary.GetItem("CONFIG_DEFAULT_QMART")
+        Me.complaint.init_notification()
+        Me.complaint.qmart = dictionary.GetItem("CONFIG_DEFAULT_QMART")
         ic.NextScreen("complaint", "")
     End Sub
 
     Public Sub change_customer_complaint()
 
         Dim qmnum As String = ic.ActionParameter
-        veltemex.complaint.init_complaint_change(qmnum)
+        Me.complaint.init_complaint_change(qmnum)
 
         Dim allowchange As Boolean = True
-        Dim ss() As String = veltemex.complaint.mystatuscodes.Split(","c)
+        Dim ss() As String = Me.complaint.mystatuscodes.Split(","c)
         For Each sss As String In ss
             If sss.Trim = "I0072" Then allowchange = False
         Next
@@ -402,30 +402,30 @@ Partial Class veltemex
 
     Public Sub into_complaint_or_notification()
         Dim matnr As String = ic.ActionParameter
-        veltemex.complaint.mymatnr = matnr
-        veltemex.notification.mymatnr = matnr
+        Me.complaint.mymatnr = matnr
+        Me.notification.mymatnr = matnr
     End Sub
 
 
     Public Sub RequestNotification()
         Dim qmnum As String = veltemex.dictionary.GetItem("QMNUM")
         If qmnum = "" Then Exit Sub
-        veltemex.notification.Read(qmnum)
-        veltemex.viqmel_detail_changelevel += 1
+        Me.notification.Read(qmnum)
+        Me.viqmel_detail_changelevel += 1
     End Sub
 
     Public Sub create_customer_notification()
-        veltemex.notification.init_notification()
+        Me.notification.init_notification()
         ic.NextScreen("notification", "")
     End Sub
 
     Public Sub change_customer_notification()
 
         Dim qmnum As String = ic.ActionParameter
-        veltemex.notification.init_notification_change(qmnum)
+        Me.notification.init_notification_change(qmnum)
 
         Dim allowchange As Boolean = True
-        Dim ss() As String = veltemex.notification.mystatuscodes.Split(","c)
+        Dim ss() As String = Me.notification.mystatuscodes.Split(","c)
         For Each sss As String In ss
             If sss.Trim = "I0072" Then allowchange = False
         Next
@@ -513,7 +513,7 @@ Partial Class veltemex
             Exit Sub
         End If
 
-        veltemex.visit = visitid
+        Me.visit = visitid
 
         myvisit.read()
         sapkna1.read_sapdata_immediate(myvisit.kunnr)
@@ -556,7 +556,7 @@ Partial Class veltemex
 
         str.Append("<option selected value=''>" & ic.MessageText("TEXTSTRING_VISIT_CREATE_NEXT") & "</option>")
 
-        For Each ddi As s10.dropdownitem In myvisit.ktaar_ddl
+        For Each ddi As dropdownitem In myvisit.ktaar_ddl
             str.Append("<option value='" & ddi.keyfield & "'>" & ddi.textfield & "</option>")
         Next
         str.Append("</select>")

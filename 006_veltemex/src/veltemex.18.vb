@@ -17,8 +17,8 @@ Partial Public Class veltemex
     ' Global variables for page
     '---------------------------
 
-    Const HiQPdfLicense As String = "YOUR-HIQPDF-SERIAL-NUMBER"
-    Public Const ChartDirectorRedistributeLicense As String = "YOUR-CHARTDIRECTOR-LICENSE-CODE"
+    'Const HiQPdfLicense As String = "YOUR-HIQPDF-SERIAL-NUMBER"
+    'Public Const ChartDirectorRedistributeLicense As String = "YOUR-CHARTDIRECTOR-LICENSE-CODE"
 
     Public Sub offer2pdf_both(Optional alsoSendEmail As Boolean = False)
         Dim currentUser As user = CType(ic.ClassRep("user"), user)
@@ -74,7 +74,7 @@ Partial Public Class veltemex
             description = description & ic.MessageText("TEXTSTRING_OFFER", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing) & " " & mycustomeroffer.vbeln & " " & sapkna1.name1 & vbCrLf & "(" & ic.MessageText("PDF_GENERATED", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing) & DateOutput(File.GetCreationTime(exportPath & fileName & ".pdf")) & ")" & vbCrLf & vbCrLf
 
             File.Copy(exportPath & fileName & ".pdf", ic.Session().RootPath & "\" & ic.Session().TempPath & "\" & fileName & ".pdf", True)
-            Dim pdfAttachment As New Attachment(ic.Session().RootPath & "\" & ic.Session().TempPath & "\" & fileName & ".pdf")
+            Dim pdfAttachment As New System.Net.Mail.Attachment(ic.Session().RootPath & "\" & ic.Session().TempPath & "\" & fileName & ".pdf")
             mail.Attachments.Add(pdfAttachment)
 
             Dim body As String = ""
@@ -217,6 +217,19 @@ Partial Public Class veltemex
 
         Return fileUrl
     End Function
+
+    ' Footer of the visit and consignment PDFs: the creation date at the left and the page
+    ' number out of the page count at the right of every page, in the bottom margin.
+    Private Sub SetFooter(htmlToPdfDocument As PdfDocumentControl)
+        htmlToPdfDocument.Footer.Enabled = True
+        htmlToPdfDocument.Footer.Height = 20
+        Dim footerFont As New System.Drawing.Font("Arial", 8)
+        Dim created As New PdfText(0, 5, DateOutput(Now), footerFont)
+        htmlToPdfDocument.Footer.Layout(created)
+        Dim pageNumbering As New PdfText(0, 5, "{CrtPage} / {PageCount}", footerFont)
+        pageNumbering.HorizontalAlign = PdfTextHAlign.Right
+        htmlToPdfDocument.Footer.Layout(pageNumbering)
+    End Sub
 
     Public Sub search()
         rfc_input.Clear()

@@ -4,7 +4,7 @@ Imports System.Drawing
 Partial Public Class veltemex
     Inherits S10_veltemex
 
-    Public Const ChartDirectorRedistributeLicense As String = "CHARTDIRECTOR-LICENSE-CODE"
+    'Public Const ChartDirectorRedistributeLicense As String = "CHARTDIRECTOR-LICENSE-CODE"
 
     ''' <summary>
     ''' Plots every order as a point of net value over creation date.

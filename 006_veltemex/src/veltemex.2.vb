@@ -13,7 +13,7 @@ Imports Newtonsoft.Json
 ''' </summary>
 ''' <remarks></remarks>
 Partial Public Class veltemex
-    Inherits NormeLor.S10_veltemex
+    Inherits S10_veltemex
 
 #Region "Declarations"
 #End Region

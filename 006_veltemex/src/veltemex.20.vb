@@ -14,7 +14,7 @@ Imports Microsoft.Exchange.WebServices.Data
 Partial Public Class veltemex
     Inherits S10_veltemex
 
-    Public Const ChartDirectorRedistributeLicense As String = "<CHARTDIRECTOR_LICENSE_CODE>"
+    'Public Const ChartDirectorRedistributeLicense As String = "<CHARTDIRECTOR_LICENSE_CODE>"
 
 
     Public Sub RequestDiagraminquiriesTimetable()

@@ -6,10 +6,10 @@ Imports System.IO
 
 Imports ChartDirector
 Partial Public Class veltemex
-	Inherits BRANOLIO_veltemex
+	Inherits S10_veltemex
 
 	'License key required for ChartDirector redistribute
-	Public Const ChartDirectorRedistributeLicense As String = "<CHARTDIRECTOR-LICENSE-CODE>"
+	'Public Const ChartDirectorRedistributeLicense As String = "<CHARTDIRECTOR-LICENSE-CODE>"
 
 	Public Sub RequestDiagramCustomersTimetable()
 		Dim folder As String = ic.Session().RootPath & "\" & ic.Session().TempPath & "\charts\" & ic.Session().User

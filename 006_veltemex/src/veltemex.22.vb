@@ -7,7 +7,7 @@ Imports System.IO
 Partial Public Class veltemex
     Inherits S10_veltemex
 
-    Public Const ChartDirectorRedistributeLicense As String = "YOUR-CHARTDIRECTOR-LICENSE-CODE"
+    'Public Const ChartDirectorRedistributeLicense As String = "YOUR-CHARTDIRECTOR-LICENSE-CODE"
 
     Public Sub RequestDiagramCampaignTotal()
         ChartDirector.Chart.setLicenseCode(ChartDirectorRedistributeLicense)
@@ -789,36 +789,36 @@ Partial Public Class veltemex
     ''' </summary>
     Public Sub sort_contacts()
 
-        contacts.Sort(AddressOf contacts_sort)
+        contacts.Sort(contacts_sort)
 
     End Sub
 
     Public Sub sort_campaigns()
 
-        campaigns.Sort(AddressOf campaigns_sort)
+        campaigns.Sort(campaigns_sort)
 
 
     End Sub
     Public Sub sort_allcampaigns()
 
-        allcampaigns.Sort(AddressOf allcampaigns_sort)
+        allcampaigns.Sort(allcampaigns_sort)
 
     End Sub
 
     Public Sub sort_equipments()
-        equipments.Sort(AddressOf equipments_sort)
+        equipments.Sort(equipments_sort)
     End Sub
 
 
     Public Sub sort_allviqmel()
-        allviqmel.Sort(AddressOf allviqmel_sort)
+        allviqmel.Sort(allviqmel_sort)
     End Sub
 
     Public Sub sort_iwviqmel()
-        iwviqmel.Sort(AddressOf iwviqmel_sort)
+        iwviqmel.Sort(iwviqmel_sort)
     End Sub
     Public Sub sort_agreements()
-        agreements.Sort(AddressOf agreements_sort)
+        agreements.Sort(agreements_sort)
     End Sub
 
 

@@ -16,11 +16,11 @@ Partial Public Class veltemex
     Inherits S10_veltemex
 
     Public Sub sort_contracts()
-        contracts.sort(AddressOf contracts_sort)
+        contracts.sort(contracts_sort)
     End Sub
 
     Public Sub sort_consignments()
-        consignments.sort(AddressOf consignments_sort)
+        consignments.sort(consignments_sort)
     End Sub
 
     Public Sub read_visits_data()
@@ -287,7 +287,7 @@ Partial Public Class veltemex
 
 
     Public Sub sort_openitems2()
-        openitems2.Sort(AddressOf openitems2_sort)
+        openitems2.Sort(openitems2_sort)
     End Sub
 
     Public Sub read_basic_data()

@@ -626,9 +626,9 @@ Partial Public Class veltemex
         ' With "," as separator, de-DE reads "1.234,5" as 1234.5; otherwise en-US reads "1,234.5"
         ' the same way.
         If Any.UserSession.Decimalseparator = "," Then
-            Return Decimal.Parse(s, Globalization.NumberStyles.Any, New System.Globalization.CultureInfo("de-DE"))
+            Return Decimal.Parse(s, System.Globalization.NumberStyles.Any, New System.Globalization.CultureInfo("de-DE"))
         Else
-            Return Decimal.Parse(s, Globalization.NumberStyles.Any, New System.Globalization.CultureInfo("en-US"))
+            Return Decimal.Parse(s, System.Globalization.NumberStyles.Any, New System.Globalization.CultureInfo("en-US"))
         End If
     End Function
 
@@ -733,7 +733,7 @@ Partial Public Class veltemex
         Dim dt As DateTime
 
         Try
-            dt = System.DateTime.ParseExact(d, formats, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.AllowWhiteSpaces)
+            dt = System.DateTime.ParseExact(d, formats, System.Globalization.DateTimeFormatInfo.InvariantInfo, System.Globalization.DateTimeStyles.AllowWhiteSpaces)
         Catch ex As Exception
             Return Date.MinValue
         End Try
@@ -772,7 +772,7 @@ Partial Public Class veltemex
                                    "M/d/yyyy", "MM/d/yyyy", "M/dd/yyyy", "MM/dd/yyyy"}
         Dim dt As DateTime
         Try
-            dt = System.DateTime.ParseExact(d, formats, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.None)
+            dt = System.DateTime.ParseExact(d, formats, System.Globalization.DateTimeFormatInfo.InvariantInfo, System.Globalization.DateTimeStyles.None)
         Catch ex As Exception
             Return ""
         End Try

@@ -4,7 +4,7 @@ Imports System.Web
 Partial Public Class veltemex
     Inherits S10_veltemex
 
-    Public Const ChartDirectorRedistributeLicense = "YOUR-CHARTDIRECTOR-LICENSE-KEY"
+    'Public Const ChartDirectorRedistributeLicense = "YOUR-CHARTDIRECTOR-LICENSE-KEY"
 
     ''' <summary>
     ''' Called after an offer is printed. When addoncontrol is "0", or the add-on has no
@@ -39,7 +39,7 @@ Partial Public Class veltemex
                 ' and the print ends normally. Its text is HTML-encoded because it goes into
                 ' markup. Any other exception propagates.
                 If p_error IsNot Nothing Then
-                    Any.ic.InfoMessageInt("<br>" & _
+                    UserSession.ic.InfoMessageInt("<br>" & _
                                                   "<div style='font-size:12pt; font-weight:normal;'>" & _
                                                   HttpUtility.HtmlEncode(p_error.msgtext) & _
                                                   "</div>" & _

@@ -414,6 +414,34 @@ Partial Public Class veltemex
             Me.read_contacts()
         End If
     End Sub
+    Sub reports_check_kunnr()
+        ' The report list comes from the add-on's definitions and is read once.
+        If reports.Count = 0 Then
+            Dim k As Integer = 0
+            Dim id As String = ""
+            Dim text As String = ""
+            While AddonGetReportDefinition(k, id, text)
+                Dim r As report = reports.AddNew()
+                r.id = id
+                r.text = text
+                k += 1
+            End While
+        End If
+        ' Nothing more to do while the customer is the one seen on the last entry.
+        If kunnr = kunnr_reports Then Return
+        kunnr_reports = kunnr
+        ' With no customer selected, reports run over regions. The first customer selected
+        ' presets "current customer" once; after that the user's choice stays.
+        If kunnr = "" Then
+            report_current_customer = False
+        Else
+            sapkna1.read_sapdata_immediate(kunnr)
+            If Not report_current_customer_default_set Then
+                report_current_customer = True
+                report_current_customer_default_set = True
+            End If
+        End If
+    End Sub
     Sub calendar_select_pstlz()
 
         Dim actionparameter As String = ic.ActionParameter

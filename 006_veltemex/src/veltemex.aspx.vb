@@ -3,7 +3,7 @@ Imports System.Drawing
 
 Partial Public Class veltemex
     Inherits S10_veltemex
-    Public Const ChartDirectorRedistributeLicense As String = "YOUR-CHARTDIRECTOR-LICENSE-CODE"
+    'Public Const ChartDirectorRedistributeLicense As String = "YOUR-CHARTDIRECTOR-LICENSE-CODE"
 
     Sub RequestDiagramBalancePeriods()
         Dim gjahrcur As String = dictionary.GetItem("BALANCESGJAHR")

@@ -254,7 +254,7 @@ Partial Public Class veltemex
             End If
         Next
         allvisits.Clear()
-        For Each visit In allvisitsdb
+        For Each visit As Object In allvisitsdb
             Dim cvisit As customervisit = DirectCast(visit, customervisit)
             If (myhash.ContainsKey(cvisit.visitid)) Then
                 allvisits.Add(cvisit)

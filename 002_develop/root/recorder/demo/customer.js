@@ -1,0 +1,4 @@
+// Recorded test of the project demo: open the customer form
+click("customer");
+input("name", "Miller");
+click("save");

@@ -1,0 +1,7 @@
+''' <summary>
+''' All behaviour comes from S10_attachment.
+''' </summary>
+Public Class attachment
+    Inherits S10_attachment
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' All behaviour comes from S10_customermini.
+''' </summary>
+Public Class customermini
+    Inherits S10_customermini
+
+End Class

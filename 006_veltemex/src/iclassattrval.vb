@@ -1,0 +1,7 @@
+''' <summary>
+''' All behaviour comes from S10_iclassattrval.
+''' </summary>
+Public Class iclassattrval
+    Inherits S10_iclassattrval
+
+End Class

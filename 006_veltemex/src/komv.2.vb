@@ -1,0 +1,7 @@
+''' <summary>
+''' All behaviour comes from S10_komv.
+''' </summary>
+Public Class komv
+    Inherits S10_komv
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' All behaviour comes from S10_msku.
+''' </summary>
+Public Class msku
+    Inherits S10_msku
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' All behaviour comes from S10_orderconditions.
+''' </summary>
+Public Class orderconditions
+    Inherits S10_orderconditions
+
+End Class

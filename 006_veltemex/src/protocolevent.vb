@@ -1,0 +1,7 @@
+''' <summary>
+''' All behaviour comes from S10_protocolevent.
+''' </summary>
+Public Class protocolevent
+    Inherits S10_protocolevent
+
+End Class
