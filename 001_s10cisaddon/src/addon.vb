@@ -1452,7 +1452,7 @@ LoopOverNewCustomer:
 		layer.setAggregateLabelStyle("Helvetica", CHARTFAC * 9)
 
 		Dim bimage As System.Drawing.Image = c.makeImage()
-		bimage.Save(tempdir & "\diagram_" & tag & ".png", System.Drawing.Imaging.ImageFormat.Png)
+		bimage.Save((tempdir & "\diagram_" & tag & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 		Dim returnImageHTML As String = ""
 		returnImageHTML = "<img alt='' style='width:650px; height:450px;' src='../../../" & ic.Session.TempPath & "/charts/" & ic.Session.User & "/diagram_" & tag & ".png'>"
@@ -2751,7 +2751,7 @@ LoopOverNewCustomer:
 
 		Dim jpgstr As System.Drawing.Image = c.makeImage
 
-		jpgstr.Save(tempdir & "\diagram_" & tag & ".png", System.Drawing.Imaging.ImageFormat.Png)
+		jpgstr.Save((tempdir & "\diagram_" & tag & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 		Dim returnImageHTML As String
 		returnImageHTML = ""

@@ -1195,7 +1195,7 @@ Public Class user
             Dim fileresult As ChartDirector.BaseChart = c
 
             Dim fileresultimage As System.Drawing.Image = fileresult.makeImage()
-            fileresultimage.Save((directory_ + "\diagram_" + uniquefile + "." + I.ToString() + ".png"), System.Drawing.Imaging.ImageFormat.Png)
+            fileresultimage.Save((directory_ + "\diagram_" + uniquefile + "." + I.ToString() + ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
             Me.diagram_html = Me.diagram_html + "<br><img alt=''  style='width:950px; height:500px;' src='../../../" + ic.Session().TempPath + "/charts/" + ic.Session().User + "/diagram_" + uniquefile + "." + I.ToString() + ".png'><br><br>"
         Next

@@ -463,7 +463,7 @@ Partial Public Class veltemex
         barLayer.setLineWidth(2)
 
         Dim image As System.Drawing.Image = chart.makeImage()
-        image.Save(chartPath & "\diagram_" & ticks & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        image.Save((chartPath & "\diagram_" & ticks & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
         diagram_html = "<img alt='' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & ticks & ".png'>"
     End Sub
@@ -526,7 +526,7 @@ Partial Public Class veltemex
             trendLayer.setLineWidth(2)
 
             Dim image As System.Drawing.Image = chart.makeImage()
-            image.Save(chartPath & "\diagram_" & ticks & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            image.Save((chartPath & "\diagram_" & ticks & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
             diagram_html = "<img alt='' style='width:800px; height:500px;' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & ticks & ".png'>"
             diagram_balanceyears_changelevel += 1

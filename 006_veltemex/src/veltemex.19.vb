@@ -52,7 +52,7 @@ Partial Public Class veltemex
             stand_c.yAxis().setLabelStyle("Helvetica", CHARTFAC * 9)
             Dim layer = stand_c.addScatterLayer(ChartDirector.Chart.CTime(dates), vals, Nothing, 17, CHARTFAC * 11, &HFF9933)
             Dim bitmap1 As Image = stand_c.makeImage()
-            bitmap1.Save(path & "\diagram_" & filename & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            bitmap1.Save((path & "\diagram_" & filename & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             diagram_html = "<img alt=''  style='width:800px; height:500px;' src='../../../" + ic.Session.TempPath + "/charts/" & ic.Session.User + "/diagram_" & filename & ".png'>"
             ' The change level is raised in both branches, so a new result is flagged even when it
             ' is only the placeholder.
@@ -99,7 +99,7 @@ Partial Public Class veltemex
             ' This later call replaces the tick density of 25 set above.
             stand_c.yAxis().setTickDensity(CHARTFAC * 25)
             Dim bitmap1 As Image = stand_c.makeImage()
-            bitmap1.Save(path & "\diagram_" & filename & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            bitmap1.Save((path & "\diagram_" & filename & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             diagram_html = "<img alt=''  style='width:800px; height:450px;' src='../../../" + ic.Session.TempPath + "/charts/" & ic.Session.User + "/diagram_" & filename & ".png'>"
             diagram_neworders_changelevel += 1
         Else
@@ -231,7 +231,7 @@ Partial Public Class veltemex
             ' Built from the axis labels after makeImage, when the layout is final, so each offer
             ' number becomes a clickable area that shows its own label.
             Dim ImgHTMLMap As String = stand_c.xAxis().getHTMLImageMap("", "", "title='{value}' onclick='alert(this.title);' ")
-            bitmap1.Save(path & "\diagram_" & filename & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            bitmap1.Save((path & "\diagram_" & filename & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             ' 150 + 30 per offer matches the unscaled chart height, e.g. 5 offers give 300px. The
             ' usemap name must equal the map name added below.
             diagram_html = "<img  usemap='#myimagemap' alt='' style='width:950px; height:" & CStr(150 + 30 * offers.Count) & "px;' src='../../../" + ic.Session.TempPath + "/charts/" & ic.Session.User & "/diagram_" & filename & ".png'>"
@@ -344,7 +344,7 @@ Partial Public Class veltemex
             stand_c.setRoundedFrame()
             Dim bitmap1 As Image = stand_c.makeImage()
             Dim ImgHTMLMap As String = stand_c.xAxis().getHTMLImageMap("", "", "title='{value}' onclick='alert(this.title);' ")
-            bitmap1.Save(path & "\diagram_" & filename & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            bitmap1.Save((path & "\diagram_" & filename & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             diagram_html = "<img  usemap='#myimagemap' alt='' style='width:950px; height:" & CStr(150 + 30 * newoffers.Count) & "px;' src='../../../" + ic.Session.TempPath + "/charts/" & ic.Session.User & "/diagram_" & filename & ".png'>"
             diagram_html = diagram_html & "<map  name='myimagemap'>"
             diagram_html = diagram_html & ImgHTMLMap

@@ -200,7 +200,7 @@ Partial Public Class veltemex
 
         ' The image map gives each row label a tooltip and a click alert with its text.
         Dim imagemap As String = c.xAxis().getHTMLImageMap("", "", "title='{value}' onclick='alert(this.title);' ")
-        theImage.Save(dir & "\" & "diagram_" & randomstr & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        theImage.Save((dir & "\" & "diagram_" & randomstr & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 
         ' The src path mirrors the save folder above: TempPath, then charts, then the user. The
@@ -367,7 +367,7 @@ Partial Public Class veltemex
         Dim theImage As System.Drawing.Image = c.makeImage()
 
         Dim imagemap As String = c.xAxis().getHTMLImageMap("", "", "title='{value}' onclick='alert(this.title);' ")
-        theImage.Save(dir & "\" & "diagram_" & randomstr & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        theImage.Save((dir & "\" & "diagram_" & randomstr & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 
         diagram_html = "<img  usemap='#myimagemap' alt='' style='width:950px; height:" & 150 + 30 * newinquiries.Count & "px;' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & randomstr & ".png'>"
@@ -610,7 +610,7 @@ Partial Public Class veltemex
 
         ' The file name uses the same tick-based scheme as the inquiry charts, so every render
         ' gets a new URL.
-        theImage.Save(dir & "\" & "diagram_" & randomstr & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        theImage.Save((dir & "\" & "diagram_" & randomstr & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
         ' The displayed size is the unscaled MultiChart size of 950×320.
         diagram_html = "<img alt='' style='width:950px; height:320px;' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & randomstr & ".png'>"

@@ -161,7 +161,7 @@ Partial Public Class veltemex
 		legendBox.setBackground(Chart.Transparent)
 
 		Dim img As System.Drawing.Image = c.makeImage
-		img.Save(folder & "\" & "diagram_" & id & ".png", System.Drawing.Imaging.ImageFormat.Png)
+		img.Save((folder & "\" & "diagram_" & id & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 		' The HTML size is the unscaled chart size, so the image drawn at CHARTFAC times that size
 		' is shown at base size.
@@ -263,7 +263,7 @@ Partial Public Class veltemex
 		Dim img As System.Drawing.Image = mychart.makeImage
 
 
-		img.Save(folder & "\" & "diagram_" & id & ".png", System.Drawing.Imaging.ImageFormat.Png)
+		img.Save((folder & "\" & "diagram_" & id & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 		diagram_html = "<img alt=''  style='width:800px; height:600px;' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & id & ".png'>"
 
@@ -335,7 +335,7 @@ Partial Public Class veltemex
 
 
 		Dim img As System.Drawing.Image = c.makeImage
-		img.Save(folder & "\" & "diagram_" & id & ".png", System.Drawing.Imaging.ImageFormat.Png)
+		img.Save((folder & "\" & "diagram_" & id & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 
 		Dim result As String
@@ -401,7 +401,7 @@ Partial Public Class veltemex
 
 
 		Dim img As System.Drawing.Image = c.makeImage
-		img.Save(folder & "\" & "diagram_" & id & ".png", System.Drawing.Imaging.ImageFormat.Png)
+		img.Save((folder & "\" & "diagram_" & id & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 		Dim result As String
 
@@ -548,7 +548,7 @@ Partial Public Class veltemex
 		' Output the chart
 		Dim img As System.Drawing.Image = m.makeImage
 
-		img.Save(folder & "\" & "diagram_" & id & ".png", System.Drawing.Imaging.ImageFormat.Png)
+		img.Save((folder & "\" & "diagram_" & id & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
 		Dim ch As String
 		' The HTML height is the unscaled 260 per row, matching the MultiChart height divided by

@@ -131,7 +131,7 @@ Partial Public Class veltemex
             Next
             ' Save the chart
             Dim mystream As Image = c.makeImage()
-            mystream.Save(chartdirectory & "\" & "diagram_" & postfix & ".png", Drawing.Imaging.ImageFormat.Png)
+            mystream.Save((chartdirectory & "\" & "diagram_" & postfix & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), Drawing.Imaging.ImageFormat.Png)
             ' The display height deliberately leaves out CHARTFAC, so a scaled image is shrunk
             ' back to 800px wide with the same aspect ratio.
             Dim myheight As String = 260 * (countcharts)

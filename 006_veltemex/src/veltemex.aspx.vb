@@ -111,7 +111,7 @@ Partial Public Class veltemex
         layer.addDataSet(umsavcur, &H3A58FF, gjahrcur)
         layer.setLineWidth(2)
         Dim c1image As Image = c.makeImage()
-        c1image.Save(path & "\diagram_" & ticks & ".png", Drawing.Imaging.ImageFormat.Png)
+        c1image.Save((path & "\diagram_" & ticks & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), Drawing.Imaging.ImageFormat.Png)
         diagram_html = "<img alt='' style='width:800px; height:500px;' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & ticks & ".png" & "'>"
         diagram_balanceperiods_changelevel += 1
     End Sub
@@ -182,7 +182,7 @@ Partial Public Class veltemex
         t.setBackground(veltemex.colordictionary(myuser.style)(0))
         t.setMargin2(CHARTFAC * 0, CHARTFAC * 0, CHARTFAC * 10, CHARTFAC * 10)
         Dim c1image As Image = c.makeImage()
-        c1image.Save(path & "\diagram_" & ticks & ".png", Drawing.Imaging.ImageFormat.Png)
+        c1image.Save((path & "\diagram_" & ticks & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), Drawing.Imaging.ImageFormat.Png)
         diagram_html = "<img alt='' style='width:800px; height:400px;'  src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & ticks & ".png" & "'>"
         diagram_materialssales_changelevel += 1
     End Sub
@@ -273,7 +273,7 @@ Partial Public Class veltemex
         colorarr(9) = &HFFF1000
         c.addBarLayer(data, colorarr)
         Dim c1image As Image = c.makeImage()
-        c1image.Save(path & "\diagram_" & ticks & ".png", Drawing.Imaging.ImageFormat.Png)
+        c1image.Save((path & "\diagram_" & ticks & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), Drawing.Imaging.ImageFormat.Png)
         diagram_html = "<img alt='' style='width:800px; height:500px;' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/diagram_" & ticks & ".png" & "'>"
         diagram_overdueitems_changelevel += 1
     End Sub
@@ -434,7 +434,7 @@ Partial Public Class veltemex
         ' Called after makeImage, because ChartDirector produces the map from the laid-out chart.
         ' Each label area shows its text as a tooltip.
         Dim htmlmassive As String = c.xAxis().getHTMLImageMap("", "", "title='{value}' onclick='' ")
-        c1image.Save(path & "\visits_diagram" & ticks & ".png", Drawing.Imaging.ImageFormat.Png)
+        c1image.Save((path & "\visits_diagram" & ticks & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), Drawing.Imaging.ImageFormat.Png)
         ' The map name is fixed, so the page can hold only one such visits chart.
         diagram_html = "<img  usemap='#myimagemap' alt='' style='width:950px; height:" & (150 + 30 * allvisits.Count) & "px;' src='../../../" & ic.Session().TempPath & "/charts/" & ic.Session().User & "/visits_diagram" & ticks & ".png" & "'>"
         diagram_html += "<map  name='myimagemap'>"

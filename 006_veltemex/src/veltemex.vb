@@ -32,7 +32,7 @@ Partial Public Class veltemex
     ''' </summary>
     Public Shared sapgui As guinet.sapguisession = Nothing
 
-    Public Shared reportcond_default As String
+    Public Shared reportcond_default As String = ""
 
     Public Shared dictionary As New cisdictionary
 

@@ -16,10 +16,12 @@ Public Class HostOptions
     Public User As String = "demo"
     Public Password As String = Nothing
     Public Language As String = "de"
-    Public DateFormat As String = "dd.MM.yyyy"
+    ''' <summary>The host's notation: d day, m month, y year, e.g. "d.m.y" for 05.03.2025.</summary>
+    Public DateFormat As String = "d.m.y"
     Public DecimalSeparator As String = ","
     Public LogonOptions As String = ""
-    Public TempPath As String = Nothing
+    ''' <summary>The temp folder relative to the root, as the code joins it (RootPath\TempPath\...) and links it.</summary>
+    Public TempPath As String = "temp"
     Public SystemId As String = "local"
     Public Anonymous As Boolean = False
     Public SapUserLogon As Boolean = False
@@ -50,12 +52,20 @@ Public Class Host
     Public ReadOnly Messages As New List(Of HostMessage)
     ''' <summary>Screens and dialogs shown, as "class.screen".</summary>
     Public ReadOnly Screens As New List(Of String)
-    Public ActionParameter As String = ""
+    ''' <summary>Other things the host was asked to do: database and ERP calls, windows, logoff, ...</summary>
+    Public ReadOnly Events As New List(Of String)
+    Friend ActionParameter As String = ""
     Friend ReadOnly UserOptions As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
     Private ReadOnly catalog As Catalog
     Private ReadOnly classes As New Dictionary(Of String, HostClass)(StringComparer.OrdinalIgnoreCase)
+    ''' <summary>This host's records, in the order they were made.</summary>
     Private ReadOnly records As New List(Of Record)
+    ''' <summary>
+    ''' Every record of the process by handle: business objects kept in Shared fields by one host
+    ''' (tests start several) stay tied to their own records.
+    ''' </summary>
+    Private Shared ReadOnly allRecords As New List(Of Record)
     Private ReadOnly history As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly pending As New Queue(Of Tuple(Of Record, String, String))
     Private ReadOnly initialized As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
@@ -104,11 +114,11 @@ Public Class Host
         c.Rep = sessionRecord
         sessionObject = CType(NetObject(sessionRecord), NormeLor.session)
         c.Factory.session = sessionObject
-        Dim temp As String = If(o.TempPath, Path.Combine(RootPath, "temp"))
+        Directory.CreateDirectory(Path.Combine(RootPath, o.TempPath))
         Dim values As New Dictionary(Of String, Object) From {
             {"systemid", o.SystemId}, {"sessionid", "1"}, {"user", o.User}, {"password", If(o.Password, "")},
             {"anonymous", o.Anonymous}, {"language", o.Language}, {"dateformat", o.DateFormat},
-            {"decimalseparator", o.DecimalSeparator}, {"rootpath", RootPath}, {"temppath", Path.GetFullPath(temp)},
+            {"decimalseparator", o.DecimalSeparator}, {"rootpath", RootPath}, {"temppath", o.TempPath},
             {"lockpath", Path.Combine(RootPath, "lock")}, {"clientipaddress", "127.0.0.1"}, {"clienthostname", "localhost"},
             {"clientusername", o.User}, {"clienturl", "http://localhost/"}, {"clientuseragent", "smaragdwork stand-in"},
             {"servername", Environment.MachineName}, {"serverpath", RootPath}, {"logonlanguage", o.Language},
@@ -169,7 +179,8 @@ Public Class Host
     ''' the way the host makes them: a SmaragdObject and OnCreate(record, factory).
     ''' </summary>
     Friend Function CreateRecord(c As HostClass, parent As Record, slot As Integer) As Record
-        Dim r As New Record With {.Handle = records.Count + 1, .Cls = c, .Parent = parent, .ParentSlot = slot}
+        Dim r As New Record With {.Handle = allRecords.Count + 1, .Cls = c, .Parent = parent, .ParentSlot = slot}
+        allRecords.Add(r)
         records.Add(r)
         If c.NetType IsNot Nothing Then
             Dim so As New NormeLor.SmaragdObject()
@@ -181,8 +192,8 @@ Public Class Host
     End Function
 
     Friend Function RecordOf(handle As Integer) As Record
-        If handle < 1 OrElse handle > records.Count Then Throw New ArgumentException("no record with handle " & handle)
-        Return records(handle - 1)
+        If handle < 1 OrElse handle > allRecords.Count Then Throw New ArgumentException("no record with handle " & handle)
+        Return allRecords(handle - 1)
     End Function
 
     Friend Function NetObject(r As Record) As Object
@@ -191,8 +202,8 @@ Public Class Host
     End Function
 
     Friend Function RecordOfObject(o As Object) As Record
-        If TypeOf o Is NormeLor.SmaragdObject Then Return records.FirstOrDefault(Function(r) r.Wrapper Is o)
-        Return records.FirstOrDefault(Function(r) r.Wrapper IsNot Nothing AndAlso NetObject(r) Is o)
+        If TypeOf o Is NormeLor.SmaragdObject Then Return allRecords.FirstOrDefault(Function(r) r.Wrapper Is o)
+        Return allRecords.FirstOrDefault(Function(r) r.Wrapper IsNot Nothing AndAlso NetObject(r) Is o)
     End Function
 
     Friend ReadOnly Property RecordCount As Integer
@@ -270,7 +281,7 @@ Public Class Host
         Dim v As Object = Raw(r, index)
         If v Is Nothing Then Return ""
         If TypeOf v Is String Then Return CStr(v)
-        If TypeOf v Is DateTime Then Return CDate(v).ToString(Options.DateFormat, CultureInfo.InvariantCulture)
+        If TypeOf v Is DateTime Then Return CDate(v).ToString(NetDateFormat(), CultureInfo.InvariantCulture)
         If TypeOf v Is Record OrElse TypeOf v Is HostFolder Then Return ""
         Return Convert.ToString(v, CultureInfo.InvariantCulture)
     End Function
@@ -463,8 +474,13 @@ Public Class Host
     End Function
 
     Private Function ParseDate(text As String, ByRef d As DateTime) As Boolean
-        If DateTime.TryParseExact(text.Trim(), Options.DateFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return True
+        If DateTime.TryParseExact(text.Trim(), NetDateFormat(), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return True
         Return DateTime.TryParse(text, CultureInfo.InvariantCulture, DateTimeStyles.None, d)
+    End Function
+
+    ''' <summary>The session's date format in .NET notation: "d.m.y" gives "dd.MM.yyyy".</summary>
+    Private Function NetDateFormat() As String
+        Return Options.DateFormat.Replace("d", "dd").Replace("y", "yyyy").Replace("m", "MM")
     End Function
 
     Private Shared Function ParseBoolean(text As String) As Boolean
@@ -566,13 +582,25 @@ Public Class Host
     End Function
 
     Friend Sub PutItem(f As HostFolder, position As Integer, r As Record)
-        If r.Parent Is Nothing AndAlso r.Cls.Rep IsNot r Then
-            r.Parent = f.Owner
-            r.ParentSlot = f.Attrno
-            r.InFolder = True
-        End If
+        Adopt(r, f.Owner, f.Attrno, True)
         f.Items.Insert(position, r)
         Touch(f)
+    End Sub
+
+    ''' <summary>
+    ''' A record that no record holds yet (made with New, or by S10create) belongs from now on to
+    ''' the record whose slot or folder it is put into; a class's own object never does.
+    ''' </summary>
+    Friend Sub Adopt(r As Record, owner As Record, slot As Integer, inFolder As Boolean)
+        If r.Parent IsNot Nothing OrElse r.Cls.Rep Is r Then Return
+        Dim a As Record = owner
+        While a IsNot Nothing
+            If a Is r Then Return
+            a = a.Parent
+        End While
+        r.Parent = owner
+        r.ParentSlot = slot
+        r.InFolder = inFolder
     End Sub
 
     ''' <summary>Sorts by slot names separated by commas; a trailing "-" sorts that name descending.</summary>
@@ -648,8 +676,16 @@ Public Class Host
         If Options.Out IsNot Nothing Then Options.Out.WriteLine(text)
     End Sub
 
+    ''' <summary>A host event a job caused but no screen shows (database and ERP calls, ...).</summary>
     Friend Sub Trace(text As String)
+        Events.Add(text)
         If Options.Verbose Then Say("   (" & text & ")")
+    End Sub
+
+    ''' <summary>A host event that the screen shows (windows, popups, waiting info, logoff).</summary>
+    Friend Sub Show(text As String)
+        Events.Add(text)
+        Say(text)
     End Sub
 
     Friend Sub AddMessage(kind As String, text As String, explanation As String)
@@ -672,13 +708,15 @@ Public Class Host
     ''' SmaragdObject.CallByName. Then shows the screens the method asked for. Returns False when
     ''' the method ended with an error message (or the class has no such method).
     ''' </summary>
-    Public Function [Call](classAndMethod As String) As Boolean
+    Public Function [Call](classAndMethod As String, Optional actionParameter As String = "") As Boolean
         Dim dot As Integer = classAndMethod.LastIndexOf("."c)
         If dot < 1 Then Throw New ArgumentException("class.method expected: " & classAndMethod)
         Dim r As Record = Resolve(classAndMethod.Substring(0, dot).Split("."c), 0)
         Dim method As String = classAndMethod.Substring(dot + 1)
         If method.StartsWith("on_init_", StringComparison.OrdinalIgnoreCase) Then initialized.Add(r.Handle & ":" & method.Substring(8))
+        Me.ActionParameter = If(actionParameter, "")
         Dim ok As Boolean = Invoke(r, method, True)
+        Me.ActionParameter = ""
         ShowPending()
         Return ok
     End Function
@@ -770,15 +808,24 @@ Public Class Host
         Return r
     End Function
 
-    ''' <summary>Runs commands in order: "class.method" calls, "class.slot=value" inputs.</summary>
+    ''' <summary>
+    ''' Runs commands in order: "class.method" calls (with an action parameter:
+    ''' "class.method(parameter)") and "class.slot=value" inputs. A logon method that ends with an
+    ''' error message refuses the logon: the rest is not run.
+    ''' </summary>
     Public Function Run(commands As IEnumerable(Of String)) As Boolean
         For Each c As String In commands
-            Dim eq As Integer = c.IndexOf("="c)
-            If eq > 0 Then
+            Dim eq As Integer = c.IndexOf("="c), par As Integer = c.IndexOf("("c)
+            If eq > 0 AndAlso (par < 0 OrElse eq < par) Then
                 Input(c.Substring(0, eq), c.Substring(eq + 1))
                 Continue For
             End If
-            Dim ok As Boolean = [Call](c)
+            Dim parameter As String = ""
+            If par > 0 AndAlso c.EndsWith(")") Then
+                parameter = c.Substring(par + 1, c.Length - par - 2)
+                c = c.Substring(0, par)
+            End If
+            Dim ok As Boolean = [Call](c, parameter)
             Dim method As String = c.Substring(c.LastIndexOf("."c) + 1).ToLowerInvariant()
             If Not ok AndAlso (method = "on_logon" OrElse method = "logon") Then
                 Say("== logon refused")

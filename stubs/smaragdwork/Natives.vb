@@ -219,11 +219,11 @@ Friend Module Natives
         Reg("S10log", New D_pp_b(AddressOf S10log))
         ' database (no connection)
         Reg("S10db_read", New D_pb_b(AddressOf S10db_read))
-        Reg("S10db_insert", New D_p_b(AddressOf S10db_nothing))
-        Reg("S10db_update", New D_p_b(AddressOf S10db_nothing))
-        Reg("S10db_delete", New D_p_b(AddressOf S10db_nothing))
-        Reg("S10db_commit", New D_p_b(AddressOf S10db_nothing))
-        Reg("S10db_rollback", New D_p_b(AddressOf S10db_nothing))
+        Reg("S10db_insert", New D_p_b(AddressOf S10db_insert))
+        Reg("S10db_update", New D_p_b(AddressOf S10db_update))
+        Reg("S10db_delete", New D_p_b(AddressOf S10db_delete))
+        Reg("S10db_commit", New D_p_b(AddressOf S10db_commit))
+        Reg("S10db_rollback", New D_p_b(AddressOf S10db_rollback))
         Reg("S10db_command", New D_pp_b(AddressOf S10db_command))
         Reg("S10db_select", New D_pp_b(AddressOf S10db_command))
         Reg("S10db_insync", New D_p_b(AddressOf S10db_insync))
@@ -281,6 +281,15 @@ Friend Module Natives
         Dim r As Record = Rec(rds)
         H.BeforeRead(r, index)
         Return r
+    End Function
+
+    ''' <summary>The class name of a record, for the host's trace.</summary>
+    Private Function Cn(rds As IntPtr) As String
+        Try
+            Return Rec(rds).Cls.Name
+        Catch
+            Return "?"
+        End Try
     End Function
 
     Private Function Str(b As IntPtr) As String
@@ -440,10 +449,7 @@ Friend Module Natives
             Dim r As Record = Rec(rds)
             Dim o As Record = If(p = IntPtr.Zero, Nothing, Rec(p))
             H.SetValue(r, index, o, "Object")
-            If o IsNot Nothing AndAlso o.Parent Is Nothing AndAlso o.Cls.Rep IsNot o Then
-                o.Parent = r
-                o.ParentSlot = index
-            End If
+            If o IsNot Nothing Then H.Adopt(o, r, index, False)
             Return 1
         Catch e As Exception
             Fault("S10setobjectbyindex", e) : Return 0
@@ -869,15 +875,15 @@ Friend Module Natives
         End Try
     End Function
     Function S10exitdialog(rds As IntPtr) As Boolean
-        H.Say("dialog closed")
+        H.Show("dialog closed")
         Return True
     End Function
     Function S10popup(rds As IntPtr, name As IntPtr, optionstring As IntPtr) As IntPtr
-        H.Say("popup " & Str(name) & " " & Str(optionstring))
+        H.Show("popup " & Str(name) & " " & Str(optionstring))
         Return IntPtr.Zero
     End Function
     Function S10openwindow(rds As IntPtr, url As IntPtr, name As IntPtr, options As IntPtr) As Boolean
-        H.Say("window " & Str(url) & If(Str(name) <> "", " (" & Str(name) & ")", ""))
+        H.Show("window " & Str(url) & If(Str(name) <> "", " (" & Str(name) & ")", ""))
         Return True
     End Function
     ''' <summary>No dialog waits for an answer: no feedback slot.</summary>
@@ -916,7 +922,7 @@ Friend Module Natives
         Return Bstr("")
     End Function
     Function S10waitinginfo(rds As IntPtr, text As IntPtr) As Boolean
-        H.Say("waiting: " & Str(text))
+        H.Show("waiting: " & Str(text))
         Return True
     End Function
     Function S10log(rds As IntPtr, text As IntPtr) As Boolean
@@ -928,9 +934,27 @@ Friend Module Natives
 #Region "Database: no connection"
     Private Const NoDatabase As String = "No database connection (host stand-in)"
     Function S10db_read(rds As IntPtr, cache As Boolean) As Boolean
+        H.Trace("database read (no connection)")
         Return False
     End Function
-    Function S10db_nothing(rds As IntPtr) As Boolean
+    Function S10db_insert(rds As IntPtr) As Boolean
+        H.Trace("database insert (no connection)")
+        Return False
+    End Function
+    Function S10db_update(rds As IntPtr) As Boolean
+        H.Trace("database update (no connection)")
+        Return False
+    End Function
+    Function S10db_delete(rds As IntPtr) As Boolean
+        H.Trace("database delete (no connection)")
+        Return False
+    End Function
+    Function S10db_commit(rds As IntPtr) As Boolean
+        H.Trace("database commit (no connection)")
+        Return False
+    End Function
+    Function S10db_rollback(rds As IntPtr) As Boolean
+        H.Trace("database rollback (no connection)")
         Return False
     End Function
     Function S10db_command(rds As IntPtr, command As IntPtr) As Boolean
@@ -969,6 +993,7 @@ Friend Module Natives
 #Region "ERP: no connection"
     Private Const NoErp As String = "No connection to the ERP system (host stand-in)"
     Function S10rfc_execute(rds As IntPtr, logonuser As Boolean) As IntPtr
+        H.Trace("ERP execute " & Cn(rds) & " (no connection)")
         Return Bstr(NoErp)
     End Function
     Function S10rfc_request(rds As IntPtr, type As IntPtr, name As IntPtr, inrds As IntPtr, intattrno As Integer, outrds As IntPtr, outattrno As Integer, deferred As Boolean, id As IntPtr) As Boolean
@@ -979,9 +1004,11 @@ Friend Module Natives
         Return True
     End Function
     Function S10rfc_db_read(rds As IntPtr, cache As Boolean, deferred As Boolean, id As IntPtr) As Boolean
+        H.Trace("ERP table read " & Cn(rds) & " (no connection)")
         Return False
     End Function
     Function S10rfc_db_select(rds As IntPtr, command As IntPtr, deferred As Boolean, id As IntPtr) As Boolean
+        H.Trace("ERP table select (no connection): " & Str(command))
         Return False
     End Function
     Function S10rfclogoff() As Boolean
@@ -995,7 +1022,7 @@ Friend Module Natives
         Return False
     End Function
     Function S10logoff() As Boolean
-        H.Say("logoff")
+        H.Show("logoff")
         Return True
     End Function
     Function S10trace(trace_sql As Boolean, trace_application As Boolean, trace_user As IntPtr, s10systemname As IntPtr) As Boolean
@@ -1037,11 +1064,13 @@ Friend Module Natives
     Function S10check_rfc_connection(connectionstring As IntPtr, client As IntPtr, user As IntPtr, password As IntPtr) As IntPtr
         Return Bstr(NoErp)
     End Function
+    ''' <summary>Zero is the answer without findings: no syntax error, nothing to report.</summary>
     Function S10check_source(foldername As IntPtr, name As IntPtr, source As IntPtr) As IntPtr
-        Return Bstr("")
+        Return IntPtr.Zero
     End Function
+    ''' <summary>Zero is the answer without an error; the stand-in generates no files.</summary>
     Function S10generate(filename As IntPtr) As IntPtr
-        Return Bstr("")
+        Return IntPtr.Zero
     End Function
     Function S10encrypt_password(password As IntPtr) As IntPtr
         Return Bstr(Str(password))
@@ -1050,7 +1079,7 @@ Friend Module Natives
         Return False
     End Function
     Function S10generate_html_table(folderpath As IntPtr, genclassname As IntPtr, viewname As IntPtr, cssclass As IntPtr, s10object As IntPtr, colselection As IntPtr) As IntPtr
-        Return Bstr("")
+        Return IntPtr.Zero
     End Function
 #End Region
 

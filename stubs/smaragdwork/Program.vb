@@ -3,7 +3,7 @@
 ' prints the slots the run changed.
 '
 '   smaragdwork.exe --root <folder> --assembly <dll> [--user u] [--password p] [--language l]
-'       [--dateformat f] [--decimalseparator s] [--logonoptions "a=1;b"] [--temp folder]
+'       [--dateformat f] [--decimalseparator s] [--logonoptions "a=1;b"] [--temp folder-in-root]
 '       [--system id] [--anonymous] [--sapuserlogon] [--history class.slot=value] [--verbose]
 '       class.method | class.slot=value ...
 '   smaragdwork.exe --entries <dll> ...    prints shim/entries.h for the Declares of the assemblies
@@ -34,7 +34,7 @@ Module Program
                 Case "--dateformat" : o.DateFormat = nextArg()
                 Case "--decimalseparator" : o.DecimalSeparator = nextArg()
                 Case "--logonoptions" : o.LogonOptions = nextArg()
-                Case "--temp" : o.TempPath = Path.GetFullPath(nextArg())
+                Case "--temp" : o.TempPath = nextArg()
                 Case "--system" : o.SystemId = nextArg()
                 Case "--anonymous" : o.Anonymous = True
                 Case "--sapuserlogon" : o.SapUserLogon = True

@@ -1,0 +1,107 @@
+Imports NormeLor
+Imports smaragdwork
+Imports veltemex
+Imports Xunit
+
+''' <summary>Jobs of group G (service), run from the start with input made here.</summary>
+Public Class ServiceDispatch
+
+    <Fact>
+    Sub EquipmentAsksForMeasuringsAndReadsTheHistory()
+        Using r As New jobsserviceRun()
+            Assert.True(r.Request("EquipmentMeasurings", "EQUNR:10000123"))
+            Assert.Equal("000000000010000123", r.Main.equnr)
+            Assert.Equal(0, r.Main.equipmentmeasurings.Count)
+            Assert.Equal({"000000000010000123"}, jobsserviceRun.Rows(r.Main.rfc_input))
+            Assert.True(r.Request("EquipmentHistory", "EQUNR:10000123", "AUFNR:4000123"))
+            Assert.Equal("000000000010000123", r.Main.equipment_detail.equnr)
+            Assert.Equal("4000123", r.Main.equipment_detail.parentaufnr)
+            Assert.Equal({"CIS.EQUIPMENT_MEASURING", "CIS.READ_TEXT_AS_HTML"}, r.ErpCalls())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ComplaintOpensWithTheConfiguredTypeAndChecksTheInput()
+        Using r As New jobsserviceRun("default QMART Q3")
+            r.Host.Input("veltemex.kunnr", "0000004711")
+            Assert.True(r.Call("veltemex.create_customer_complaint"))
+            Assert.Contains("veltemex.complaint", r.Host.Screens)
+            Assert.Equal("Q3", r.Main.complaint.qmart)
+            Assert.Equal("0000004711", r.Main.complaint.mykunnr)
+            r.Host.Run({"veltemex.complaint.qmtxt=Kratzer im Lack", "veltemex.complaint.priok=1"})
+            Assert.False(r.Call("veltemex.complaint.check_complaint"))
+            Assert.True(r.Said("info", "TEXTSTRING_INPUT_MISSING: TEXTSTRING_CONTACT"))
+            Assert.True(r.Said("error", "SAP GUI is not available"))
+            Assert.True(r.Request("Complaint", "QMNUM:300012"))
+            Assert.Equal({"000000300012"}, jobsserviceRun.Rows(r.Main.complaint.viqmel_input3))
+            Assert.Equal({"CIS.COMPLAINT_DETAILS", "CIS.QMEL_LONGTEXT", "CIS.COMPLAINT_PARTNERS"}, r.ErpCalls().Skip(r.ErpCalls().Count - 3))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub DispatchListSelectsTheOperationsOfTheWorkplaceAndSearches()
+        Using r As New jobsserviceRun("service_auartlist2 SM02")
+            Assert.True(r.Call("veltemex.on_init_menu_serviceorder"))
+            Assert.Equal("CD", r.Main.myservice.opsinterval)
+            Assert.Equal(0, r.Main.myservice.operations.Count)
+            IO.Directory.CreateDirectory(r.Run.Disk("config/serviceorders"))
+            IO.File.WriteAllText(r.Run.Disk("config/serviceorders/serviceorders.config.ini"), "// status of operations" & vbLf & "new color1=#c0ffc0" & vbLf & "cls readonly=yes" & vbLf)
+            r.Host.Run({"veltemex.myservice.mysearch.searchstring=pumpe", "veltemex.myservice.mysearch.searchtype=K"})
+            Assert.True(r.Call("veltemex.myservice.search_operations"))
+            Assert.Equal(0, r.Main.myservice.t02search.Count)
+            Assert.Equal({"CIS.SERVICE_SELECT_OPERATIONS", "CIS.SERVICE_SEARCH_OPERATIONS"}, r.ErpCalls())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ServiceOrderDetailReadsTheLongTextsAndStartsAConfirmation()
+        Using r As New jobsserviceRun()
+            Dim op As rs02 = r.Operation("4000123", "0010")
+            op.aufpl = "1000456"
+            op.aplzl = "00000002"
+            op.equnr = "10000123"
+            Assert.True(r.Call("veltemex.myservice.confirm_operation", "4000123:0010"))
+            Assert.Equal("4000123", r.Main.myserviceorder.aufnr)
+            Assert.Equal("<div></div>", r.Main.myserviceorder.longtext)
+            Dim c As rs09 = op.new_confirmation.Cast(Of rs09).Single()
+            Assert.Equal("4000123", c.aufnr)
+            Assert.Equal(Date.Today, c.isdd)
+            Assert.Equal({"CIS.READ_TEXT_AS_HTML", "CIS.AUFK_LONGTEXT", "CIS.AUFK_OPERATION_LONGTEXT", "CIS.SERVICEORDER_CONFIRMATIONS"}, r.ErpCalls())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub CompletingAnOperationNeedsARapportThenTheSapGui()
+        Using r As New jobsserviceRun()
+            Dim op As rs02 = r.Operation("4000123", "0010")
+            op.kunn2 = ""
+            op.ltxa1 = "Wartung Pumpe"
+            Assert.True(r.Call("veltemex.myservice.complete_operation", "4000123:0010"))
+            Assert.Equal("Wartung Pumpe", r.Main.component_complete_operation.ltxa1)
+            Assert.Equal(0, r.Main.component_complete_operation.rapport_count)
+            Assert.False(r.Call("veltemex.myservice.do_complete_operation", "4000123:0010:"))
+            Assert.True(r.Said("error", "COMPLETE_NO_RAPPORT"))
+            r.Host.Input("veltemex.component_complete_operation.complete_no_rapport", "X")
+            Assert.False(r.Call("veltemex.myservice.do_complete_operation", "4000123:0010:"))
+            Assert.True(r.Said("error", "SAP GUI is not available"))
+            Assert.Contains("CIS.SERVICE_ORDER_COMPONENTS", r.ErpCalls())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub AbsenceIsCheckedAgainstTheConfirmedTimes()
+        Using r As New jobsserviceRun("default /GUIXT/SIS002 4000999/0010" & vbLf & "default MYPERNR 00001234" & vbLf & "service_lstarholiday URL")
+            Assert.True(r.Call("veltemex.myservice.clear_absences"))
+            Assert.Equal(4, r.Main.myservice.absencesinp.Count)
+            r.Host.Run({"veltemex.myservice.absencesinp[0].isddymd=2027-03-01", "veltemex.myservice.absencesinp[0].isdz_sel=A1", "veltemex.myservice.absencesinp[0].learr=KRANK"})
+            Assert.True(r.Call("veltemex.myservice.check_absences"))
+            Dim a As rs09 = r.Main.myservice.absencesinp.Cast(Of rs09).First()
+            Assert.Equal("0730", a.isdz)
+            Assert.Equal("1145", a.iedz)
+            Assert.Equal(New Date(2027, 3, 1), a.iedd)
+            Assert.Equal({"CISADDON.CHECK_CONFIRMATION_TIME"}, r.ErpCalls().Take(1))
+            Assert.Contains("ABSCENCE_CONFIRMATIONS", r.Main.myservice.absences_report_html)
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,75 @@
+Imports NormeLor
+Imports smaragdwork
+Imports veltemex
+Imports Xunit
+
+''' <summary>Jobs of group H (campaigns, customer lists, leads, reports), run from the start with input made here.</summary>
+Public Class ServiceMarketing
+
+    <Fact>
+    Sub CampaignsAreCountedForTheConfiguredNamesAndReadInDetail()
+        Using r As New jobsserviceRun("campaigns sommer:CL1,herbst")
+            Assert.True(r.Call("veltemex.on_init_menu_campaigns"))
+            Assert.Equal("M6", r.Main.allcampaigns_interval)
+            Assert.Equal({"SOMMER,HERBST"}, jobsserviceRun.Rows(r.Main.rfc_input))
+            Assert.Equal(0, r.Main.allcampaigns.Count)
+            Assert.True(r.Request("Campaign", "CLINT:77", "KUNNR:4711"))
+            Assert.Equal({"77"}, jobsserviceRun.Rows(r.Main.mycampaign.rfc_input))
+            Assert.Equal("0000004711", r.Main.mycampaign.kunnr)
+            Assert.Equal({"CIS.CAMPAIGNS_COUNT", "CIS.CAMPAIGN_READ_DETAIL"}, r.ErpCalls())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub CustomerListIsCreatedWithDefaultsAndWritten()
+        Using r As New jobsserviceRun()
+            Assert.True(r.Call("veltemex.clist_goto_create"))
+            Assert.Contains("veltemex.menu_clist_main", r.Host.Screens)
+            Dim c As clist = r.Main.myclist
+            Assert.Equal({"DAY", "X", "=MC"}, {c.genrule, c.peruser, c.baseclist})
+            Assert.Equal({"DE", "EN"}, c.titles.Cast(Of dropdownitem).Select(Function(t) t.keyfield))
+            Assert.False(r.Call("veltemex.myclist.save"))
+            Assert.True(r.Said("error", "Please specify an id"))
+            r.Host.Run({"veltemex.myclist.id=TOP50", "veltemex.myclist.titles[0].textfield=Beste Kunden"})
+            Assert.True(r.Call("veltemex.myclist.save"))
+            Assert.Equal("update", c.status)
+            Assert.Equal(1, r.Main.myclistadmin.clist_update_count)
+            Assert.True(r.Said("info", "CLIST_SAVED"))
+            Assert.Equal({"CIS.CLIST_READ", "CIS.CLIST_WRITE", "CIS.CLIST_READ"}, r.ErpCalls().Where(Function(n) n.StartsWith("CIS.CLIST_R") OrElse n = "CIS.CLIST_WRITE"))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub LeadStopsAtTheSalesAreaCheckOfTheCustomer()
+        Using r As New jobsserviceRun("leads_inquirytype ZL,ZM")
+            r.Host.Run({"veltemex.kunnr=0000004711", "veltemex.inquirytype=ZL"})
+            Assert.False(r.Call("veltemex.new_inquiry"))
+            Assert.True(r.Said("error", "ERROR_VISIT_SALESUNIT(1000"))
+            Assert.Equal("0000004711", r.Main.sapknvv.kunnr)
+            Assert.DoesNotContain("veltemex.customerlead", r.Host.Screens)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ReportOfTheAddonIsMadeForTheSelectedCustomersAndCached()
+        Using r As New jobsserviceRun()
+            Assert.True(r.Call("veltemex.on_init_menu_reports"))
+            Dim ids As List(Of String) = r.Main.reports.Cast(Of report).Select(Function(x) x.id).ToList()
+            Assert.NotEmpty(ids)
+            Assert.True(r.Call("veltemex.executereport", ids(0)))
+            Assert.Equal(ids(0), r.Main.report_id)
+            Assert.True(r.Said("info", "NO_CUSTOMER_SELECTED"))
+            Dim k As mycustomer = CType(r.Main.mycustomers_all.AddNew(), mycustomer)
+            k.kunnr = "0000004711"
+            k.name1 = "Meier GmbH"
+            Assert.True(r.Call("veltemex.executereport", ids(0)))
+            Assert.Contains(">" & Date.Today.Year & "</div>", r.Main.report_output_html)
+            Dim cached As dropdownitem = r.Main.reports.Cast(Of report).First().cache.Cast(Of dropdownitem).Single()
+            Assert.Equal("0000004711" & New String(vbTab(0), 10), cached.keyfield)
+            Assert.True(r.Call("veltemex.executereport", ids(0)))
+            Assert.Equal(1, r.Main.reports.Cast(Of report).First().cache.Count)
+            Assert.Equal({"CIS.MYCUSTOMERS", "CIS.MYCUSTOMERSINFO", "CISADDON.VIS01"}, r.ErpCalls())
+        End Using
+    End Sub
+
+End Class
