@@ -110,8 +110,7 @@ Public Class Host
     Private Sub MakeSession()
         Dim o As HostOptions = Options
         Dim c As HostClass = ClassOf("session")
-        sessionRecord = CreateRecord(c, Nothing, 0)
-        c.Rep = sessionRecord
+        sessionRecord = CreateRecord(c, Nothing, 0, True)
         sessionObject = CType(NetObject(sessionRecord), NormeLor.session)
         c.Factory.session = sessionObject
         Directory.CreateDirectory(Path.Combine(RootPath, o.TempPath))
@@ -178,10 +177,11 @@ Public Class Host
     ''' A new record of a class. A class with a .NET class gets its wrapper and business object
     ''' the way the host makes them: a SmaragdObject and OnCreate(record, factory).
     ''' </summary>
-    Friend Function CreateRecord(c As HostClass, parent As Record, slot As Integer) As Record
+    Friend Function CreateRecord(c As HostClass, parent As Record, slot As Integer, Optional asRep As Boolean = False) As Record
         Dim r As New Record With {.Handle = allRecords.Count + 1, .Cls = c, .Parent = parent, .ParentSlot = slot}
         allRecords.Add(r)
         records.Add(r)
+        If asRep Then c.Rep = r
         If c.NetType IsNot Nothing Then
             Dim so As New NormeLor.SmaragdObject()
             r.Wrapper = so
@@ -224,7 +224,7 @@ Public Class Host
 
     ''' <summary>The application's one object of a class, made on first use.</summary>
     Friend Function ClassRep(c As HostClass) As Record
-        If c.Rep Is Nothing Then c.Rep = CreateRecord(c, Nothing, 0)
+        If c.Rep Is Nothing Then CreateRecord(c, Nothing, 0, True)
         Return c.Rep
     End Function
 
@@ -697,6 +697,8 @@ Public Class Host
     ''' <summary>The host's message texts are not in the repository: the id and its parameters.</summary>
     Friend Function MessageText(msgid As String, pars As List(Of String)) As String
         If pars.Count = 0 Then Return If(msgid, "")
+        ' With no message id the host shows the text it was given.
+        If msgid = "" Then Return String.Join(" ", pars)
         Return msgid & "(" & String.Join(", ", pars) & ")"
     End Function
 #End Region

@@ -1043,9 +1043,11 @@ Friend Module Natives
     Function S10checkuserpassword(value As IntPtr) As Integer
         Return If(Str(value) = H.Password, 1, 0)
     End Function
+    ''' <summary>The parameters of a remote request: the queued entries as they are.</summary>
     Function S10outremote(url As IntPtr, pmsg As IntPtr) As IntPtr
-        Return IntPtr.Zero
+        Return Bstr(Str(pmsg))
     End Function
+    ''' <summary>A reply taken in: 0, no further round trip.</summary>
     Function S10inremote(url As IntPtr, input As IntPtr) As Integer
         Return 0
     End Function

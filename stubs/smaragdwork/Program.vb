@@ -5,7 +5,9 @@
 '   smaragdwork.exe --root <folder> --assembly <dll> [--user u] [--password p] [--language l]
 '       [--dateformat f] [--decimalseparator s] [--logonoptions "a=1;b"] [--temp folder-in-root]
 '       [--system id] [--anonymous] [--sapuserlogon] [--history class.slot=value] [--verbose]
-'       class.method | class.slot=value ...
+'       class.method | class.method(actionparameter) | class.slot=value ...
+'   A class names the class's one object; a path reaches further, e.g. main.tree[0].on_click or
+'   veltemex.ticket.username=demo. A logon method ending with an error message stops the run.
 '   smaragdwork.exe --entries <dll> ...    prints shim/entries.h for the Declares of the assemblies
 Imports System.IO
 Imports System.Reflection
@@ -43,7 +45,8 @@ Module Program
                     Dim h As String = nextArg()
                     Dim eq As Integer = h.IndexOf("="c)
                     Dim v As String = h.Substring(eq + 1)
-                    If Directory.Exists(v) OrElse File.Exists(v) Then v = Path.GetFullPath(v)
+                    ' A path is kept in the host's Windows form, as the business code cuts paths at "\".
+                    If Directory.Exists(v) OrElse File.Exists(v) Then v = Path.GetFullPath(v).Replace("/"c, "\"c)
                     o.History.Add(New KeyValuePair(Of String, String)(h.Substring(0, eq), v))
                 Case Else
                     If a.StartsWith("--") Then

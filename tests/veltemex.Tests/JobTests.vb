@@ -15,6 +15,12 @@ Public Class JobTests
             Assert.Equal("1000", veltemex.dictionary.GetItem("VKORG"))
             Assert.Equal("erp", veltemex.dictionary.GetItem("SAPLOGON_CONNECTION"))
             Assert.Equal("Demo GmbH", v.mycompany.firmenname)
+            ' The tiles count what is known here (the add-on's reports, the ticket users); the
+            ' counters the ERP gives stay at 0.
+            Dim tiles As Dictionary(Of String, String) = v.mylaunchpad.mytiles.Cast(Of tile).Where(Function(t) t.active = "X").ToDictionary(Function(t) t.tabname, Function(t) t.indicator)
+            Assert.Equal("8", tiles("reports"))
+            Assert.Equal("1", tiles("ticketusers"))
+            Assert.Equal("0", tiles("orders"))
         End Using
     End Sub
 
@@ -114,7 +120,7 @@ Public Class JobTests
                 o.erdat = New Date(2026, 10, 1).AddDays(d)
                 o.netwr = 100 * d
             Next
-            Assert.True(a.Host.Call("veltemex.RequestDiagramOrdersTimetable"))
+            Assert.True(a.Host.Call("veltemex.RequestInfo", "INCLUDE:DiagramOrdersTimetable"))
             Dim png As String = Directory.GetFiles(a.Disk("temp/charts/demo"), "diagram_*.png").Single()
             Assert.Equal(New Byte() {&H89, &H50, &H4E, &H47}, File.ReadAllBytes(png).Take(4).ToArray())
             Assert.Contains("temp/charts/demo/" & Path.GetFileName(png), v.diagram_html)
@@ -126,7 +132,7 @@ Public Class JobTests
         Using a As New App()
             a.Start()
             Directory.CreateDirectory(a.Disk("logs"))
-            File.WriteAllLines(a.Disk("logs/local.log.2026-12-08"), {"10:00" & vbTab & "Steps=12" & vbTab & "AvgTime=0.50 sec" & vbTab & "User=demo" & vbTab,
+            File.WriteAllLines(a.Disk("logs/local.log.2026-12-08.txt"), {"10:00" & vbTab & "Steps=12" & vbTab & "AvgTime=0.50 sec" & vbTab & "User=demo" & vbTab,
                                                                     "11:00" & vbTab & "Steps=4" & vbTab & "AvgTime=1.50 sec" & vbTab & "User=anna" & vbTab})
             Assert.True(a.Host.Call("user.RequestDiagramTicketusers"))
             Assert.Equal(3, Directory.GetFiles(a.Disk("temp/charts/demo"), "diagram_*.png").Length)
@@ -180,6 +186,17 @@ Public Class JobTests
             Assert.Equal("0000100001", v.kunnr_reports)
             Assert.True(a.Host.Call("veltemex.executereport", "SALES1"))
             Assert.True(a.Said("info", "NO_CUSTOMER_SELECTED"))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub Expenses_tab_opens_the_current_week()
+        Using a As New App()
+            Dim v As veltemex = a.Start()
+            Assert.True(a.Host.Call("veltemex.on_init_menu_spesen"))
+            Dim monday As Date = Date.Today.AddDays(-((Date.Today.DayOfWeek + 6) Mod 7))
+            Assert.Equal(monday, v.myspesenbeleg.spesen_mo)
+            Assert.Equal(monday.AddDays(6), v.myspesenbeleg.spesen_so)
         End Using
     End Sub
 

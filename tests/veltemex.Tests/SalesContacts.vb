@@ -1,5 +1,3 @@
-Imports NormeLor
-Imports smaragdwork
 Imports veltemex
 Imports Xunit
 
@@ -102,6 +100,9 @@ Public Class SalesContacts
             Assert.Equal("0000099999", r.Main.kunnr)
             Assert.Equal("0000004711", r.Main.myvisit.visitid)
             Assert.Contains("4711", r.Main.myvisit.admin_html)
+            Assert.True(r.Call("veltemex.visitToPDF_save", "<p>Bericht</p>"))
+            Assert.Single(IO.Directory.GetFiles(r.Run.Disk("files/demo/pdfexport"), "*Besuch 0000004711*.pdf"))
+            Assert.True(r.Said("info", "INFO_PDF_VISIT_CREATED"))
             Assert.True(r.Call("veltemex.copy_customer_visit", "4711:x:ZB"))
             Assert.True(r.Main.myvisit.copyvisit)
             Assert.Equal("ZB", r.Main.myvisit.ktaar)

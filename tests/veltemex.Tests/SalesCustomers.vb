@@ -1,6 +1,5 @@
 Imports System.IO
 Imports NormeLor
-Imports smaragdwork
 Imports veltemex
 Imports Xunit
 

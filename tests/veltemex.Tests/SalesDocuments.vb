@@ -1,6 +1,5 @@
 Imports System.IO
 Imports NormeLor
-Imports smaragdwork
 Imports veltemex
 Imports Xunit
 
@@ -18,11 +17,6 @@ Public Class SalesDocuments
 
     Private Const NoSapGui As String = "SAP GUI is not available on this machine: no connection to erp (client 100, user cis)"
 
-    ''' <summary>A failed SAP GUI logon keeps its session until it is quit, as leaving a transaction does.</summary>
-    Private Shared Sub QuitSapgui(r As jobssalesRun)
-        veltemex.QuitSapgui()
-    End Sub
-
     <Fact>
     Sub OrdersOfTheCustomerAreAskedForSinceTheMonthsChosen()
         Using r As New jobssalesRun()
@@ -37,6 +31,9 @@ Public Class SalesDocuments
             r.Main.kunnr_orders = ""
             Assert.True(r.Call("veltemex.read_orders"))
             Assert.Equal({"B", Today.Year & "0101"}, {jobssalesRun.Rows(r.Main.orders_input)(1), jobssalesRun.Rows(r.Main.orders_input)(5)})
+            r.Main.neworders_days = "30"
+            Assert.Equal(0, r.Main.newordersdb.Count)
+            Assert.Contains("CIS.NEW_ORDERS2", r.ErpCalls())
         End Using
     End Sub
 
@@ -82,7 +79,8 @@ Public Class SalesDocuments
             r.Call("veltemex.RequestInfo", "INCLUDE:OrderPartners|VBELN:123")
             Assert.True(r.Said("info", NoSapGui))
             Assert.Equal(0, r.Main.order_partner.partner.Count)
-            QuitSapgui(r)
+            ' A failed SAP GUI logon keeps its session until it is quit (as leaving a transaction does).
+            veltemex.QuitSapgui()
             Assert.False(r.Call("veltemex.RequestOrderConditions", "VBELN:123"))
             Assert.True(r.Said("error", NoSapGui))
             Assert.Equal(0, r.Main.order_conditions.conditions.Count)
@@ -109,11 +107,14 @@ Public Class SalesDocuments
             Assert.True(r.Said("error", NoSapGui))
             Assert.Equal("20000001", r.Main.mycustomeroffer.vbeln)
             Assert.Equal("", r.Main.kunnr)
-            QuitSapgui(r)
+            veltemex.QuitSapgui()
             Assert.True(r.Call("veltemex.RequestInfo", "KUNNR:12345"))
             Assert.False(r.Call("veltemex.change_order", "30000001"))
             Assert.Equal(2, r.Host.Messages.Where(Function(x) x.Text.Contains(NoSapGui)).Count())
             Assert.Equal({"30000001", "0000012345"}, {r.Main.mycustomerorder.vbeln, r.Main.kunnr})
+            veltemex.QuitSapgui()
+            Assert.False(r.Call("veltemex.new_order_from_offer", "20000001:TA"))
+            Assert.Equal({"20000001", "TA"}, {r.Main.mycustomerorder.offervbeln, r.Main.mycustomerorder.auart})
             Assert.DoesNotContain(r.Host.Screens, Function(s) s.StartsWith("veltemex.customer"))
         End Using
     End Sub

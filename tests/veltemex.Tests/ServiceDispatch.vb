@@ -39,17 +39,18 @@ Public Class ServiceDispatch
     End Sub
 
     <Fact>
-    Sub DispatchListSelectsTheOperationsOfTheWorkplaceAndSearches()
-        Using r As New jobsserviceRun("service_auartlist2 SM02")
+    Sub DispatchListSelectsTheOperationsAndSendsAnEvent()
+        Using r As New jobsserviceRun("service_werks 1100")
             Assert.True(r.Call("veltemex.on_init_menu_serviceorder"))
             Assert.Equal("CD", r.Main.myservice.opsinterval)
             Assert.Equal(0, r.Main.myservice.operations.Count)
-            IO.Directory.CreateDirectory(r.Run.Disk("config/serviceorders"))
-            IO.File.WriteAllText(r.Run.Disk("config/serviceorders/serviceorders.config.ini"), "// status of operations" & vbLf & "new color1=#c0ffc0" & vbLf & "cls readonly=yes" & vbLf)
-            r.Host.Run({"veltemex.myservice.mysearch.searchstring=pumpe", "veltemex.myservice.mysearch.searchtype=K"})
-            Assert.True(r.Call("veltemex.myservice.search_operations"))
-            Assert.Equal(0, r.Main.myservice.t02search.Count)
-            Assert.Equal({"CIS.SERVICE_SELECT_OPERATIONS", "CIS.SERVICE_SEARCH_OPERATIONS"}, r.ErpCalls())
+            Dim p As String = "veltemex.myservice.myoperation."
+            r.Host.Run({p & "auart=SM02", p & "arbid=10000042", p & "ntanf=03.03.2027", p & "ntanz=080000", p & "ntend=03.03.2027", p & "ntenz=120000",
+                        p & "longtextv=Termin beim Kunden" & vbCrLf & "Zufahrt Tor 2"})
+            Assert.True(r.Call("veltemex.myservice.create_event"))
+            Assert.Equal({"SM02", "10000042", "20270303", "080000", "20270303", "120000", "", "1100", "2", "Termin beim Kunden", "Zufahrt Tor 2"},
+                         jobsserviceRun.Rows(r.Main.myservice.rfc_input))
+            Assert.Equal({"CIS.SERVICE_SELECT_OPERATIONS", "CIS.SERVICE_CREATE_EVENT"}, r.ErpCalls())
         End Using
     End Sub
 
@@ -90,7 +91,7 @@ Public Class ServiceDispatch
 
     <Fact>
     Sub AbsenceIsCheckedAgainstTheConfirmedTimes()
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 4000999/0010" & vbLf & "default MYPERNR 00001234" & vbLf & "service_lstarholiday URL")
+        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234" & vbLf & "service_lstarholiday URL")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             Assert.Equal(4, r.Main.myservice.absencesinp.Count)
             r.Host.Run({"veltemex.myservice.absencesinp[0].isddymd=2027-03-01", "veltemex.myservice.absencesinp[0].isdz_sel=A1", "veltemex.myservice.absencesinp[0].learr=KRANK"})
@@ -99,8 +100,12 @@ Public Class ServiceDispatch
             Assert.Equal("0730", a.isdz)
             Assert.Equal("1145", a.iedz)
             Assert.Equal(New Date(2027, 3, 1), a.iedd)
-            Assert.Equal({"CISADDON.CHECK_CONFIRMATION_TIME"}, r.ErpCalls().Take(1))
+            Dim run As rs09 = r.Main.myservice.absencessplit.Cast(Of rs09).Single()
+            Assert.Equal({4D, "STD"}, {run.ismnw, CObj(run.ismne)})
+            Assert.Equal({"CISADDON.CHECK_CONFIRMATION_TIME", "CIS.GET_HOLIDAYS"}, r.ErpCalls())
             Assert.Contains("ABSCENCE_CONFIRMATIONS", r.Main.myservice.absences_report_html)
+            Assert.False(r.Call("veltemex.myservice.save_absences"))
+            Assert.True(r.Said("error", "SAP GUI is not available"))
         End Using
     End Sub
 

@@ -29,17 +29,16 @@ Public Class ServiceMaterial
             Assert.True(r.Request("MaterialStocks", "MATNR:4711"))
             Assert.Equal({"CIS.MATERIAL", "CIS.MATERIAL_TEXTS", "CIS.MATERIALSTOCKS"}, r.ErpCalls())
             Assert.Equal(0, r.Main.matstocks.Count)
+            Assert.True(r.Request("MaterialAvailability", "MATNR:4711", "QUANTITY:5"))
+            Assert.Contains(r.Host.Messages, Function(m) m.Text.Contains("(SAP GUI is not available"))
         End Using
     End Sub
 
     <Fact>
     Sub CustomerMaterialsAskForTheCustomersMaterialsAndOrders()
-        Using r As New jobsserviceRun("ordervkorglist 1000,2000")
-            Assert.True(r.Call("veltemex.on_init_menu_artikel"))
-            Assert.Equal(0, r.Main.materials.Count)
-            Assert.Empty(r.ErpCalls())
-            r.Main.Slot.materials.SetNull()
+        Using r As New jobsserviceRun()
             r.Host.Input("veltemex.kunnr", "0000004711")
+            Assert.True(r.Call("veltemex.on_init_menu_artikel"))
             Assert.True(r.Call("veltemex.UpdateMaterialFromOrders"))
             Assert.Equal(0, r.Main.materials.Count)
             Assert.True(r.Main.artikel_loaded)

@@ -91,12 +91,12 @@ Public Class ServiceRules
     ''' <summary>Thursday 4 to Tuesday 9 March 2027 as a whole-day absence: the weekend splits it in two runs.</summary>
     <Fact>
     Sub AbsenceIsSplitIntoRunsOfWorkingDays()
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 4000999/0010" & vbLf & "default MYPERNR 00001234")
+        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             r.Host.Run({"veltemex.myservice.absencesinp[0].isddymd=2027-03-04", "veltemex.myservice.absencesinp[0].ieddymd=2027-03-09", "veltemex.myservice.absencesinp[0].learr=KRANK"})
             Assert.True(r.Call("veltemex.myservice.check_absences"))
-            Dim runs = r.Main.myservice.absencessplit.Cast(Of rs09).Select(Function(a) a.isdd.Day & "-" & a.iedd.Day & " " & a.isdz & "-" & a.iedz)
-            Assert.Equal({"4-5 0730-1600", "8-9 0730-1600"}, runs)
+            Dim runs = r.Main.myservice.absencessplit.Cast(Of rs09).Select(Function(a) a.isdd.Day & "-" & a.iedd.Day & " " & a.isdz & "-" & a.iedz & " " & a.ismnw)
+            Assert.Equal({"4-5 0730-1600 16", "8-9 0730-1600 16"}, runs)
         End Using
     End Sub
 
@@ -106,7 +106,7 @@ Public Class ServiceRules
     <InlineData("2027-03-04", "", "1200", "0800", "ABSENCES_WRONG_TIME")>
     <InlineData("2027-03-05", "2027-03-04", "A3", "", "ABSENCES_WRONG_TIME")>
     Sub AbsenceInputIsRefused(start As String, [end] As String, fromTime As String, toTime As String, msgid As String)
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 4000999/0010" & vbLf & "default MYPERNR 00001234")
+        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             Dim row As String = "veltemex.myservice.absencesinp[0]."
             r.Host.Run({row & "isddymd=" & start, row & "ieddymd=" & [end], row & "isdz_sel=" & fromTime, row & "iedz_sel=" & toTime, row & "learr=KRANK"})
@@ -118,7 +118,7 @@ Public Class ServiceRules
 
     <Fact>
     Sub OverlappingAbsencesAreRefused()
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 4000999/0010" & vbLf & "default MYPERNR 00001234")
+        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             For Each x In {({"0", "A3"}), ({"1", "A2"})}
                 Dim row As String = "veltemex.myservice.absencesinp[" & x(0) & "]."
