@@ -46,6 +46,28 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Sub Ticket_extension_and_deletion_show_in_the_ticket_events()
+        Using a As New App()
+            Dim key As String = a.IssueTicket()
+            Dim u As user = CType(a.Host.ClassRep("user"), user)
+            Dim until As Date = CType(u.tickets(0), ticket).valid_until
+            Assert.True(a.Host.Call("veltemex.ticket_select", key & "demo"))
+            Assert.True(a.Host.Call("veltemex.ticket_extenddate", "10"))
+            Assert.Equal(until.AddDays(10), CType(u.tickets(0), ticket).valid_until)
+            Assert.True(a.Host.Call("veltemex.ticket_delete"))
+            Assert.Equal(0, u.tickets.Count)
+            Assert.True(a.Host.Call("veltemex.ticket_goto_ticketevents"))
+            Assert.True(a.Host.Call("veltemex.on_init_menu_ticketevents"))
+            Dim events As String() = u.ticketevents.Cast(Of protocolevent).Select(Function(e) e.name).ToArray()
+            Assert.Equal(4, events.Length)
+            Assert.StartsWith("LOG_TICKETUSER_ADDED(demo, demo@example.com", events(0))
+            Assert.StartsWith("LOG_TICKET_EXTENDED(demo, " & key, events(2))
+            Assert.StartsWith("LOG_TICKET_DELETED(demo, " & key, events(3))
+            Assert.Equal("admin", CType(u.ticketevents(3), protocolevent).username)
+        End Using
+    End Sub
+
+    <Fact>
     Sub Configuration_saved_in_the_editor_is_what_the_next_logon_loads()
         Using a As New App()
             Dim v As veltemex = a.Start()

@@ -61,6 +61,19 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Sub New_visit_inquiry_and_order_stop_without_the_customers_sales_area_from_the_erp()
+        Using a As New App()
+            Dim v As veltemex = a.Start()
+            v.kunnr = "0000100001"
+            For Each button As String In {"new_customer_visit", "new_inquiry", "new_order"}
+                Assert.False(a.Host.Call("veltemex." & button))
+            Next
+            Assert.Equal(3, a.Host.Messages.Where(Function(m) m.Text = "ERROR_VISIT_SALESUNIT(1000, 10, 00)").Count())
+            Assert.Equal({"veltemex.menu_tiles"}, a.Host.Screens)
+        End Using
+    End Sub
+
+    <Fact>
     Sub Christmas_entry_without_a_name_is_not_recorded()
         Using a As New App()
             Dim v As veltemex = a.Start()

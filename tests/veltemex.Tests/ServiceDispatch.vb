@@ -1,5 +1,3 @@
-Imports NormeLor
-Imports smaragdwork
 Imports veltemex
 Imports Xunit
 
@@ -32,6 +30,8 @@ Public Class ServiceDispatch
             Assert.False(r.Call("veltemex.complaint.check_complaint"))
             Assert.True(r.Said("info", "TEXTSTRING_INPUT_MISSING: TEXTSTRING_CONTACT"))
             Assert.True(r.Said("error", "SAP GUI is not available"))
+            Assert.True(r.Call("veltemex.complaint.init_complaint"))
+            Assert.Equal({"Q3", ""}, {r.Main.complaint.qmart, r.Main.complaint.qmtxt})
             Assert.True(r.Request("Complaint", "QMNUM:300012"))
             Assert.Equal({"000000300012"}, jobsserviceRun.Rows(r.Main.complaint.viqmel_input3))
             Assert.Equal({"CIS.COMPLAINT_DETAILS", "CIS.QMEL_LONGTEXT", "CIS.COMPLAINT_PARTNERS"}, r.ErpCalls().Skip(r.ErpCalls().Count - 3))

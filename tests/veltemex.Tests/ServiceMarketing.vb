@@ -1,5 +1,3 @@
-Imports NormeLor
-Imports smaragdwork
 Imports veltemex
 Imports Xunit
 

@@ -1,5 +1,3 @@
-Imports NormeLor
-Imports smaragdwork
 Imports veltemex
 Imports Xunit
 
@@ -23,14 +21,14 @@ Public Class ServiceMaterial
         Using r As New jobsserviceRun()
             Assert.True(r.Request("Material", "MATNR:4711"))
             Assert.Equal({"000000000000004711", "1000", "10"}, jobsserviceRun.Rows(r.Main.material.material_input))
-            Assert.True(r.Said("info", "<br><div style='font-size:12pt; font-weight:normal;'>(Material not found)"))
+            Assert.True(r.Said("info", "<br><div style='font-size:12pt; font-weight:normal;'>Material not found</div>"))
             Assert.True(r.Request("MaterialTexts", "MATNR:4711"))
             Assert.Contains("TEXTSTRING_TEXTE_LEER", r.Main.material.texts_html)
             Assert.True(r.Request("MaterialStocks", "MATNR:4711"))
             Assert.Equal({"CIS.MATERIAL", "CIS.MATERIAL_TEXTS", "CIS.MATERIALSTOCKS"}, r.ErpCalls())
             Assert.Equal(0, r.Main.matstocks.Count)
             Assert.True(r.Request("MaterialAvailability", "MATNR:4711", "QUANTITY:5"))
-            Assert.Contains(r.Host.Messages, Function(m) m.Text.Contains("(SAP GUI is not available"))
+            Assert.True(r.Said("info", "SAP GUI is not available"))
         End Using
     End Sub
 

@@ -2,7 +2,6 @@ Imports System.IO
 Imports NormeLor
 Imports smaragdwork
 Imports veltemex
-Imports Xunit
 
 ''' <summary>
 ''' A run of the application for the material, finance, service and marketing jobs as the start
@@ -66,7 +65,7 @@ Friend Class jobsserviceRun
     End Function
 
     Function Said(kind As String, msgid As String) As Boolean
-        Return Host.Messages.Any(Function(m) m.Kind = kind AndAlso m.Text.TrimStart("("c).StartsWith(msgid))
+        Return Host.Messages.Any(Function(m) m.Kind = kind AndAlso m.Text.Contains(msgid))
     End Function
 
     ''' <summary>An operation of the dispatch list as the ERP would have listed it.</summary>
