@@ -5,7 +5,7 @@ Partial Public Class viqmel
     Inherits S10_viqmel
     Sub init_complaint()
         ic.Clear()
-        qmart = dictionary.GetItem("CONFIG_DEFAULT_QMWART")
+        qmart = dictionary.GetItem("CONFIG_DEFAULT_QMART")
         mykunnr = mys10cis.kunnr
     End Sub
     Sub init_complaint_change(qmnum As String)
