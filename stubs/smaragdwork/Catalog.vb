@@ -2,7 +2,9 @@
 ' repository. The host takes from them which .NET class serves a host class and what each slot
 ' holds; the stand-in takes the same from what the business code tells: the class name each class
 ' sets in its constructor (S10classname), the types of the properties of the generated classes,
-' and, for folders, the class their items are cast to where the code reads or adds them.
+' and, for folders, the class their items are cast to where the code reads or adds them (also
+' through a local variable, or Cast(Of X)), and the class of the folder it is passed with to an
+' ERP call (RfcRequest's input and output hold rows of one class).
 Imports System.Reflection
 Imports System.Reflection.Emit
 
@@ -12,6 +14,8 @@ Public Class Catalog
     Private ReadOnly namesOfTypes As New Dictionary(Of Type, String)
     ''' <summary>Item class by "class.folderslot".</summary>
     Private ReadOnly folderItems As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+    ''' <summary>Input and output folders of one RfcRequest, as "class.folderslot" pairs.</summary>
+    Private ReadOnly rfcPairs As New List(Of Tuple(Of String, String))
     Private ReadOnly anyType As Type = GetType(NormeLor.Any)
 
     Private Shared oneByte(255) As OpCode
@@ -50,6 +54,11 @@ Public Class Catalog
             For Each mb As MethodBase In t.GetConstructors(BindingFlags.DeclaredOnly Or BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
                 ScanFolderUses(mb)
             Next
+        Next
+        For Each p As Tuple(Of String, String) In rfcPairs
+            Dim n As String = Nothing
+            If folderItems.TryGetValue(p.Item1, n) AndAlso Not folderItems.ContainsKey(p.Item2) Then folderItems(p.Item2) = n
+            If folderItems.TryGetValue(p.Item2, n) AndAlso Not folderItems.ContainsKey(p.Item1) Then folderItems(p.Item1) = n
         Next
     End Sub
 
@@ -141,14 +150,29 @@ Public Class Catalog
 
     ''' <summary>
     ''' Where a method reads a folder property and at once adds to it, takes an item from it or
-    ''' loops over it, the class it casts the item to is the folder's item class.
+    ''' loops over it, the class it casts the item to is the folder's item class. A folder put
+    ''' into a local variable is followed where the variable is read.
     ''' </summary>
     Private Sub ScanFolderUses(mb As MethodBase)
         Dim code As List(Of Instruction) = Decode(mb)
         Dim pending As String = Nothing
         Dim stage As Integer = 0
         Dim steps As Integer = 0
+        Dim locals As New Dictionary(Of Integer, String)
+        Dim loaded As New List(Of String)
         For Each ins As Instruction In code
+            Dim v As Integer = LocalIndex(ins)
+            If v >= 0 AndAlso ins.Op.Name.StartsWith("st") AndAlso Not (pending IsNot Nothing AndAlso stage = 2) Then
+                If pending IsNot Nothing AndAlso stage = 1 Then locals(v) = pending Else locals.Remove(v)
+                pending = Nothing
+                Continue For
+            ElseIf v >= 0 AndAlso ins.Op.Name.StartsWith("ldloc") AndAlso locals.ContainsKey(v) Then
+                pending = locals(v)
+                loaded.Add(pending)
+                stage = 1
+                steps = 0
+                Continue For
+            End If
             If ins.Op = OpCodes.Call OrElse ins.Op = OpCodes.Callvirt Then
                 Dim m As MethodBase = SafeMethod(mb.Module, ins.Operand)
                 If m Is Nothing Then pending = Nothing : Continue For
@@ -156,14 +180,26 @@ Public Class Catalog
                 If mi IsNot Nothing AndAlso mi.ReturnType Is GetType(NormeLor.Folder) AndAlso mi.Name.StartsWith("get_") _
                     AndAlso mi.GetParameters().Length = 0 AndAlso anyType.IsAssignableFrom(mi.DeclaringType) Then
                     pending = ClassNameOf(mi.DeclaringType) & "." & mi.Name.Substring(4)
+                    loaded.Add(pending)
                     stage = 1
                     steps = 0
+                ElseIf m.Name = "RfcRequest" AndAlso m.DeclaringType Is GetType(NormeLor.SmaragdObject) AndAlso loaded.Count >= 2 Then
+                    rfcPairs.Add(Tuple.Create(loaded(loaded.Count - 2), loaded(loaded.Count - 1)))
+                    loaded.Clear()
+                    pending = Nothing
+                ElseIf pending IsNot Nothing AndAlso stage = 1 AndAlso mi IsNot Nothing AndAlso mi.IsGenericMethod _
+                    AndAlso (m.Name = "Cast" OrElse m.Name = "OfType") Then
+                    Dim t As Type = mi.GetGenericArguments()(0)
+                    If anyType.IsAssignableFrom(t) AndAlso t IsNot anyType AndAlso Not folderItems.ContainsKey(pending) Then folderItems(pending) = ClassNameOf(t)
+                    pending = Nothing
                 ElseIf pending IsNot Nothing AndAlso stage = 1 AndAlso m.DeclaringType Is GetType(NormeLor.Folder) _
                     AndAlso (m.Name = "AddNew" OrElse m.Name = "InsertNew" OrElse m.Name = "get_Item" OrElse m.Name = "GetEnumerator") Then
                     stage = 2
                     steps = 0
                 ElseIf pending IsNot Nothing AndAlso stage = 2 AndAlso (m.Name = "get_Current" OrElse m.Name = "GetObjectValue") Then
                     ' the loop reads the item: the cast follows
+                ElseIf pending IsNot Nothing AndAlso stage = 1 AndAlso m.DeclaringType Is GetType(NormeLor.Folder) AndAlso Not m.IsStatic Then
+                    ' another member of the folder (Count, RemoveAt, ...): an item may still be read
                 Else
                     pending = Nothing
                 End If
@@ -180,6 +216,14 @@ Public Class Catalog
             End If
         Next
     End Sub
+
+    ''' <summary>The local variable an ldloc/stloc instruction reads or writes; -1 for others.</summary>
+    Private Shared Function LocalIndex(ins As Instruction) As Integer
+        Dim n As String = ins.Op.Name
+        If Not (n.StartsWith("ldloc") OrElse n.StartsWith("stloc")) OrElse n.StartsWith("ldloca") Then Return -1
+        If n.Length = 7 AndAlso Char.IsDigit(n(6)) Then Return AscW(n(6)) - AscW("0"c)
+        Return ins.Operand
+    End Function
 
     Friend Structure Instruction
         Public Op As OpCode
@@ -208,9 +252,15 @@ Public Class Catalog
             Dim ins As New Instruction With {.Op = op}
             Select Case op.OperandType
                 Case OperandType.InlineNone
-                Case OperandType.ShortInlineBrTarget, OperandType.ShortInlineI, OperandType.ShortInlineVar
+                Case OperandType.ShortInlineBrTarget, OperandType.ShortInlineI
+                    pos += 1
+                Case OperandType.ShortInlineVar
+                    If pos + 1 > il.Length Then Exit While
+                    ins.Operand = il(pos)
                     pos += 1
                 Case OperandType.InlineVar
+                    If pos + 2 > il.Length Then Exit While
+                    ins.Operand = BitConverter.ToUInt16(il, pos)
                     pos += 2
                 Case OperandType.InlineI8, OperandType.InlineR
                     pos += 8

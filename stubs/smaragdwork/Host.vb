@@ -72,6 +72,7 @@ Public Class Host
     Private ReadOnly unknownFolders As New HashSet(Of String)
     Private ReadOnly building As New HashSet(Of String)
     Private ReadOnly clock As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+    Private ReadOnly anyType As Type = GetType(NormeLor.Any)
     Private ReadOnly netobjectField As FieldInfo = GetType(NormeLor.SmaragdObject).GetField("S10Netobject", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
     Private sessionRecord As Record
     Private sessionObject As NormeLor.session
@@ -157,6 +158,13 @@ Public Class Host
                 c.Factory = Nothing
             End If
         End If
+        ' A class with no .NET class: its records are plain records, each with a bare Any, so that
+        ' the code gets an object for them (AddNew, ObjectByIndex, ClassRep, Create), never Nothing.
+        If c.Factory Is Nothing Then
+            c.Factory = New NormeLor.Factory(anyType.Assembly.Location, anyType.FullName)
+            c.Factory.session = sessionObject
+            c.FactoryUnk = Marshal.GetIUnknownForObject(c.Factory)
+        End If
         classes(name) = c
         Return c
     End Function
@@ -174,15 +182,15 @@ Public Class Host
     End Function
 
     ''' <summary>
-    ''' A new record of a class. A class with a .NET class gets its wrapper and business object
-    ''' the way the host makes them: a SmaragdObject and OnCreate(record, factory).
+    ''' A new record of a class. It gets its wrapper and business object the way the host makes
+    ''' them: a SmaragdObject and OnCreate(record, factory); a plain record's object is a bare Any.
     ''' </summary>
     Friend Function CreateRecord(c As HostClass, parent As Record, slot As Integer, Optional asRep As Boolean = False) As Record
         Dim r As New Record With {.Handle = allRecords.Count + 1, .Cls = c, .Parent = parent, .ParentSlot = slot}
         allRecords.Add(r)
         records.Add(r)
         If asRep Then c.Rep = r
-        If c.NetType IsNot Nothing Then
+        If c.Factory IsNot Nothing Then
             Dim so As New NormeLor.SmaragdObject()
             r.Wrapper = so
             r.Unk = Marshal.GetIUnknownForObject(so)
@@ -344,20 +352,18 @@ Public Class Host
     End Function
 
     ''' <summary>
-    ''' The record in an Object slot. An Object slot of a known class that holds nothing yet gets a
-    ''' new record of that class, as the host makes the objects a record contains.
+    ''' The record in an Object slot. An Object slot always holds an object: one that holds nothing
+    ''' (not set yet, or set null or cleared) gets a new, empty record of the slot's class (a plain
+    ''' record where the class is not known), as the host makes the objects a record contains.
     ''' </summary>
     Friend Function GetObject(r As Record, index As Integer) As Record
         Settle(r, index, "Object")
         Dim v As Object = Raw(r, index)
         If TypeOf v Is Record Then Return CType(v, Record)
-        If v Is Nothing AndAlso Not r.Values.ContainsKey(index) Then
-            Dim k As String = r.Cls.SlotClass(index)
-            If k <> "" Then
-                Dim o As Record = CreateRecord(ClassOf(k), r, index)
-                r.Values(index) = o
-                Return o
-            End If
+        If v Is Nothing Then
+            Dim o As Record = CreateRecord(ClassOf(r.Cls.SlotClass(index)), r, index)
+            r.Values(index) = o
+            Return o
         End If
         Return Nothing
     End Function
@@ -516,7 +522,7 @@ Public Class Host
                 Next
                 Touch(f)
             ElseIf TypeOf v Is Record AndAlso deep Then
-                Dim o As Record = GetObject(target, i)
+                Dim o As Record = TryCast(Raw(target, i), Record)
                 If o Is Nothing Then o = CreateRecord(CType(v, Record).Cls, target, i) : target.Values(i) = o
                 CopyRecord(CType(v, Record), o, True)
             Else
@@ -724,7 +730,7 @@ Public Class Host
     End Function
 
     Private Function Invoke(r As Record, method As String, always As Boolean) As Boolean
-        If r.Wrapper Is Nothing Then
+        If r.Cls.NetType Is Nothing Then
             If always Then Say("-- " & r.Path() & "." & method & ": class has no .NET class")
             Return False
         End If
