@@ -1,7 +1,6 @@
 Option Strict Off
 
 Imports System
-Imports System.IO
 
 ''' <summary>
 ''' One view tab of the workspace: an html file of a views folder, or its texts file, and its
@@ -29,25 +28,6 @@ Public Class htmlview
         Catch ex As Exception
             source = ""
         End Try
-    End Sub
-
-    Sub save_view()
-        Dim application As main = CType(ic.ParentApplication, main)
-        application.check_read_only()
-        Try
-            My.Computer.FileSystem.WriteAllText(filename, source, False)
-        Catch ex As Exception
-            ic.ErrorMessage("VIEW_SAVE_ERROR", filename, ex.Message)
-        End Try
-        ic.InfoMessage("VIEW_SAVED", filename)
-    End Sub
-
-    Sub close_view()
-        Dim application As main = CType(ic.ParentApplication, main)
-        application.tabid = tabid
-        application.uicommand = "removetab"
-        application.uicommandnumber += 1
-        ic.Clear()
     End Sub
 
 End Class

@@ -98,12 +98,9 @@ Public Class Slot
     End Property
 
     ''' <summary>
-    ''' The value as text, whatever the slot's type; the host converts.
+    ''' Sets the value as text, whatever the slot's type; the host converts.
     ''' </summary>
-    Public Property StringValue As String
-        Get
-            Return slot_ic.StringByIndex(slot_index)
-        End Get
+    Public WriteOnly Property StringValue As String
         Set(value As String)
             slot_ic.StringByIndex(slot_index) = value
         End Set

@@ -173,74 +173,9 @@ Public Class S10_Slots_spesenzeile
     Sub New(ByVal myic As NormeLor.SmaragdObject)
         ic = myic
     End Sub
-    Public ReadOnly Property rtype() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_rtype)
-        End Get
-    End Property
-    Public ReadOnly Property spkzl() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spkzl)
-        End Get
-    End Property
     Public ReadOnly Property sptxt() As NormeLor.Slot
         Get
             Return ic.SlotByIndex(S10_spesenzeile.slotindex_sptxt)
-        End Get
-    End Property
-    Public ReadOnly Property detail() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_detail)
-        End Get
-    End Property
-    Public ReadOnly Property dtext() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_dtext)
-        End Get
-    End Property
-    Public ReadOnly Property editor() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_editor)
-        End Get
-    End Property
-    Public ReadOnly Property persons() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_persons)
-        End Get
-    End Property
-    Public ReadOnly Property spesenbeleg_1() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spesenbeleg_1)
-        End Get
-    End Property
-    Public ReadOnly Property spesenbeleg_2() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spesenbeleg_2)
-        End Get
-    End Property
-    Public ReadOnly Property spesenbeleg_3() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spesenbeleg_3)
-        End Get
-    End Property
-    Public ReadOnly Property spesenbeleg_4() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spesenbeleg_4)
-        End Get
-    End Property
-    Public ReadOnly Property spesenbeleg_5() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spesenbeleg_5)
-        End Get
-    End Property
-    Public ReadOnly Property spesenbeleg_6() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spesenbeleg_6)
-        End Get
-    End Property
-    Public ReadOnly Property spesenbeleg_7() As NormeLor.Slot
-        Get
-            Return ic.SlotByIndex(S10_spesenzeile.slotindex_spesenbeleg_7)
         End Get
     End Property
     Public ReadOnly Property spesenbeleg_summe() As NormeLor.Slot

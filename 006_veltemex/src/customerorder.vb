@@ -70,8 +70,6 @@ Public Class customerorder
     Public Sub init_change(ByVal par_vbeln As String)
         ic.Clear()
         vbeln = par_vbeln
-        ' Remembered so that leaving the form returns to the screen the user came from.
-        calling_screen = ic.Session().ScreenId
         start_VA02()
         Dim sapgui As guinet.sapguisession = veltemex.sapgui
         kunnr = mys10cis.kunnr
@@ -88,19 +86,6 @@ Public Class customerorder
         If kunnr <> mys10cis.kunnr Then
             ic.InfoMessage("INFO_CUSTOMER_CHANGED")
             mys10cis.kunnr = kunnr
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Leaving the form selects the order in the order list and returns to the screen the form
-    ''' was opened from (the order list when none was noted).
-    ''' </summary>
-    Public Sub on_exit_main()
-        mys10cis.selected_order_vbeln = vbeln
-        If calling_screen <> "" Then
-            mys10cis.ic.NextScreen(calling_screen, "")
-        Else
-            mys10cis.ic.NextScreen("menu_orders", "")
         End If
     End Sub
 

@@ -19,11 +19,9 @@ Public Class customervisit
         Else
             ' Copy or new: no document number yet, the date is today.
             visitid = ""
-            is_saved = False
             vdate = Date.Today
             vdateymd = vdate.ToString("yyyy-MM-dd")
         End If
-        original_ktaar = ktaar
     End Sub
 
     ''' <summary>
