@@ -1,4 +1,5 @@
 Imports System.Collections.ObjectModel
+Imports System.Drawing
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
@@ -46,7 +47,7 @@ Public Class BrowserControlTests
     End Sub
 
     <Fact>
-    Public Sub HotSpotOnThePictureShowsTheDesktopAndTheClock()
+    Public Sub HotSpotsShowAndHideTheDesktopAndTheClockAndClicksBesideThemDoNothing()
         Open()
         Part("desktop").Visible = False
         Part("myclock").Visible = False
@@ -55,11 +56,6 @@ Public Class BrowserControlTests
         Click("PictureBox1_MouseClick", 1225, 493)
         Assert.True(Part("desktop").Visible)
         Assert.True(Part("myclock").Visible)
-    End Sub
-
-    <Fact>
-    Public Sub HotSpotOnTheDesktopHidesItAndTheClock()
-        Open()
         Click("desktop_MouseClick", 320, 43)
         Assert.True(Part("desktop").Visible)
         Click("desktop_MouseClick", 320, 80)
@@ -68,12 +64,29 @@ Public Class BrowserControlTests
     End Sub
 
     <Fact>
-    Public Sub TickSetsTheClockLabel()
+    Public Sub TickSetsTheClockLabelAndTheAnalogClockDrawsItsThreeHands()
         Open()
         Part("Clock").Text = ""
         Dim before As String = DateTime.Now.ToShortTimeString()
         Handle("Timer1_Tick", EventArgs.Empty)
         Assert.Contains(Part("Clock").Text, {before, DateTime.Now.ToShortTimeString()})
+
+        Dim face As Control = Part("myclock")
+        Using image As New Bitmap(face.ClientSize.Width, face.ClientSize.Height)
+            Using g As Graphics = Graphics.FromImage(image)
+                g.Clear(Color.White)
+                Handle("myclock_Paint", New PaintEventArgs(g, face.ClientRectangle))
+            End Using
+            Dim colours As New HashSet(Of Integer)
+            For x As Integer = 0 To image.Width - 1
+                For y As Integer = 0 To image.Height - 1
+                    colours.Add(image.GetPixel(x, y).ToArgb())
+                Next
+            Next
+            For Each hand As Color In {Color.Gray, Color.Black, Color.Red}
+                Assert.Contains(hand.ToArgb(), colours)
+            Next
+        End Using
     End Sub
 
     <Fact>

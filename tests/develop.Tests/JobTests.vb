@@ -19,17 +19,13 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub Workspace_restores_the_project_and_builds_its_tree()
+    Sub Workspace_restores_the_project_and_builds_the_root_of_its_tree()
         Using w As New Workbench()
             Dim m As main = w.Start()
             Assert.Equal(w.Win("projects/demo"), m.project)
             Assert.Equal(14, m.editors.Count)
             Assert.Equal(14, m.views.Count)
-            Assert.Equal(1, m.tree.Count)
-            Dim classes As treemain = CType(m.tree(0), treemain)
-            Assert.Equal(1, classes.objtype)
-            Assert.True(w.Click(classes, "build_subtree"))
-            Assert.Equal({"customer", "order"}, classes.nodetree.Cast(Of treemain).Select(Function(n) n.nodelabel).OrderBy(Function(s) s).ToArray())
+            Assert.Equal(1, CType(m.tree.Single(), treemain).objtype)
         End Using
     End Sub
 

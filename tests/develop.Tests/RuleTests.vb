@@ -10,15 +10,6 @@ Public Class RuleTests
         File.WriteAllText(w.Disk(relative), text)
     End Sub
 
-    Private Shared Function Compare(w As Workbench, devobjects As Boolean) As List(Of filecompareinfo)
-        Dim t As transport = w.Start().transport
-        w.Host.Input("main.transport.sourcesystem", w.Win("src"))
-        w.Host.Input("main.transport.targetsystem", w.Win("dst"))
-        t.devobjects = devobjects
-        Assert.True(w.Click(t, "do_compare"))
-        Return t.tf.Cast(Of filecompareinfo).ToList()
-    End Function
-
     ''' <summary>Two trees: changed, equal, new, deleted and empty files, and what is never compared.</summary>
     Private Shared Sub Trees(w As Workbench)
         Put(w, "src/a.txt", "x") : Put(w, "dst/a.txt", "y")
@@ -34,10 +25,15 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Sub Transport_compare_lists_changed_new_and_deleted_files_sorted()
+    Sub Transport_compare_lists_changed_new_and_deleted_files_sorted_and_development_objects_only_when_asked()
         Using w As New Workbench()
             Trees(w)
-            Dim tf As List(Of filecompareinfo) = Compare(w, False)
+            Dim t As transport = w.Start().transport
+            w.Host.Input("main.transport.sourcesystem", w.Win("src"))
+            w.Host.Input("main.transport.targetsystem", w.Win("dst"))
+            t.devobjects = False
+            Assert.True(w.Click(t, "do_compare"))
+            Dim tf As List(Of filecompareinfo) = t.tf.Cast(Of filecompareinfo).ToList()
             Assert.Equal({"\a.txt", "\gone.txt", "\new\n.txt"}, tf.Select(Function(c) c.filename).ToArray())
             Assert.False(tf(0).newfile Or tf(0).delfile)
             Assert.Equal(1, tf(0).length2)
@@ -45,15 +41,9 @@ Public Class RuleTests
             Assert.True(tf(1).Slot().length1.IsNull())
             Assert.True(tf(2).newfile)
             Assert.True(tf(2).Slot().length2.IsNull())
-        End Using
-    End Sub
-
-    <Fact>
-    Sub Transport_compare_takes_development_objects_only_when_asked()
-        Using w As New Workbench()
-            Trees(w)
-            Dim tf As List(Of filecompareinfo) = Compare(w, True)
-            Assert.Equal({"\a.txt", "\debug\d.txt", "\gone.txt", "\m.vb", "\new\n.txt"}, tf.Select(Function(c) c.filename).ToArray())
+            t.devobjects = True
+            Assert.True(w.Click(t, "do_compare"))
+            Assert.Equal({"\a.txt", "\debug\d.txt", "\gone.txt", "\m.vb", "\new\n.txt"}, t.tf.Cast(Of filecompareinfo).Select(Function(c) c.filename).ToArray())
         End Using
     End Sub
 
@@ -85,7 +75,7 @@ Public Class RuleTests
             Dim m As main = w.Start()
             Dim classes As treemain = CType(m.tree(0), treemain)
             w.Click(classes, "build_subtree")
-            Assert.Equal(2, classes.nodetree.Count)
+            Assert.Equal({"customer", "order"}, classes.nodetree.Cast(Of treemain).Select(Function(n) n.nodelabel).OrderBy(Function(n) n).ToArray())
             Dim customer As treemain = Workbench.Node(classes.nodetree, "customer")
             Assert.Equal(2, customer.objtype)
             w.Click(customer, "build_subtree")

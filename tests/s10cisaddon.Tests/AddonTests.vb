@@ -5,24 +5,16 @@ Imports Xunit
 ''' <summary>
 ''' The add-on as the application joins it: 006's loader (veltemex.AddonMethodInfo and the
 ''' wrappers around it) loads programs\s10cisaddon.dll, makes one addon and calls its methods by
-''' name; where the add-on has no method of the name, 006's standard path runs.
+''' name; where the add-on has no method of the name, 006's standard path runs. The add-on's report
+''' catalogue and reports are tested with the application's report job (veltemex.Tests,
+''' ServiceMarketing), its ticket check with the logon (veltemex.Tests, RuleTests), its ticket key
+''' with the ticket job (veltemex.Tests, JobTests).
 ''' </summary>
 Public Class AddonTests
 
     <Fact>
-    Sub The_report_list_comes_from_the_addon()
-        Using r As New Run()
-            Dim v As veltemex.veltemex = r.Start()
-            Assert.True(r.Host.Call("veltemex.on_init_menu_reports"))
-            Assert.Equal({"SALES1", "SALES2", "PRICING", "CREDIT", "CHANGES", "TIME", "COMPLAINTS", "BILLING"},
-                         v.reports.Cast(Of veltemex.report).Select(Function(x) x.id).ToArray())
-            Assert.Equal("REPORT_SALES", CType(v.reports(0), veltemex.report).text)
-        End Using
-    End Sub
-
-    <Fact>
     Sub Addon_panels_come_from_the_addon_and_a_name_it_lacks_leaves_the_standard_page()
-        Using r As New Run()
+        Using r As New App()
             Dim v As veltemex.veltemex = r.Start()
             Assert.True(r.Host.Call("veltemex.RequestAddonInfo", "INCLUDE:CustomerAddon1Details|TESTKEY:details of 1000"))
             Assert.Equal("details of 1000", v.addonhtml)
@@ -35,7 +27,7 @@ Public Class AddonTests
 
     <Fact>
     Sub The_product_image_is_the_materials_own_or_the_default_picture()
-        Using r As New Run()
+        Using r As New App()
             r.Start()
             Dim root As String = r.Host.Session.RootPath
             Assert.Equal(root & "\productimages\no_image_available.png", veltemex.veltemex.AddonStringRequest("ProductImagePath", "000000000000004711"))
@@ -47,7 +39,7 @@ Public Class AddonTests
 
     <Fact>
     Sub The_addon_keeps_every_price_condition()
-        Using r As New Run()
+        Using r As New App()
             r.Start()
             Dim tab As NormeLor.Folder = New veltemex.mara().conditions
             For Each c As String() In {({"PR00", "Price"}), ({"K007", "Customer discount"})}
@@ -63,12 +55,14 @@ Public Class AddonTests
     End Sub
 
     <Fact>
-    Sub Ticket_keys_come_from_the_addon()
-        Using r As New Run()
-            r.Start()
-            Assert.Matches("^[a-z]{8,10}$", r.TicketKey)
+    Sub Ticket_keys_with_capitals_and_digits_begin_with_a_capital_and_end_with_a_digit()
+        Using r As New App()
+            r.Run("admin")
+            Assert.True(r.Host.Run({"veltemex.ticket_goto_createnew", "user.mycisconfig.tickets_generate_minlength=6", "user.mycisconfig.tickets_generate_maxlength=9",
+                                    "user.mycisconfig.tickets_generate_usecapital=true", "user.mycisconfig.tickets_generate_usedigits=true"}))
             For n As Integer = 1 To 20
-                Dim key As String = veltemex.veltemex.ticket_generateRandom(6, 9, True, True)
+                Assert.True(r.Host.Call("veltemex.ticket_generateRandom"))
+                Dim key As String = CStr(r.Host.Slot("veltemex.ticket.key"))
                 Assert.InRange(key.Length, 6, 9)
                 Assert.True(Char.IsUpper(key(0)) AndAlso Char.IsDigit(key(key.Length - 1)), key)
             Next
@@ -76,19 +70,8 @@ Public Class AddonTests
     End Sub
 
     <Fact>
-    Sub The_trial_ticket_check_refuses_an_unknown_ticket()
-        Using r As New Run()
-            r.Begin("demo", "ticket=guessed-ticket")
-            Assert.False(r.Host.Run({"user.on_logon"}))
-            Assert.Contains(r.Host.Messages, Function(m) m.Kind = "error" AndAlso m.Text.StartsWith("TICKET_NOT_ACCEPTED"))
-            Assert.Equal("False", veltemex.veltemex.AddonCheckTicket("guessed-ticket", "demo", "127.0.0.1"))
-            Assert.Equal("False", veltemex.veltemex.AddonCheckTicket("", "demo", "127.0.0.1"))
-        End Using
-    End Sub
-
-    <Fact>
     Sub An_error_message_of_the_addon_reaches_the_user_as_info()
-        Using r As New Run()
+        Using r As New App()
             r.Start()
             Dim json As String = HttpUtility.UrlEncode("{""methodName"":""customervisit_save_addon"",""VISITID"":""""}")
             Assert.True(r.Host.Call("veltemex.AddonCallMethod", json))

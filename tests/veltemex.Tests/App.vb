@@ -9,7 +9,8 @@ Imports Xunit
 
 ''' <summary>
 ''' Runs of the application as its start makes them, on a copy of 006_veltemex/root in a temporary
-''' folder with the add-on in programs\. The user "demo" logs on with the logon ticket that the
+''' folder with the add-on in programs\ (where 006 loads it from). Shared by veltemex.Tests and
+''' s10cisaddon.Tests. The user "demo" logs on with the logon ticket that the
 ''' administrator issued for him (ticket user, then ticket with a key the add-on generates). Every
 ''' host is one run of the program: the Shared state of the application starts as in a new process.
 ''' </summary>
@@ -25,7 +26,7 @@ Friend Class App
         CopyTree(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "root"), Folder)
         Directory.CreateDirectory(Disk("temp"))
         Directory.CreateDirectory(Disk("programs"))
-        For Each f As String In {"s10cisaddon.dll", "NormeLor.dll", "guinet.dll"}
+        For Each f As String In {"s10cisaddon.dll", "NormeLor.dll", "guinet.dll", "ChartDirector.dll"}
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), Disk("programs/" & f), True)
         Next
     End Sub
@@ -33,7 +34,7 @@ Friend Class App
     ''' <summary>A new run of the host on the folder (the earlier one ends).</summary>
     Function Run(user As String, Optional password As String = Nothing, Optional logonoptions As String = "") As Host
         Dim o As New HostOptions With {.User = user, .Password = If(password, user), .LogonOptions = logonoptions, .Out = Console.Out}
-        Host = New Host(Folder, GetType(veltemex).Assembly.Location, o)
+        Host = New Host(Folder, GetType(Global.veltemex.veltemex).Assembly.Location, o)
         FreshProcess()
         Return Host
     End Function
@@ -49,12 +50,12 @@ Friend Class App
     End Function
 
     ''' <summary>The start: logon of "demo" with his ticket, then the start screen that logon chose.</summary>
-    Function Start() As veltemex
+    Function Start() As Global.veltemex.veltemex
         If TicketKey Is Nothing Then IssueTicket()
         Run("demo", logonoptions:="ticket=" & TicketKey)
         Assert.True(Host.Run({"user.on_logon", "user.logon"}), String.Join(" | ", Host.Messages))
         Assert.True(Host.ShowStartScreen())
-        Return CType(Host.ClassRep("veltemex"), veltemex)
+        Return CType(Host.ClassRep("veltemex"), Global.veltemex.veltemex)
     End Function
 
     Function Said(kind As String, msgid As String) As Boolean
@@ -70,7 +71,7 @@ Friend Class App
     ''' a new process: the defaults, then the Shared initialisers.
     ''' </summary>
     Private Shared Sub FreshProcess()
-        For Each a As [Assembly] In {GetType(veltemex).Assembly, GetType(s10cisaddon.addon).Assembly}
+        For Each a As [Assembly] In {GetType(Global.veltemex.veltemex).Assembly, GetType(Global.s10cisaddon.addon).Assembly}
             For Each t As Type In a.GetTypes()
                 If t.ContainsGenericParameters Then Continue For
                 For Each f As FieldInfo In t.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)

@@ -28,7 +28,7 @@ Public Class JobTests
     Sub Administrator_issues_a_ticket_kept_encrypted_and_locking_it_refuses_the_logon()
         Using a As New App()
             Dim key As String = a.IssueTicket()
-            Assert.InRange(key.Length, 8, 10)
+            Assert.Matches("^[a-z]{8,10}$", key)
             Assert.True(a.Said("info", "INFO_TICKET_CREATED"))
             Dim stored As String = File.ReadAllText(a.Disk("config/tickets/tickets.cis"))
             Assert.DoesNotContain(key, stored)
@@ -194,20 +194,6 @@ Public Class JobTests
             Assert.Equal("0000004711=100001;0000004712=100001", visit.contacts)
             Assert.True(a.Host.Call("veltemex.calendar_event_delete", "#1"))
             Assert.True(visit.is_deleted)
-        End Using
-    End Sub
-
-    <Fact>
-    Sub Reports_tab_lists_the_add_on_reports_for_the_current_customer()
-        Using a As New App()
-            Dim v As veltemex = a.Start()
-            v.kunnr = "0000100001"
-            Assert.True(a.Host.Call("veltemex.on_init_menu_reports"))
-            Assert.Equal({"SALES1", "SALES2", "PRICING", "CREDIT", "CHANGES", "TIME", "COMPLAINTS", "BILLING"}, v.reports.Cast(Of report).Select(Function(r) r.id).ToArray())
-            Assert.True(v.report_current_customer)
-            Assert.Equal("0000100001", v.kunnr_reports)
-            Assert.True(a.Host.Call("veltemex.executereport", "SALES1"))
-            Assert.True(a.Said("info", "NO_CUSTOMER_SELECTED"))
         End Using
     End Sub
 

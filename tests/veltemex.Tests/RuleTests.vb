@@ -61,14 +61,18 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Sub New_visit_inquiry_and_order_stop_without_the_customers_sales_area_from_the_erp()
+    Sub New_visit_inquiry_lead_offer_and_order_stop_without_the_customers_sales_area_from_the_erp()
         Using a As New App()
+            File.AppendAllText(a.Disk("config/config.ini"), vbLf & "leads_inquirytype ZL" & vbLf)
             Dim v As veltemex = a.Start()
             v.kunnr = "0000100001"
-            For Each button As String In {"new_customer_visit", "new_inquiry", "new_order"}
+            v.inquirytype = "ZL"
+            For Each button As String In {"new_customer_visit", "new_inquiry", "new_offer", "new_order"}
                 Assert.False(a.Host.Call("veltemex." & button))
             Next
-            Assert.Equal(3, a.Host.Messages.Where(Function(m) m.Text = "ERROR_VISIT_SALESUNIT(1000, 10, 00)").Count())
+            Assert.Equal(4, a.Host.Messages.Where(Function(m) m.Text = "ERROR_VISIT_SALESUNIT(1000, 10, 00)").Count())
+            Assert.Equal("0000100001", v.sapknvv.kunnr)
+            Assert.Equal("ZL", v.inquirytype)
             Assert.Equal({"veltemex.menu_tiles"}, a.Host.Screens)
         End Using
     End Sub

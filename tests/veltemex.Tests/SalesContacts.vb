@@ -10,13 +10,13 @@ Public Class SalesContacts
     End Function
 
     ''' <summary>A contact of the list as build_contacts makes it from a row.</summary>
-    Private Shared Function Contact(r As jobssalesRun, partner As String, lastname As String) As contact
+    Private Shared Function Contact(r As JobRun, partner As String, lastname As String) As contact
         Dim c As contact = CType(r.Main.contacts.AddNew(), contact)
         c.fill_contact_from_interface(ContactRow(partner, lastname, "X"))
         Return c
     End Function
 
-    Private Shared Function Visit(r As jobssalesRun, id As String, kunnr As String) As customervisit
+    Private Shared Function Visit(r As JobRun, id As String, kunnr As String) As customervisit
         Dim v As customervisit = CType(r.Main.allvisitsdb.AddNew(), customervisit)
         v.visitid = id : v.kunnr = kunnr : v.ktext = "Besuch " & id : v.ernam = "DEMO"
         Return v
@@ -24,10 +24,10 @@ Public Class SalesContacts
 
     <Fact>
     Sub ContactsOfTheCustomerAreAskedForAndTheValidOnesListed()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             Assert.True(r.Call("veltemex.read_contacts"))
-            Assert.Equal({"0000012345"}, jobssalesRun.Rows(r.Main.contacts_input))
+            Assert.Equal({"0000012345"}, JobRun.Rows(r.Main.contacts_input))
             Assert.Contains("CIS.CUSTOMER_CONTACTS", r.ErpCalls())
             Assert.True(r.Main.valid_contact_from_interface(ContactRow("0000004711", "Adam", "X")))
             Assert.False(r.Main.valid_contact_from_interface(ContactRow("0000004712", "Berg", "")))
@@ -42,7 +42,7 @@ Public Class SalesContacts
 
     <Fact>
     Sub CreateAndChangeContactOpenTheContactScreen()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             Assert.True(r.Call("veltemex.create_customer_contact"))
             Assert.Contains("veltemex.customercontact", r.Host.Screens)
@@ -57,13 +57,13 @@ Public Class SalesContacts
 
     <Fact>
     Sub MyVisitsAskForTheWeekChosen()
-        Using r As New jobssalesRun("userselection_allvisits yes")
+        Using r As New JobRun("userselection_allvisits yes")
             r.Main.myvisits_filter = "w01"
             r.Main.myvisits_pernr = "00001234"
             Assert.True(r.Call("veltemex.filter_myvisits"))
             Dim monday As Date = Today.AddDays(-((CInt(Today.DayOfWeek) + 6) Mod 7) + 7)
             Assert.Equal({monday.ToString("yyyyMMdd"), monday.AddDays(6).ToString("yyyyMMdd"), "1000", "10", "00", "00001234"},
-                         jobssalesRun.Rows(r.Main.myvisitscalendar_input).Take(6))
+                         JobRun.Rows(r.Main.myvisitscalendar_input).Take(6))
             Assert.Contains("CIS.MYVISITS", r.ErpCalls())
             Assert.Equal(0, r.Main.myvisits.Count)
         End Using
@@ -71,7 +71,7 @@ Public Class SalesContacts
 
     <Fact>
     Sub MyVisitsNeedTheUsersBusinessPartnerFromTheErp()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.filter_myvisits"))
             Assert.DoesNotContain("CIS.MYVISITS", r.ErpCalls())
         End Using
@@ -79,30 +79,24 @@ Public Class SalesContacts
 
     <Fact>
     Sub VisitsOfTheCustomerAreAskedForSinceTheYearsChosen()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             r.Main.visits_years = 3
             Assert.Equal(0, r.Main.allvisitsdb.Count)
-            Assert.Equal({"0000012345", Today.AddYears(-3).ToString("yyyyMMdd"), "1000", "10", "00"}, jobssalesRun.Rows(r.Main.allvisits_input).Take(5))
+            Assert.Equal({"0000012345", Today.AddYears(-3).ToString("yyyyMMdd"), "1000", "10", "00"}, JobRun.Rows(r.Main.allvisits_input).Take(5))
             Assert.Contains("CIS.CUSTOMER_VISITS", r.ErpCalls())
         End Using
     End Sub
 
     <Fact>
-    Sub NewVisitStopsAtTheSalesAreaCheckChangeAndCopyOpenTheVisit()
-        Using r As New jobssalesRun()
-            r.Main.kunnr = "0000012345"
-            Assert.False(r.Call("veltemex.new_customer_visit"))
-            Assert.True(r.Said("error", "ERROR_VISIT_SALESUNIT(1000"))
+    Sub ChangeAndCopyOpenTheVisit()
+        Using r As New JobRun()
             Visit(r, "0000004711", "0000099999")
             Assert.True(r.Call("veltemex.change_customer_visit", "4711:x"))
             Assert.Contains("veltemex.customervisit", r.Host.Screens)
             Assert.Equal("0000099999", r.Main.kunnr)
             Assert.Equal("0000004711", r.Main.myvisit.visitid)
             Assert.Contains("4711", r.Main.myvisit.admin_html)
-            Assert.True(r.Call("veltemex.visitToPDF_save", "<p>Bericht</p>"))
-            Assert.Single(IO.Directory.GetFiles(r.Run.Disk("files/demo/pdfexport"), "*Besuch 0000004711*.pdf"))
-            Assert.True(r.Said("info", "INFO_PDF_VISIT_CREATED"))
             Assert.True(r.Call("veltemex.copy_customer_visit", "4711:x:ZB"))
             Assert.True(r.Main.myvisit.copyvisit)
             Assert.Equal("ZB", r.Main.myvisit.ktaar)

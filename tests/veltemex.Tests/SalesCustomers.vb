@@ -17,7 +17,7 @@ Public Class SalesCustomers
     End Function
 
     ''' <summary>My customers of the start, read at once (the ERP gives none), then three of them put in.</summary>
-    Private Shared Function ThreeCustomers(r As jobssalesRun) As Folder
+    Private Shared Function ThreeCustomers(r As JobRun) As Folder
         Dim all As Folder = r.Main.mycustomers_all
         Customer(all, "0000000001", "Adler", "10115")
         Customer(all, "0000000002", "Bauer", "80331", "DE.09")
@@ -27,12 +27,12 @@ Public Class SalesCustomers
 
     <Fact>
     Sub CustomerSearchAsksTheErpWithTheInput()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Host.Input("veltemex.sapkna1_search.name", "meier")
             r.Host.Input("veltemex.sapkna1_search.country", "de")
             r.Host.Input("veltemex.sapkna1_search.selcount", "0")
             Assert.True(r.Call("veltemex.search"))
-            Dim sent As List(Of String) = jobssalesRun.Rows(r.Main.rfc_input)
+            Dim sent As List(Of String) = JobRun.Rows(r.Main.rfc_input)
             Assert.Equal({"1000", "10", "00", "MEIER", "", "", "DE"}, sent.Take(7))
             Assert.Equal("1", sent(9))
             Assert.Equal(14 + 2 * 10 + 5, sent.Count)
@@ -43,11 +43,11 @@ Public Class SalesCustomers
 
     <Fact>
     Sub MyCustomersAskTheErpForTheUsersListAndTheCurrentCustomer()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             Assert.Equal(0, r.Main.mycustomers_all.Count)
             Assert.Equal({"CIS.MYCUSTOMERS", "CIS.MYCUSTOMERSINFO"}, r.ErpCalls())
-            Dim sent As List(Of String) = jobssalesRun.Rows(r.Main.mycustomers_input)
+            Dim sent As List(Of String) = JobRun.Rows(r.Main.mycustomers_input)
             Assert.Equal({"1000", "10", "00"}, sent.Skip(4).Take(3))
             Assert.Equal("0000012345", sent.Last())
             Assert.Equal("all", r.Main.mycustomers_filter)
@@ -56,7 +56,7 @@ Public Class SalesCustomers
 
     <Fact>
     Sub MyCustomersArePagedAndFiltered()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.on_init_menu_suche"))
             Dim m As veltemex = r.Main
             ThreeCustomers(r)
@@ -77,7 +77,7 @@ Public Class SalesCustomers
 
     <Fact>
     Sub VisitFiltersOfMyCustomersGoByThePreviousAndNextVisit()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.on_init_menu_suche"))
             Dim m As veltemex = r.Main
             Dim all As Folder = ThreeCustomers(r)
@@ -101,13 +101,13 @@ Public Class SalesCustomers
 
     <Fact>
     Sub PerformanceAsksForTheRevenuesOfTheCustomersAndAddsTheAverage()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.on_init_menu_suche"))
             ThreeCustomers(r)
             r.Main.build_mycustomers_complete()
             Assert.True(r.Call("veltemex.build_performance"))
             Assert.Equal({"CIS.PERFORMANCE_SALES", "CIS.PERFORMANCE_VISITS", "CIS.PERFORMANCE_COMPLAINTS"}, r.ErpCalls().Skip(2))
-            Dim sent As List(Of String) = jobssalesRun.Rows(r.Main.performance_sales_input)
+            Dim sent As List(Of String) = JobRun.Rows(r.Main.performance_sales_input)
             Assert.Equal({"1000", "10", "00"}, sent.Take(3))
             Assert.Equal({"0000000001", "0000000002", "0000000003"}, sent.Skip(4))
             Assert.Equal(4, r.Main.mycustomers_performance_all.Count)
@@ -118,7 +118,7 @@ Public Class SalesCustomers
 
     <Fact>
     Sub AbcClassesFollowTheCumulativeRevenueShare()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Dim f As Folder = r.Main.mycustomers_performance_all
             For Each revenue As Integer In {20, 50, 10, 20}
                 Customer(f, CStr(revenue), "R" & revenue, "1").revenue_12 = revenue
@@ -131,7 +131,7 @@ Public Class SalesCustomers
 
     <Fact>
     Sub MapListsTheChosenCustomersAndRoundTripStartsAtTheCompany()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             ThreeCustomers(r)
             r.Main.mycustomers_googlemap = "0000000003|0000000001"
             Assert.True(r.Call("veltemex.RequestMyCustomersGoogleMap"))
@@ -149,12 +149,12 @@ Public Class SalesCustomers
 
     <Fact>
     Sub MonitorStopsAtTheErpsTransactionCheck()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Assert.False(r.Call("veltemex.on_init_menu_monitor"))
             Assert.True(r.Said("error", "ERROR_NO_CUSTOMERNUMBER"))
             r.Main.kunnr = "0000012345"
             Assert.False(r.Call("veltemex.read_monitor_data"))
-            Assert.Equal({"VD03", "VAP3", "VA25", "VA05", "VC/2", "VC01N", "VA23", "VA01"}, jobssalesRun.Rows(r.Main.tcode_input))
+            Assert.Equal({"VD03", "VAP3", "VA25", "VA05", "VC/2", "VC01N", "VA23", "VA01"}, JobRun.Rows(r.Main.tcode_input))
             Assert.Contains("CIS.TCODE_AUTHORIZATION", r.ErpCalls())
             Assert.True(r.Said("error", "ERROR_TCODE_NOT_FOUND(VD03"))
         End Using
@@ -162,13 +162,13 @@ Public Class SalesCustomers
 
     <Fact>
     Sub BasicDataReadsTheCustomerAndSalesAreaChangeIsSaved()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             Assert.True(r.Call("veltemex.on_init_menu_basic"))
             Assert.True(r.Main.basic_loaded)
             Assert.Equal("0000012345", r.Main.kunnr_basic)
             Assert.True(r.Call("veltemex.build_salesareas"))
-            Assert.Equal({"1000", "10", "00"}, jobssalesRun.Rows(r.Main.rfc_input))
+            Assert.Equal({"1000", "10", "00"}, JobRun.Rows(r.Main.rfc_input))
             Assert.Contains("CIS.SALES_AREAS", r.ErpCalls())
             Assert.True(r.Call("veltemex.change_salesarea", "2000 / 20 / 01"))
             Assert.True(r.Said("info", "Vertriebsbereich 2000 / 20 / 01"))
@@ -179,10 +179,10 @@ Public Class SalesCustomers
 
     <Fact>
     Sub SalesStatisticsAskForTheYearsOfTheCustomer()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             Assert.Equal(0, r.Main.stats001periods_db.Count)
-            Dim sent As List(Of String) = jobssalesRun.Rows(r.Main.stats001_input)
+            Dim sent As List(Of String) = JobRun.Rows(r.Main.stats001_input)
             Dim start As String = New Date(Today.Year - 4, 1, 1).ToString("yyyyMMdd")
             Assert.Equal({"1000", "10", "00", "0000012345", start, "1000", "X"}, sent.Take(7))
             Assert.Contains("CIS.STATS001", r.ErpCalls())
@@ -191,7 +191,7 @@ Public Class SalesCustomers
 
     <Fact>
     Sub SalesStatisticsRowsGiveOneLinePerSwitchedOnFigure()
-        Using r As New jobssalesRun("snnn_ordercount no")
+        Using r As New JobRun("snnn_ordercount no")
             Dim row As simplestring = CType(r.Main.stats001_output.AddNew(), simplestring)
             row.content = String.Join(vbTab, {"V", "P", "T", "1.000,50", "2", "3", "4", "5", "10", "20", "30", "40", "50", "9", "9", "9", "9", "9"})
             r.Main.build_stats001()

@@ -19,18 +19,18 @@ Public Class SalesDocuments
 
     <Fact>
     Sub OrdersOfTheCustomerAreAskedForSinceTheMonthsChosen()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             r.Main.orders_years = "24"
             Assert.True(r.Call("veltemex.on_init_menu_orders"))
-            Assert.Equal({"0000012345", "A", "1000", "10", "00", Today.AddMonths(-24).ToString("yyyyMMdd"), "", ""}, jobssalesRun.Rows(r.Main.orders_input))
+            Assert.Equal({"0000012345", "A", "1000", "10", "00", Today.AddMonths(-24).ToString("yyyyMMdd"), "", ""}, JobRun.Rows(r.Main.orders_input))
             Assert.Contains("CIS.SALES_DOCUMENTS2", r.ErpCalls())
             Assert.True(r.Main.orders_loaded)
             Assert.Equal("0000012345", r.Main.kunnr_orders)
             r.Main.orders_years = "opencurryear"
             r.Main.kunnr_orders = ""
             Assert.True(r.Call("veltemex.read_orders"))
-            Assert.Equal({"B", Today.Year & "0101"}, {jobssalesRun.Rows(r.Main.orders_input)(1), jobssalesRun.Rows(r.Main.orders_input)(5)})
+            Assert.Equal({"B", Today.Year & "0101"}, {JobRun.Rows(r.Main.orders_input)(1), JobRun.Rows(r.Main.orders_input)(5)})
             r.Main.neworders_days = "30"
             Assert.Equal(0, r.Main.newordersdb.Count)
             Assert.Contains("CIS.NEW_ORDERS2", r.ErpCalls())
@@ -39,7 +39,7 @@ Public Class SalesDocuments
 
     <Fact>
     Sub DocumentListsAreFilteredByCreatorAndPersonAndSorted()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Dim m As veltemex = r.Main
             Order(m.allorders, "0000000001", "MEIER", 10)
             Order(m.allorders, "0000000002", "DEMO", 30)
@@ -61,9 +61,9 @@ Public Class SalesDocuments
 
     <Fact>
     Sub DocumentFlowOfAnOrderAndCallOffsOfAContractAreAskedFor()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.RequestInfo", "INCLUDE:OrderDocflow|VBELN:123"))
-            Assert.Equal({"0000000123"}, jobssalesRun.Rows(r.Main.orderpos_docflow_input))
+            Assert.Equal({"0000000123"}, JobRun.Rows(r.Main.orderpos_docflow_input))
             Assert.Contains("CIS.DOCUMENT_FLOW", r.ErpCalls())
             Assert.Equal("<div style='font-size:13px;'></div><br>", r.Main.order_docflow_html)
             Assert.Equal(1, r.Main.order_docflow_changelevel)
@@ -75,7 +75,7 @@ Public Class SalesDocuments
 
     <Fact>
     Sub PartnersAndConditionsStopAtTheSapGuiLogon()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Call("veltemex.RequestInfo", "INCLUDE:OrderPartners|VBELN:123")
             Assert.True(r.Said("info", NoSapGui))
             Assert.Equal(0, r.Main.order_partner.partner.Count)
@@ -88,20 +88,8 @@ Public Class SalesDocuments
     End Sub
 
     <Fact>
-    Sub NewDocumentsStopAtTheSalesAreaCheck()
-        Using r As New jobssalesRun()
-            r.Main.kunnr = "0000012345"
-            For Each method As String In {"new_inquiry", "new_offer", "new_order"}
-                Assert.False(r.Call("veltemex." & method))
-            Next
-            Assert.Equal(3, r.Host.Messages.Where(Function(x) x.Text.StartsWith("ERROR_VISIT_SALESUNIT(1000")).Count())
-            Assert.DoesNotContain(r.Host.Screens, Function(s) s.StartsWith("veltemex.customer"))
-        End Using
-    End Sub
-
-    <Fact>
     Sub ChangingAnOfferOrOrderStopsAtTheSapGui()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.kunnr = "0000012345"
             Assert.False(r.Call("veltemex.change_offer", "20000001"))
             Assert.True(r.Said("error", NoSapGui))
@@ -121,7 +109,7 @@ Public Class SalesDocuments
 
     <Fact>
     Sub OfferPdfIsWrittenToTheUsersExportFolder()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.offerpdf = "<h1>Angebot</h1>"
             r.Main.mycustomeroffer.vbeln = "20000001"
             r.Main.offer2pdf_both()
@@ -133,24 +121,24 @@ Public Class SalesDocuments
 
     <Fact>
     Sub ArchiveAndAttachmentsOfAnOfferAreAskedFor()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             r.Main.vbeln = "20000001"
             Assert.Equal(0, r.Main.offerarchive.Count)
-            Assert.Equal({"VBAK", "20000001", ""}, jobssalesRun.Rows(r.Main.attachments_input))
+            Assert.Equal({"VBAK", "20000001", ""}, JobRun.Rows(r.Main.attachments_input))
             Assert.Equal(0, r.Main.offerattachments.Count)
-            Assert.Equal({"20000001"}, jobssalesRun.Rows(r.Main.attachments_input))
+            Assert.Equal({"20000001"}, JobRun.Rows(r.Main.attachments_input))
             Assert.Equal({"CIS.LIST_ARCHIVEDOCUMENTS", "CIS.OFFER_ATTACHMENTS"}, r.ErpCalls())
         End Using
     End Sub
 
     <Fact>
     Sub AttachmentUploadOpensItsScreenAndDeleteReadsTheDocumentFirst()
-        Using r As New jobssalesRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.goto_upload_offerattachment", "VBELN:20000002"))
             Assert.Contains("veltemex.offerattachment", r.Host.Screens)
             Assert.Equal({"0020000002", "offer"}, {r.Main.myofferattachment.vbeln, r.Main.myofferattachment.objecttype})
             r.Call("veltemex.DeleteAttachment", "VBAK|20000002|DOC1")
-            Assert.Equal({"DOC1"}, jobssalesRun.Rows(r.Main.attachments_input))
+            Assert.Equal({"DOC1"}, JobRun.Rows(r.Main.attachments_input))
             Assert.Contains("CIS.READ_ATTACHMENT", r.ErpCalls())
             Assert.DoesNotContain("CIS.DELETE_ATTACHMENT", r.ErpCalls())
         End Using

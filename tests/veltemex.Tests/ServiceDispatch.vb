@@ -6,11 +6,11 @@ Public Class ServiceDispatch
 
     <Fact>
     Sub EquipmentAsksForMeasuringsAndReadsTheHistory()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Assert.True(r.Request("EquipmentMeasurings", "EQUNR:10000123"))
             Assert.Equal("000000000010000123", r.Main.equnr)
             Assert.Equal(0, r.Main.equipmentmeasurings.Count)
-            Assert.Equal({"000000000010000123"}, jobsserviceRun.Rows(r.Main.rfc_input))
+            Assert.Equal({"000000000010000123"}, JobRun.Rows(r.Main.rfc_input))
             Assert.True(r.Request("EquipmentHistory", "EQUNR:10000123", "AUFNR:4000123"))
             Assert.Equal("000000000010000123", r.Main.equipment_detail.equnr)
             Assert.Equal("4000123", r.Main.equipment_detail.parentaufnr)
@@ -20,7 +20,7 @@ Public Class ServiceDispatch
 
     <Fact>
     Sub ComplaintOpensWithTheConfiguredTypeAndChecksTheInput()
-        Using r As New jobsserviceRun("default QMART Q3")
+        Using r As New JobRun("default QMART Q3")
             r.Host.Input("veltemex.kunnr", "0000004711")
             Assert.True(r.Call("veltemex.create_customer_complaint"))
             Assert.Contains("veltemex.complaint", r.Host.Screens)
@@ -33,14 +33,14 @@ Public Class ServiceDispatch
             Assert.True(r.Call("veltemex.complaint.init_complaint"))
             Assert.Equal({"Q3", ""}, {r.Main.complaint.qmart, r.Main.complaint.qmtxt})
             Assert.True(r.Request("Complaint", "QMNUM:300012"))
-            Assert.Equal({"000000300012"}, jobsserviceRun.Rows(r.Main.complaint.viqmel_input3))
+            Assert.Equal({"000000300012"}, JobRun.Rows(r.Main.complaint.viqmel_input3))
             Assert.Equal({"CIS.COMPLAINT_DETAILS", "CIS.QMEL_LONGTEXT", "CIS.COMPLAINT_PARTNERS"}, r.ErpCalls().Skip(r.ErpCalls().Count - 3))
         End Using
     End Sub
 
     <Fact>
     Sub DispatchListSelectsTheOperationsAndSendsAnEvent()
-        Using r As New jobsserviceRun("service_werks 1100")
+        Using r As New JobRun("service_werks 1100")
             Assert.True(r.Call("veltemex.on_init_menu_serviceorder"))
             Assert.Equal("CD", r.Main.myservice.opsinterval)
             Assert.Equal(0, r.Main.myservice.operations.Count)
@@ -49,14 +49,14 @@ Public Class ServiceDispatch
                         p & "longtextv=Termin beim Kunden" & vbCrLf & "Zufahrt Tor 2"})
             Assert.True(r.Call("veltemex.myservice.create_event"))
             Assert.Equal({"SM02", "10000042", "20270303", "080000", "20270303", "120000", "", "1100", "2", "Termin beim Kunden", "Zufahrt Tor 2"},
-                         jobsserviceRun.Rows(r.Main.myservice.rfc_input))
+                         JobRun.Rows(r.Main.myservice.rfc_input))
             Assert.Equal({"CIS.SERVICE_SELECT_OPERATIONS", "CIS.SERVICE_CREATE_EVENT"}, r.ErpCalls())
         End Using
     End Sub
 
     <Fact>
     Sub ServiceOrderDetailReadsTheLongTextsAndStartsAConfirmation()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Dim op As rs02 = r.Operation("4000123", "0010")
             op.aufpl = "1000456"
             op.aplzl = "00000002"
@@ -73,7 +73,7 @@ Public Class ServiceDispatch
 
     <Fact>
     Sub CompletingAnOperationNeedsARapportThenTheSapGui()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Dim op As rs02 = r.Operation("4000123", "0010")
             op.kunn2 = ""
             op.ltxa1 = "Wartung Pumpe"
@@ -91,7 +91,7 @@ Public Class ServiceDispatch
 
     <Fact>
     Sub AbsenceIsCheckedAgainstTheConfirmedTimes()
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234" & vbLf & "service_lstarholiday URL")
+        Using r As New JobRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234" & vbLf & "service_lstarholiday URL")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             Assert.Equal(4, r.Main.myservice.absencesinp.Count)
             r.Host.Run({"veltemex.myservice.absencesinp[0].isddymd=2027-03-01", "veltemex.myservice.absencesinp[0].isdz_sel=A1", "veltemex.myservice.absencesinp[0].learr=KRANK"})

@@ -1,18 +1,18 @@
 Imports veltemex
 Imports Xunit
 
-''' <summary>Jobs of group H (campaigns, customer lists, leads, reports), run from the start with input made here.</summary>
+''' <summary>Jobs of group H (campaigns, customer lists, reports; leads stop at the sales-area check, see RuleTests), run from the start with input made here.</summary>
 Public Class ServiceMarketing
 
     <Fact>
     Sub CampaignsAreCountedForTheConfiguredNamesAndReadInDetail()
-        Using r As New jobsserviceRun("campaigns sommer:CL1,herbst")
+        Using r As New JobRun("campaigns sommer:CL1,herbst")
             Assert.True(r.Call("veltemex.on_init_menu_campaigns"))
             Assert.Equal("M6", r.Main.allcampaigns_interval)
-            Assert.Equal({"SOMMER,HERBST"}, jobsserviceRun.Rows(r.Main.rfc_input))
+            Assert.Equal({"SOMMER,HERBST"}, JobRun.Rows(r.Main.rfc_input))
             Assert.Equal(0, r.Main.allcampaigns.Count)
             Assert.True(r.Request("Campaign", "CLINT:77", "KUNNR:4711"))
-            Assert.Equal({"77"}, jobsserviceRun.Rows(r.Main.mycampaign.rfc_input))
+            Assert.Equal({"77"}, JobRun.Rows(r.Main.mycampaign.rfc_input))
             Assert.Equal("0000004711", r.Main.mycampaign.kunnr)
             Assert.Equal({"CIS.CAMPAIGNS_COUNT", "CIS.CAMPAIGN_READ_DETAIL"}, r.ErpCalls())
         End Using
@@ -20,7 +20,7 @@ Public Class ServiceMarketing
 
     <Fact>
     Sub CustomerListIsCreatedWithDefaultsAndWritten()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.clist_goto_create"))
             Assert.Contains("veltemex.menu_clist_main", r.Host.Screens)
             Dim c As clist = r.Main.myclist
@@ -38,22 +38,12 @@ Public Class ServiceMarketing
     End Sub
 
     <Fact>
-    Sub LeadStopsAtTheSalesAreaCheckOfTheCustomer()
-        Using r As New jobsserviceRun("leads_inquirytype ZL,ZM")
-            r.Host.Run({"veltemex.kunnr=0000004711", "veltemex.inquirytype=ZL"})
-            Assert.False(r.Call("veltemex.new_inquiry"))
-            Assert.True(r.Said("error", "ERROR_VISIT_SALESUNIT(1000"))
-            Assert.Equal("0000004711", r.Main.sapknvv.kunnr)
-            Assert.DoesNotContain("veltemex.customerlead", r.Host.Screens)
-        End Using
-    End Sub
-
-    <Fact>
     Sub ReportOfTheAddonIsMadeForTheSelectedCustomersAndCached()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.on_init_menu_reports"))
             Dim ids As List(Of String) = r.Main.reports.Cast(Of report).Select(Function(x) x.id).ToList()
-            Assert.NotEmpty(ids)
+            Assert.Equal({"SALES1", "SALES2", "PRICING", "CREDIT", "CHANGES", "TIME", "COMPLAINTS", "BILLING"}, ids)
+            Assert.Equal("REPORT_SALES", CType(r.Main.reports(0), report).text)
             Assert.True(r.Call("veltemex.executereport", ids(0)))
             Assert.Equal(ids(0), r.Main.report_id)
             Assert.True(r.Said("info", "NO_CUSTOMER_SELECTED"))

@@ -6,7 +6,7 @@ Public Class ServiceMaterial
 
     <Fact>
     Sub MaterialSearchSelectsBySalesAreaAndText()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.doMaterialSearch", "schraube*" & vbTab & "maktg"))
             Assert.Equal("MAKTG", r.Main.material_searchtype)
             Assert.Equal("SPRAS = '" & r.Host.Session.SAPLanguageInt & "' AND VKORG = '1000' AND VTWEG = '10' AND MAKTG LIKE 'SCHRAUBE%'", r.Selects().Single())
@@ -18,9 +18,9 @@ Public Class ServiceMaterial
 
     <Fact>
     Sub MaterialDetailAsksForMaterialTextsAndStocks()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Assert.True(r.Request("Material", "MATNR:4711"))
-            Assert.Equal({"000000000000004711", "1000", "10"}, jobsserviceRun.Rows(r.Main.material.material_input))
+            Assert.Equal({"000000000000004711", "1000", "10"}, JobRun.Rows(r.Main.material.material_input))
             Assert.True(r.Said("info", "<br><div style='font-size:12pt; font-weight:normal;'>Material not found</div>"))
             Assert.True(r.Request("MaterialTexts", "MATNR:4711"))
             Assert.Contains("TEXTSTRING_TEXTE_LEER", r.Main.material.texts_html)
@@ -34,7 +34,7 @@ Public Class ServiceMaterial
 
     <Fact>
     Sub CustomerMaterialsAskForTheCustomersMaterialsAndOrders()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             r.Host.Input("veltemex.kunnr", "0000004711")
             Assert.True(r.Call("veltemex.on_init_menu_artikel"))
             Assert.True(r.Call("veltemex.UpdateMaterialFromOrders"))
@@ -49,14 +49,14 @@ Public Class ServiceMaterial
 
     <Fact>
     Sub MaterialOrderSendsTheFilledLinesAsPurchaseRequisition()
-        Using r As New jobsserviceRun("default CONFIG_SERVICE_CARPLANT 1100")
+        Using r As New JobRun("default CONFIG_SERVICE_CARPLANT 1100")
             Assert.True(r.Call("veltemex.on_init_menu_matres"))
             r.Host.Run({"veltemex.mymaterialorder.matnr3=4711", "veltemex.mymaterialorder.menge3=2,5", "veltemex.mymaterialorder.meins3=ST", "veltemex.mymaterialorder.rsdat3ymd=2027-01-15"})
             Assert.True(r.Call("veltemex.mymaterialorder.matres_check_reservation"))
             Dim o As materialorder = r.Main.mymaterialorder
             Assert.Equal("4711", o.matnr1)
             Assert.Equal("", o.matnr3)
-            Assert.Equal({"X", "", "", "", "", "000000000000004711" & vbTab & "2.50" & vbTab & "ST" & vbTab & "20270115"}, jobsserviceRun.Rows(o.rfc_input))
+            Assert.Equal({"X", "", "", "", "", "000000000000004711" & vbTab & "2.50" & vbTab & "ST" & vbTab & "20270115"}, JobRun.Rows(o.rfc_input))
             Assert.Equal({"CIS.MATERIAL_CREATE_BANF"}, r.ErpCalls())
             Assert.True(r.Said("info", "BANF_CHECK_OK"))
         End Using
@@ -64,7 +64,7 @@ Public Class ServiceMaterial
 
     <Fact>
     Sub ConsignmentPdfIsWrittenToTheTempFolder()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.consignations2PDF_display", "<h1>Konsignation</h1><p>4711 Schraube 12 ST</p>"))
             Dim pdf As String = IO.Directory.GetFiles(r.Run.Disk("temp"), "*.pdf").Single()
             Assert.StartsWith("TEXTSTRING_CONSIGNATIONS _", IO.Path.GetFileName(pdf))
@@ -75,7 +75,7 @@ Public Class ServiceMaterial
 
     <Fact>
     Sub AccountSelectsBalancesAndOpenItemsOfTheConfiguredCompanies()
-        Using r As New jobsserviceRun("openitembukrslist 1000, -2000" & vbLf & "openitemumskzlist A")
+        Using r As New JobRun("openitembukrslist 1000, -2000" & vbLf & "openitemumskzlist A")
             r.Host.Input("veltemex.kunnr", "0000004711")
             Assert.True(r.Call("veltemex.on_init_menu_faktura"))
             Dim y As String = (Date.Today.Year - 10).ToString()

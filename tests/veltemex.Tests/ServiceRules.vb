@@ -10,7 +10,7 @@ Public Class ServiceRules
     <InlineData("", "MAKTG", "' AND VKORG = '1000' AND VTWEG = '10'")>
     <InlineData("ab-12*", "MFRPN", "MFRPN LIKE 'AB-12%'")>
     Sub MaterialSearchBuildsTheClauseOfItsSearchType(text As String, type As String, ending As String)
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Assert.True(r.Call("veltemex.doMaterialSearch", text & vbTab & type))
             Assert.EndsWith(ending, r.Selects().Single())
         End Using
@@ -18,7 +18,7 @@ Public Class ServiceRules
 
     <Fact>
     Sub OpenItemsAreFilteredByOverdueDaysWithCreditsNegative()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             For Each x In {({"30", "S", "100"}), ({"10", "H", "30"}), ({"3", "S", "50"}), ({"0", "S", "7"})}
                 Dim b As bsid = CType(r.Main.openitems1.AddNew(), bsid)
                 b.duedays = CInt(x(0))
@@ -38,7 +38,7 @@ Public Class ServiceRules
 
     <Fact>
     Sub BalancePeriodsRunFromTheCarryForward()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Dim k As knc1 = CType(r.Main.allknc1.AddNew(), knc1)
             k.gjahr = "2026"
             k.bukrs = "1000"
@@ -57,7 +57,7 @@ Public Class ServiceRules
 
     <Fact>
     Sub DispatchListFiltersByStatusAndMarksTheSelectedOperation()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             For Each x In {({"0010", "new", "01"}), ({"0020", "acc", "02"}), ({"0030", "new", "03"})}
                 Dim op As rs02 = CType(r.Main.myservice.operationsdb.AddNew(), rs02)
                 op.vornr = x(0)
@@ -74,7 +74,7 @@ Public Class ServiceRules
 
     <Fact>
     Sub ListDatesFollowTheChosenInterval()
-        Using r As New jobsserviceRun()
+        Using r As New JobRun()
             Dim s As remoteservice = r.Main.myservice
             r.Host.Input("veltemex.myservice.listinterval", "CM")
             Assert.True(r.Call("veltemex.myservice.build_listdates"))
@@ -89,7 +89,7 @@ Public Class ServiceRules
     ''' <summary>Thursday 4 to Tuesday 9 March 2027 as a whole-day absence: the weekend splits it in two runs.</summary>
     <Fact>
     Sub AbsenceIsSplitIntoRunsOfWorkingDays()
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
+        Using r As New JobRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             r.Host.Run({"veltemex.myservice.absencesinp[0].isddymd=2027-03-04", "veltemex.myservice.absencesinp[0].ieddymd=2027-03-09", "veltemex.myservice.absencesinp[0].learr=KRANK"})
             Assert.True(r.Call("veltemex.myservice.check_absences"))
@@ -104,7 +104,7 @@ Public Class ServiceRules
     <InlineData("2027-03-04", "", "1200", "0800", "ABSENCES_WRONG_TIME")>
     <InlineData("2027-03-05", "2027-03-04", "A3", "", "ABSENCES_WRONG_TIME")>
     Sub AbsenceInputIsRefused(start As String, [end] As String, fromTime As String, toTime As String, msgid As String)
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
+        Using r As New JobRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             Dim row As String = "veltemex.myservice.absencesinp[0]."
             r.Host.Run({row & "isddymd=" & start, row & "ieddymd=" & [end], row & "isdz_sel=" & fromTime, row & "iedz_sel=" & toTime, row & "learr=KRANK"})
@@ -116,7 +116,7 @@ Public Class ServiceRules
 
     <Fact>
     Sub OverlappingAbsencesAreRefused()
-        Using r As New jobsserviceRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
+        Using r As New JobRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
             For Each x In {({"0", "A3"}), ({"1", "A2"})}
                 Dim row As String = "veltemex.myservice.absencesinp[" & x(0) & "]."
@@ -130,7 +130,7 @@ Public Class ServiceRules
 
     <Fact>
     Sub CampaignNamesMustBeUnique()
-        Using r As New jobsserviceRun("campaigns sommer,herbst:CL2,sommer")
+        Using r As New JobRun("campaigns sommer,herbst:CL2,sommer")
             Assert.False(r.Call("veltemex.on_init_menu_campaigns"))
             Assert.True(r.Said("error", "Duplicate campaign names in configuration:SOMMER,HERBST:CL2,SOMMER"))
             Assert.Empty(r.ErpCalls())

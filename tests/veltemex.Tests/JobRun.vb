@@ -4,13 +4,13 @@ Imports smaragdwork
 Imports veltemex
 
 ''' <summary>
-''' A run of the application for the material, finance, service and marketing jobs as the start
-''' makes it (see App): the root folder's copy with the run's config lines added, the logon of
-''' "demo" with the ticket the administrator issued, the start screen. From then on the host
-''' writes its trace to <see cref="Log"/>: among it the ERP calls and the table selects (with the
-''' statements the jobs built) that it could not make.
+''' A run of the application for the jobs of groups B to H as the start makes it (see App): the
+''' root folder's copy with the run's config lines added, the logon of "demo" with the ticket the
+''' administrator issued, the start screen. From then on the host writes its trace to
+''' <see cref="Log"/>: among it the ERP calls and the table selects (with the statements the jobs
+''' built) that it could not make.
 ''' </summary>
-Friend Class jobsserviceRun
+Friend Class JobRun
     Implements IDisposable
 
     Public ReadOnly Run As New App()
@@ -65,7 +65,7 @@ Friend Class jobsserviceRun
     End Function
 
     Function Said(kind As String, msgid As String) As Boolean
-        Return Host.Messages.Any(Function(m) m.Kind = kind AndAlso m.Text.Contains(msgid))
+        Return Run.Said(kind, msgid)
     End Function
 
     ''' <summary>An operation of the dispatch list as the ERP would have listed it.</summary>
