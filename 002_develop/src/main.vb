@@ -229,7 +229,8 @@ Sub load_tableviews()
    If di.Exists Then
     For Each fp In My.Computer.FileSystem.GetFiles(d + "\s10metadata", FileIO.SearchOption.SearchTopLevelOnly, "*.viewsettings.txt")
      v = tv.AddNew
-     v.build_from_file(project, fp)
+     ' Under Mono GetFiles gives "/" paths; build_from_file splits the path at "\".
+     v.build_from_file(project, fp.Replace("/", "\"))
     Next
    End If
   Next
@@ -254,7 +255,8 @@ Sub tableview_create()
  selfo.Clear()
  Try
   For Each f In My.Computer.FileSystem.GetDirectories(s, FileIO.SearchOption.SearchTopLevelOnly, New String() {"*"})
-   c = f.Substring(f.LastIndexOf("\") + 1)
+   ' Under Mono GetDirectories gives "/" paths: the class name follows the last separator of either kind.
+   c = f.Substring(f.Replace("/", "\").LastIndexOf("\") + 1)
 
   ' Each class's attributes are read into classattributes through selfo's object id. Only Folder
   ' attributes with a content class become choices. Errors on any class are skipped.

@@ -80,7 +80,7 @@ Public Class sapguisession
     Public Function GetField(name As String, Optional flag As Boolean = True) As String
         Dim value As String = ""
         fields.TryGetValue(name, value)
-        Return value
+        Return If(value, "")
     End Function
 
     ''' <summary>A cell of the screen's table control, row counted from 0.</summary>
@@ -102,7 +102,7 @@ Public Class sapguisession
     Public Function GetTableCell(table As String, row As Integer, column As String) As String
         Dim value As String = ""
         cells.TryGetValue(CellKey(table, row, column), value)
-        Return value
+        Return If(value, "")
     End Function
 
     ''' <summary>Whether the screen shows that cell; cell gets the cell's screen element. Without a screen: False.</summary>

@@ -27,6 +27,8 @@ Public Class HostOptions
     Public SapUserLogon As Boolean = False
     ''' <summary>Input history per "class.slot" (newest first), as the host keeps it per user.</summary>
     Public History As New List(Of KeyValuePair(Of String, String))
+    ''' <summary>Files uploaded through the browser: the path of each, by the name its upload field holds.</summary>
+    Public Uploads As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     ''' <summary>Where the host prints screens and messages; Nothing prints nothing.</summary>
     Public Out As TextWriter = Console.Out
     Public Verbose As Boolean = False
@@ -115,9 +117,11 @@ Public Class Host
         sessionObject = CType(NetObject(sessionRecord), NormeLor.session)
         c.Factory.session = sessionObject
         Directory.CreateDirectory(Path.Combine(RootPath, o.TempPath))
+        ' The host writes its own logs to RootPath\logs, where the code reads them (user.vb).
+        Directory.CreateDirectory(Path.Combine(RootPath, "logs"))
         Dim values As New Dictionary(Of String, Object) From {
             {"systemid", o.SystemId}, {"sessionid", "1"}, {"user", o.User}, {"password", If(o.Password, "")},
-            {"anonymous", o.Anonymous}, {"language", o.Language}, {"dateformat", o.DateFormat},
+            {"anonymous", o.Anonymous}, {"language", o.Language}, {"saplanguageint", SapLanguage(o.Language)}, {"dateformat", o.DateFormat},
             {"decimalseparator", o.DecimalSeparator}, {"rootpath", RootPath}, {"temppath", o.TempPath},
             {"lockpath", Path.Combine(RootPath, "lock")}, {"clientipaddress", "127.0.0.1"}, {"clienthostname", "localhost"},
             {"clientusername", o.User}, {"clienturl", "http://localhost/"}, {"clientuseragent", "smaragdwork stand-in"},
@@ -130,6 +134,24 @@ Public Class Host
         Next
         sessionRecord.Changed.Clear()
     End Sub
+
+    ''' <summary>
+    ''' SAP's one-letter language key of a session language ("de" gives "D", "en" "E"), as the host
+    ''' keeps it in the session's saplanguageint; "" for a language SAP has no key for.
+    ''' </summary>
+    Friend Shared Function SapLanguage(language As String) As String
+        Dim l As String = If(language, "").Trim().ToLowerInvariant()
+        If l.Length > 2 Then l = l.Substring(0, 2)
+        Dim keys As New Dictionary(Of String, String) From {
+            {"de", "D"}, {"en", "E"}, {"fr", "F"}, {"es", "S"}, {"it", "I"}, {"nl", "N"}, {"pt", "P"}, {"da", "K"},
+            {"sv", "V"}, {"fi", "U"}, {"no", "O"}, {"pl", "L"}, {"cs", "C"}, {"sk", "Q"}, {"hu", "H"}, {"ru", "R"},
+            {"tr", "T"}, {"el", "G"}, {"ja", "J"}, {"zh", "1"}, {"ko", "3"}, {"ar", "A"}, {"he", "B"}, {"hr", "6"},
+            {"sl", "5"}, {"ro", "4"}, {"bg", "W"}, {"uk", "8"}, {"sr", "0"}, {"th", "2"}, {"et", "9"}, {"lv", "Y"},
+            {"lt", "X"}, {"ms", "7"}, {"id", "i"}, {"ca", "c"}, {"is", "b"}, {"af", "a"}}
+        Dim k As String = Nothing
+        keys.TryGetValue(l, k)
+        Return If(k, "")
+    End Function
 
     Public ReadOnly Property Session As NormeLor.session
         Get
@@ -387,6 +409,8 @@ Public Class Host
         Settle(r, index, type)
         r.Values(index) = value
         r.Changed.Add(index)
+        ' A new session language takes its SAP language key along.
+        If r Is sessionRecord AndAlso r.Cls.SlotName(index).ToLowerInvariant() = "language" Then SetValue(r, SlotIndex(r.Cls, "saplanguageint"), SapLanguage(Convert.ToString(value)), "String")
     End Sub
 
     Friend Function IsNull(r As Record, index As Integer) As Boolean
@@ -700,6 +724,31 @@ Public Class Host
         Say(m.ToString())
     End Sub
 
+    ''' <summary>In verbose mode, the rows of a folder sent to the ERP: one line each, the first ten.</summary>
+    Friend Sub TraceRows(r As Record, attrno As Integer)
+        If Not Options.Verbose Then Return
+        Dim f As HostFolder = TryCast(Raw(r, attrno), HostFolder)
+        Dim n As Integer = If(f Is Nothing, 0, f.Items.Count)
+        If n = 0 Then Say("     | (no input rows)")
+        For k As Integer = 0 To Math.Min(n, 10) - 1
+            Dim item As Record = f.Items(k)
+            Say("     | " & String.Join(" ", item.Values.Where(Function(kv) kv.Value IsNot Nothing).OrderBy(Function(kv) kv.Key).Select(Function(kv) item.Cls.SlotName(kv.Key) & "=" & Show(kv.Value))))
+        Next
+        If n > 10 Then Say("     | ... " & n & " rows")
+    End Sub
+
+    ''' <summary>
+    ''' Where the host keeps a file uploaded through a field: it saves the upload in its temp folder
+    ''' and answers that path relative to the root, as the code joins it (RootPath\name) and links it.
+    ''' </summary>
+    Friend Function UploadedFile(name As String) As String
+        Dim source As String = Nothing
+        If name Is Nothing OrElse Not Options.Uploads.TryGetValue(name, source) Then Return ""
+        Dim relative As String = Path.Combine(Options.TempPath, Path.GetFileName(source))
+        File.Copy(source, Path.Combine(RootPath, relative), True)
+        Return relative.Replace("/"c, "\"c)
+    End Function
+
     ''' <summary>The host's message texts are not in the repository: the id and its parameters.</summary>
     Friend Function MessageText(msgid As String, pars As List(Of String)) As String
         If pars.Count = 0 Then Return If(msgid, "")
@@ -834,13 +883,20 @@ Public Class Host
                 c = c.Substring(0, par)
             End If
             Dim ok As Boolean = [Call](c, parameter)
-            Dim method As String = c.Substring(c.LastIndexOf("."c) + 1).ToLowerInvariant()
-            If Not ok AndAlso (method = "on_logon" OrElse method = "logon") Then
+            If Not ok AndAlso IsLogon(c) Then
                 Say("== logon refused")
                 Return False
             End If
         Next
         Return True
+    End Function
+
+    ''' <summary>Whether a command calls a logon method (on_logon, logon): the host's logon step.</summary>
+    Public Shared Function IsLogon(command As String) As Boolean
+        Dim c As String = command.Split("("c)(0)
+        If c.Contains("=") Then Return False
+        Dim method As String = c.Substring(c.LastIndexOf("."c) + 1).ToLowerInvariant()
+        Return method = "on_logon" OrElse method = "logon"
     End Function
 
     ''' <summary>Prints the slots the run changed, record by record.</summary>

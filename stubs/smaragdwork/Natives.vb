@@ -897,7 +897,11 @@ Friend Module Natives
         Return Bstr(H.ActionParameter)
     End Function
     Function S10uploadfilename(rds As IntPtr, name As IntPtr) As IntPtr
-        Return Bstr("")
+        Try
+            Return Bstr(H.UploadedFile(Str(name)))
+        Catch e As Exception
+            Fault("S10uploadfilename", e) : Return Bstr("")
+        End Try
     End Function
     Function S10errormessageint(rds As IntPtr, text As IntPtr, explanation As IntPtr) As Boolean
         H.AddMessage("error", Str(text), Str(explanation))
@@ -998,6 +1002,11 @@ Friend Module Natives
     End Function
     Function S10rfc_request(rds As IntPtr, type As IntPtr, name As IntPtr, inrds As IntPtr, intattrno As Integer, outrds As IntPtr, outattrno As Integer, deferred As Boolean, id As IntPtr) As Boolean
         H.Trace("ERP call " & Str(name) & " (no connection)")
+        Try
+            H.TraceRows(Rec(inrds), intattrno)
+        Catch e As Exception
+            Fault("S10rfc_request", e)
+        End Try
         Return False
     End Function
     Function S10rfc_resolve(rds As IntPtr, folderrds As IntPtr, folderattrno As Integer) As Boolean

@@ -5,7 +5,11 @@
 '   smaragdwork.exe --root <folder> --assembly <dll> [--user u] [--password p] [--language l]
 '       [--dateformat f] [--decimalseparator s] [--logonoptions "a=1;b"] [--temp folder-in-root]
 '       [--system id] [--anonymous] [--sapuserlogon] [--history class.slot=value] [--verbose]
-'       class.method | class.method(actionparameter) | class.slot=value ...
+'       [--upload name=file] class.method | class.method(actionparameter) | class.slot=value ...
+'   The commands up to the last logon method (on_logon, logon) are the logon step; then the host
+'   shows the start screen that logon chose, and the commands after it are the user's actions.
+'   --upload hands the host a file uploaded through a field that holds name (type the name into
+'   the field's slot, e.g. veltemex.myclist.ufilename=name).
 '   A class names the class's one object; a path reaches further, e.g. main.tree[0].on_click or
 '   veltemex.ticket.username=demo. A logon method ending with an error message stops the run.
 '   smaragdwork.exe --entries <dll> ...    prints shim/entries.h for the Declares of the assemblies
@@ -48,6 +52,10 @@ Module Program
                     ' A path is kept in the host's Windows form, as the business code cuts paths at "\".
                     If Directory.Exists(v) OrElse File.Exists(v) Then v = Path.GetFullPath(v).Replace("/"c, "\"c)
                     o.History.Add(New KeyValuePair(Of String, String)(h.Substring(0, eq), v))
+                Case "--upload"
+                    Dim u As String = nextArg()
+                    Dim eq As Integer = u.IndexOf("="c)
+                    o.Uploads(u.Substring(0, eq)) = Path.GetFullPath(u.Substring(eq + 1))
                 Case Else
                     If a.StartsWith("--") Then
                         Console.Error.WriteLine("unknown option " & a)
@@ -67,8 +75,10 @@ Module Program
                 Console.WriteLine("   (shim entry not provided: " & n & ")")
             Next
         End If
-        Dim ok As Boolean = host.Run(commands)
+        Dim logon As Integer = commands.FindLastIndex(AddressOf Host.IsLogon)
+        Dim ok As Boolean = host.Run(commands.Take(logon + 1))
         If ok Then host.ShowStartScreen()
+        If ok Then ok = host.Run(commands.Skip(logon + 1))
         host.PrintChanges(Console.Out)
         Return If(ok, 0, 1)
     End Function
