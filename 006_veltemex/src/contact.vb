@@ -92,8 +92,10 @@ Public Class contact
     ''' </summary>
     Private Sub read_text_types()
         If tdidx_all.Count > 0 Then Exit Sub
-        Dim spras As String = ic.Session().SAPLanguageInt.Replace("'", "''")
-        tdidx_all.RfcDatabaseSelect("TDOBJECT = 'KNVK' AND TDSPRAS = '" & spras & "'")
+        tdidx_all.RfcDatabaseSelect("TDOBJECT = 'KNVK'")
+        For i As Integer = tdidx_all.Count - 1 To 0 Step -1
+            If CType(tdidx_all(i), ttxit).tdspras <> ic.Session().SAPLanguageInt Then tdidx_all.RemoveAt(i)
+        Next
     End Sub
 
 End Class

@@ -115,7 +115,7 @@ Public Class rs02
         Dim count As Integer = rfc_output.Count
         rfc_input.Clear()
         rfc_output.Clear()
-        If count > 0 Then ic.ErrorMessage("", "Order " & aufnr.TrimStart("0"c) & " " & vornr & " already has confirmations")
+        If count > 0 Then ic.ErrorMessage("ORDER_HAS_CONFIRMATIONS", aufnr.TrimStart("0"c) & " " & vornr)
     End Sub
 
     ''' <summary>
