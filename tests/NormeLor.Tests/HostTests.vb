@@ -47,7 +47,9 @@ Public Class HostTests
         Assert.Equal("TOO_MANY(7)", ex.msgtext)
 
         host.Messages.Clear()
+        host.Events.Clear()
         host.Call("tally.crash")
+        Assert.Equal({"database rollback (no connection)"}, host.Events.ToArray())
         Assert.Equal({"info", "log", "log"}, host.Messages.Select(Function(m) m.Kind).ToArray())
         Assert.Equal("Runtime exception in method: " & GetType(tally).FullName & ".crash", host.Messages(0).Text)
         Assert.Contains("broken", host.Messages(0).Explanation)
