@@ -117,33 +117,27 @@ Public Class customerorder
         zterm = sapgui.GetField("VBKD-ZTERM", False)
         dwerk = sapgui.GetField("RV45A-DWERK", False)
         bstkd = sapgui.GetField("VBKD-BSTKD", False)
-        Dim s_bstdk As String = sapgui.GetField("VBKD-BSTDK", False)
-        If s_bstdk = "" Then
-            Slot.bstdk.SetNull()
-            bstdkymd = ""
-        Else
-            bstdk = parseDate(s_bstdk)
-            bstdkymd = bstdk.ToString("yyyy-MM-dd")
-        End If
-        Dim s_ketdat As String = sapgui.GetField("RV45A-KETDAT", False)
-        If s_ketdat = "" Then
-            Slot.ketdat.SetNull()
-            ketdatymd = ""
-        Else
-            ketdat = parseDate(s_ketdat)
-            ketdatymd = ketdat.ToString("yyyy-MM-dd")
-        End If
-        Dim s_prsdt As String = sapgui.GetField("VBKD-PRSDT", False)
-        If s_prsdt = "" Then
-            Slot.prsdt.SetNull()
-            prsdtymd = ""
-        Else
-            prsdt = parseDate(s_prsdt)
-            prsdtymd = prsdt.ToString("yyyy-MM-dd")
-        End If
+        bstdkymd = read_date_from_screen(sapgui, "VBKD-BSTDK", slotindex_bstdk)
+        ketdatymd = read_date_from_screen(sapgui, "RV45A-KETDAT", slotindex_ketdat)
+        prsdtymd = read_date_from_screen(sapgui, "VBKD-PRSDT", slotindex_prsdt)
         netwr = sapgui.GetField("VBAK-NETWR", False)
         waerk = sapgui.GetField("VBAK-WAERK", False)
     End Sub
+
+    ''' <summary>
+    ''' A date field of the screen into the Date slot at index; returns it as "yyyy-MM-dd". An empty field nulls
+    ''' the slot and gives "".
+    ''' </summary>
+    Private Function read_date_from_screen(sapgui As guinet.sapguisession, field As String, index As Integer) As String
+        Dim text As String = sapgui.GetField(field, False)
+        If text = "" Then
+            ic.SlotByIndex(index).SetNull()
+            Return ""
+        End If
+        Dim d As Date = parseDate(text)
+        ic.DateByIndex(index) = d
+        Return d.ToString("yyyy-MM-dd")
+    End Function
 
     ''' <summary>
     ''' Copies the items of the overview table into positions (rows with a material and a

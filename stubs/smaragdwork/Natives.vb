@@ -306,6 +306,16 @@ Friend Module Natives
         Console.Error.WriteLine("[host] " & name & ": " & e.ToString())
     End Sub
 
+    ''' <summary>A typed slot write of the S10set...byindex entries: 1, or 0 after a fault.</summary>
+    Private Function Store(name As String, rds As IntPtr, index As Integer, value As Object, type As String) As Integer
+        Try
+            H.SetValue(Rec(rds), index, value, type)
+            Return 1
+        Catch e As Exception
+            Fault(name, e) : Return 0
+        End Try
+    End Function
+
     Private Function Params(ParamArray p() As IntPtr) As List(Of String)
         Dim l As New List(Of String)
         For Each x As IntPtr In p
@@ -342,12 +352,7 @@ Friend Module Natives
         End Try
     End Function
     Function S10setstringbyindex0(rds As IntPtr, index As Integer) As Integer
-        Try
-            H.SetValue(Rec(rds), index, "", "String")
-            Return 1
-        Catch e As Exception
-            Fault("S10setstringbyindex0", e) : Return 0
-        End Try
+        Return Store("S10setstringbyindex0", rds, index, "", "String")
     End Function
     Function S10setstringbyindex1(rds As IntPtr, index As Integer) As Integer
         Try
@@ -368,12 +373,7 @@ Friend Module Natives
         End Try
     End Function
     Function S10setintegerbyindex(rds As IntPtr, index As Integer, i As Integer) As Integer
-        Try
-            H.SetValue(Rec(rds), index, i, "Integer")
-            Return 1
-        Catch e As Exception
-            Fault("S10setintegerbyindex", e) : Return 0
-        End Try
+        Return Store("S10setintegerbyindex", rds, index, i, "Integer")
     End Function
     Function S10getdecimalbyindex(rds As IntPtr, index As Integer) As Decimal
         Try
@@ -383,12 +383,7 @@ Friend Module Natives
         End Try
     End Function
     Function S10setdecimalbyindex(rds As IntPtr, index As Integer, i As Decimal) As Integer
-        Try
-            H.SetValue(Rec(rds), index, i, "Decimal")
-            Return 1
-        Catch e As Exception
-            Fault("S10setdecimalbyindex", e) : Return 0
-        End Try
+        Return Store("S10setdecimalbyindex", rds, index, i, "Decimal")
     End Function
     Function S10getdoublebyindex(rds As IntPtr, index As Integer) As Double
         Try
@@ -398,12 +393,7 @@ Friend Module Natives
         End Try
     End Function
     Function S10setdoublebyindex(rds As IntPtr, index As Integer, i As Double) As Integer
-        Try
-            H.SetValue(Rec(rds), index, i, "Double")
-            Return 1
-        Catch e As Exception
-            Fault("S10setdoublebyindex", e) : Return 0
-        End Try
+        Return Store("S10setdoublebyindex", rds, index, i, "Double")
     End Function
     Function S10getdatebyindex(rds As IntPtr, index As Integer) As Double
         Try
@@ -428,12 +418,7 @@ Friend Module Natives
         End Try
     End Function
     Function S10setbooleanbyindex(rds As IntPtr, index As Integer, i As Boolean) As Integer
-        Try
-            H.SetValue(Rec(rds), index, i, "Boolean")
-            Return 1
-        Catch e As Exception
-            Fault("S10setbooleanbyindex", e) : Return 0
-        End Try
+        Return Store("S10setbooleanbyindex", rds, index, i, "Boolean")
     End Function
     Function S10getobjectbyindex(rds As IntPtr, index As Integer) As IntPtr
         Try
