@@ -3,7 +3,7 @@ Imports System.Web
 ''' <summary>
 ''' A customer visit (sales activity, VBKA). Lists and the calendar fill only the list fields;
 ''' read loads one visit with its texts and builds the HTML blocks of the visit view.
-''' contacts holds the attendees as "partner=name" entries joined by ";".
+''' contacts holds the attendees as "partner=customer" entries joined by ";".
 ''' </summary>
 Public Class customervisit
     Inherits S10_customervisit
@@ -44,14 +44,19 @@ Public Class customervisit
     End Sub
 
     ''' <summary>
-    ''' The attendees' names from contacts, one per line.
+    ''' The attendees' names, one per line: the contact of the session (the customer's contacts,
+    ''' then the calendar's) whose partner is the entry's partner, else the partner number.
     ''' </summary>
     Public Sub build_attendees_html()
         Dim sb As New System.Text.StringBuilder
         For Each entry As String In contacts.Split(";"c)
-            Dim parts() As String = entry.Split("="c)
-            If parts.Length < 2 OrElse parts(1).Trim = "" Then Continue For
-            sb.Append(HttpUtility.HtmlEncode(parts(1).Trim) & "<br>")
+            Dim partner As String = entry.Split("="c)(0).Trim.TrimStart("0"c)
+            If partner = "" Then Continue For
+            Dim name As String = partner
+            For Each c As contact In veltemex.mys10cis.contacts.Concat(veltemex.mys10cis.mycontactscalendar)
+                If c.partner.TrimStart("0"c) = partner Then name = c.fullname : Exit For
+            Next
+            sb.Append(HttpUtility.HtmlEncode(name) & "<br>")
         Next
         attendees_html = sb.ToString
     End Sub

@@ -105,4 +105,16 @@ Public Class SalesContacts
         End Using
     End Sub
 
+    ''' <summary>Attendees are "partner=customer" entries: shown by the name of the contact the session holds, else the number.</summary>
+    <Fact>
+    Sub VisitAttendeesAreShownByName()
+        Using r As New JobRun()
+            Contact(r, "0000004711", "Adam")
+            CType(r.Main.mycontactscalendar.AddNew(), contact).fill_contact_from_interface(ContactRow("0000004712", "Berg", "X"))
+            Visit(r, "0000004711", "0000012345").contacts = "4711=0000012345;0000004712=0000012345;4713=0000012345"
+            Assert.True(r.Call("veltemex.change_customer_visit", "4711:x"))
+            Assert.Equal("Eva Adam<br>Eva Berg<br>4713<br>", r.Main.myvisit.attendees_html)
+        End Using
+    End Sub
+
 End Class

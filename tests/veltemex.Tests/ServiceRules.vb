@@ -16,19 +16,24 @@ Public Class ServiceRules
         End Using
     End Sub
 
+    ''' <summary>Due: the baseline date plus the last term set; the days overdue choose the list, its total and the chart's bars.</summary>
     <Fact>
     Sub OpenItemsAreFilteredByOverdueDaysWithCreditsNegative()
         Using r As New JobRun()
-            For Each x In {({"30", "S", "100"}), ({"10", "H", "30"}), ({"3", "S", "50"}), ({"0", "S", "7"})}
+            For Each x In {({40, 10, 0, 0, "S", 100}), ({30, 5, 20, 0, "H", 30}), ({3, 0, 0, 0, "S", 50}), ({10, 14, 0, 10, "S", 7})}
                 Dim b As bsid = CType(r.Main.openitems1.AddNew(), bsid)
-                b.duedays = CInt(x(0))
-                b.shkzg = x(1)
-                b.dmbtr = CDec(x(2))
+                b.zfbdt = Date.Today.AddDays(-x(0))
+                b.zbd1t = x(1) : b.zbd2t = x(2) : b.zbd3t = x(3)
+                b.shkzg = x(4)
+                b.dmbtr = x(5)
             Next
             r.Main.openitems_selection = 8
             Assert.True(r.Call("veltemex.read_open_items"))
+            Assert.Equal({30, 10, 3, 0}, r.Main.openitems1.Cast(Of bsid).Select(Function(b) b.duedays))
             Assert.Equal(2, r.Main.openitems2.Count)
             Assert.Equal(70D, r.Main.openitems2_total)
+            Assert.True(r.Request("DiagramOverdueItems"))
+            Assert.Contains("charts/demo/diagram_", r.Main.diagram_html)
             r.Main.openitems_selection = -1
             Assert.True(r.Call("veltemex.read_open_items"))
             Assert.Equal(4, r.Main.openitems2.Count)
@@ -36,6 +41,7 @@ Public Class ServiceRules
         End Using
     End Sub
 
+    ''' <summary>The balance-years chart plots each year's sales, the sum of its periods.</summary>
     <Fact>
     Sub BalancePeriodsRunFromTheCarryForward()
         Using r As New JobRun()
@@ -46,6 +52,10 @@ Public Class ServiceRules
             k.um01s = 50D
             k.um01h = 30D
             k.um02h = 20D
+            k.um01u = 80D : k.um16u = 40D
+            Assert.True(r.Request("DiagramBalanceYears"))
+            Assert.Equal(120D, k.umxxu)
+            Assert.Contains("charts/demo/diagram_", r.Main.diagram_html)
             Assert.True(r.Request("BalancePeriods", "BALANCESGJAHR:2026", "BALANCESBUKRS:1000"))
             Dim p As List(Of knc1period) = r.Main.allperiods.Cast(Of knc1period).ToList()
             Assert.Equal(16, p.Count)
