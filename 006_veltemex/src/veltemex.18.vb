@@ -106,6 +106,14 @@ Partial Public Class veltemex
         End If
     End Sub
 
+    Public Sub offerToPDF_save()
+        offer2pdf_both()
+    End Sub
+
+    Public Sub offerToPDF_email()
+        offer2pdf_both(True)
+    End Sub
+
     Public Sub visitToPDF_save()
         Dim content As String = ic.ActionParameter()
         visit2pdf_both(content, "save")

@@ -146,6 +146,19 @@ Public Class MoreJobs
     End Sub
 
     <Fact>
+    Sub ConfigurationSaveCopiesTheUploadedLogoAndWritesTheCompany()
+        Using r As New JobRun()
+            File.WriteAllBytes(r.Run.Disk("logo.png"), {137, 80, 78, 71})
+            r.Host.Options.Uploads("logo.png") = r.Run.Disk("logo.png")
+            Assert.True(r.Call("veltemex.goto_administration"))
+            r.Host.Run({"user.mycisconfig.ufilename=logo.png", "user.mycisconfig.process_upload", "user.mycisconfig.firmenname=Muster GmbH"})
+            Assert.True(r.Call("user.mycisconfig.save"))
+            Assert.Equal({137, 80, 78, 71}, File.ReadAllBytes(r.Run.Disk("config/images/companylogo.png")))
+            Assert.Contains("firmenname Muster GmbH", File.ReadAllText(r.Run.Disk("config/company.ini")))
+        End Using
+    End Sub
+
+    <Fact>
     Sub SapGuiLogonTestUsesTheConnectionInTheEditor()
         Using r As New JobRun()
             r.Host.Input("user.mycisconfig.sapconnect", "qas")

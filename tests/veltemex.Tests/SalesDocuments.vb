@@ -108,14 +108,16 @@ Public Class SalesDocuments
     End Sub
 
     <Fact>
-    Sub OfferPdfIsWrittenToTheUsersExportFolder()
-        Using r As New JobRun()
-            r.Main.offerpdf = "<h1>Angebot</h1>"
-            r.Main.mycustomeroffer.vbeln = "20000001"
-            r.Main.offer2pdf_both()
+    Sub OfferPdfIsWrittenToTheUsersExportFolderAndItsMailStopsAtSmtp()
+        Using r As New JobRun("smtp_host localhost" & vbLf & "smtp_port 9" & vbLf & "smtp_username cis")
+            r.Host.Run({"veltemex.offerpdf=<h1>Angebot</h1>", "veltemex.mycustomeroffer.vbeln=20000001"})
+            Assert.True(r.Call("veltemex.offerToPDF_save"))
             Dim pdf As String = Assert.Single(Directory.GetFiles(r.Run.Disk("files/demo/pdfexport")))
             Assert.Contains("20000001", Path.GetFileName(pdf))
             Assert.True(r.Said("info", "INFO_PDF_OFFER_CREATED(20000001"))
+            Assert.False(r.Call("veltemex.offerToPDF_email"))
+            Assert.Equal(2, Directory.GetFiles(r.Run.Disk("files/demo/pdfexport")).Length)
+            Assert.True(r.Said("error", "Message could not be sent"))
         End Using
     End Sub
 
@@ -141,6 +143,20 @@ Public Class SalesDocuments
             Assert.Equal({"DOC1"}, JobRun.Rows(r.Main.attachments_input))
             Assert.Contains("CIS.READ_ATTACHMENT", r.ErpCalls())
             Assert.DoesNotContain("CIS.DELETE_ATTACHMENT", r.ErpCalls())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub UploadedAttachmentGoesToTheErpWithTheKeyAndContentAndTheListIsReadAgain()
+        Using r As New JobRun()
+            File.WriteAllBytes(r.Run.Disk("plan.pdf"), {37, 80, 0, 255})
+            r.Host.Options.Uploads("plan.pdf") = r.Run.Disk("plan.pdf")
+            Assert.True(r.Call("veltemex.goto_upload_offerattachment", "VBELN:20000002"))
+            r.Host.Run({"veltemex.myofferattachment.ufilename=plan.pdf", "veltemex.myofferattachment.title=Plan"})
+            Assert.True(r.Call("veltemex.myofferattachment.save_uploaded_file"))
+            Assert.Equal({"offer", "0020000002", "Plan", "plan.pdf", "4", "X", "037080000255"}, JobRun.Rows(r.Main.myofferattachment.rfc_input))
+            Assert.Equal({"CIS.WRITE_ATTACHMENT", "CIS.OFFER_ATTACHMENTS"}, r.ErpCalls().Distinct())
+            Assert.Equal("veltemex.offerattachment", r.Host.Screens.Last())
         End Using
     End Sub
 
