@@ -96,6 +96,7 @@ Sub build_project_tree()
   Exit Sub
  End Try
  ' The project's version file is compared with this workspace's version.
+ build_projectversion()
  If projectversion <> developmentversion Then
   ic.InfoMessage("UPDATE_REQUIRED", project, projectversion, developmentversion)
  End If
@@ -104,6 +105,7 @@ End Sub
 Sub open_class(newfoldername As String)
  Dim e As classeditor
  Dim z As Integer
+ newfoldername = newfoldername.Replace("/", "\") ' Mono's tree paths use "/", as in open_view
  ' A class that is already open is brought to front rather than opened in a second editor.
  For Each e In editors
   If Not e.isEmpty Then
@@ -575,7 +577,7 @@ Sub systemupdate()
 End Sub
 
 Public Shared Function FilesAreEqual(file1 As String, file2 As String) As Boolean
- If file1 = file2 Then
+ If String.Compare(file1, file2, True) = 0 Then
   Return True
  End If
  Dim fi1 As FileInfo = New FileInfo(file1)

@@ -51,6 +51,7 @@ Public Class testenv
         If scriptname = "" Then
             Return
         End If
+        build_scriptpath()
         If is_in_recorder_folder(scriptpath) = False Then
             Return
         End If
@@ -61,6 +62,7 @@ Public Class testenv
         If scriptname = "" Then
             Return
         End If
+        build_scriptpath()
         If is_in_recorder_folder(scriptpath) = False Then
             Return
         End If
@@ -80,6 +82,7 @@ Public Class testenv
         If scriptname.EndsWith(".js") = False Then
             scriptname = scriptname + ".js"
         End If
+        build_scriptpath()
         If is_in_recorder_folder(scriptpath) = False Then
             Return
         End If

@@ -27,32 +27,32 @@ Public Class transport
     End Sub
 
     Sub compare_directories(path1 As String, path2 As String)
-        If path1.EndsWith("\sessions") Then
+        If path1.EndsWith("\sessions", StringComparison.OrdinalIgnoreCase) Then
             Return
         End If
-        If path1.EndsWith("\users") Then
+        If path1.EndsWith("\users", StringComparison.OrdinalIgnoreCase) Then
             Return
         End If
-        If path1.EndsWith("\locks") Then
+        If path1.EndsWith("\locks", StringComparison.OrdinalIgnoreCase) Then
             Return
         End If
-        If path1.EndsWith("\rfccache") Then
+        If path1.EndsWith("\rfccache", StringComparison.OrdinalIgnoreCase) Then
             Return
         End If
-        If path1.EndsWith("\import") Then
+        If path1.EndsWith("\import", StringComparison.OrdinalIgnoreCase) Then
             Return
         End If
         If devobjects = False Then
-            If path1.EndsWith("\debug") Then
+            If path1.EndsWith("\debug", StringComparison.OrdinalIgnoreCase) Then
                 Return
             End If
-            If path1.EndsWith("\release") Then
+            If path1.EndsWith("\release", StringComparison.OrdinalIgnoreCase) Then
                 Return
             End If
-            If path1.EndsWith("\obj") Then
+            If path1.EndsWith("\obj", StringComparison.OrdinalIgnoreCase) Then
                 Return
             End If
-            If path1.EndsWith("\recorder") Then
+            If path1.EndsWith("\recorder", StringComparison.OrdinalIgnoreCase) Then
                 Return
             End If
         End If
@@ -70,38 +70,38 @@ Public Class transport
 
         fsis = di1.GetFileSystemInfos()
         For i = 0 To fsis.Length - 1
-            subpath1 = path1 + "\" + fsis(i).Name.ToLower
-            subpath2 = path2 + "\" + fsis(i).Name.ToLower
+            subpath1 = path1 + "\" + fsis(i).Name
+            subpath2 = path2 + "\" + fsis(i).Name
             If (fsis(i).Attributes And FileAttributes.Directory) Then
-                compare_directories(subpath1.ToLower, subpath2.ToLower)
+                compare_directories(subpath1, subpath2)
             Else
                 compare = True
-                If subpath1.EndsWith("programs\s10.ini") Then
+                If subpath1.EndsWith("programs\s10.ini", StringComparison.OrdinalIgnoreCase) Then
                     compare = False
                 End If
-                If subpath1.EndsWith("[content_types].xml") Then
+                If subpath1.EndsWith("[content_types].xml", StringComparison.OrdinalIgnoreCase) Then
                     compare = False
                 End If
-                If subpath1.EndsWith("programs\s10license.txt") Then
+                If subpath1.EndsWith("programs\s10license.txt", StringComparison.OrdinalIgnoreCase) Then
                     compare = False
                 End If
                 If devobjects = False Then
-                    If subpath1.EndsWith("template.html") Then
+                    If subpath1.EndsWith("template.html", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".vb") Then
+                    If subpath1.EndsWith(".vb", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".pdb") Then
+                    If subpath1.EndsWith(".pdb", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".suo") Then
+                    If subpath1.EndsWith(".suo", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".vbproj") Then
+                    If subpath1.EndsWith(".vbproj", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".sln") Then
+                    If subpath1.EndsWith(".sln", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
                 End If
@@ -137,39 +137,39 @@ Public Class transport
         End If
         fsis = di2.GetFileSystemInfos()
         For i = 0 To fsis.Length - 1
-            subpath1 = path1 + "\" + fsis(i).Name.ToLower
-            subpath2 = path2 + "\" + fsis(i).Name.ToLower
+            subpath1 = path1 + "\" + fsis(i).Name
+            subpath2 = path2 + "\" + fsis(i).Name
             If (fsis(i).Attributes And FileAttributes.Directory) Then
             Else
                 fi1 = New FileInfo(subpath1)
                 fi2 = New FileInfo(subpath2)
                 compare = True
-                If subpath1.EndsWith("programs\s10.ini") Then
+                If subpath1.EndsWith("programs\s10.ini", StringComparison.OrdinalIgnoreCase) Then
                     compare = False
                 End If
-                If subpath1.EndsWith("programs\s10license.txt") Then
+                If subpath1.EndsWith("programs\s10license.txt", StringComparison.OrdinalIgnoreCase) Then
                     compare = False
                 End If
-                If subpath1.EndsWith("[content_types].xml") Then
+                If subpath1.EndsWith("[content_types].xml", StringComparison.OrdinalIgnoreCase) Then
                     compare = False
                 End If
                 If devobjects = False Then
-                    If subpath1.EndsWith("template.html") Then
+                    If subpath1.EndsWith("template.html", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".vb") Then
+                    If subpath1.EndsWith(".vb", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".pdb") Then
+                    If subpath1.EndsWith(".pdb", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".suo") Then
+                    If subpath1.EndsWith(".suo", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".vbproj") Then
+                    If subpath1.EndsWith(".vbproj", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
-                    If subpath1.EndsWith(".sln") Then
+                    If subpath1.EndsWith(".sln", StringComparison.OrdinalIgnoreCase) Then
                         compare = False
                     End If
                 End If
@@ -196,7 +196,7 @@ Public Class transport
 
     Sub do_compare()
         tf.clear()
-        compare_directories(sourcesystem.ToLower, targetsystem.ToLower)
+        compare_directories(sourcesystem, targetsystem)
         tf.sort("filename")
     End Sub
 

@@ -55,12 +55,15 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub New_project_is_made_from_the_template_with_its_first_class()
+    Sub New_project_is_made_from_the_template_with_its_first_class_and_its_own_version()
         Using w As New Workbench()
             Dim m As main = w.Start()
             Assert.True(w.Host.Run({"main.menu_project_new", "main.newproject=alpha", "main.newprojectpath=" & w.Win("projects"), "main.save_new_project"}))
             Assert.True(w.Said("info", "PROJECT_SAVE_OK"))
             Assert.Equal(w.Win("projects/alpha"), m.project)
+            ' The template's version is the workbench's: no update is asked for.
+            Assert.Equal("2024.4.1", m.projectversion)
+            Assert.False(w.Said("info", "UPDATE_REQUIRED(" & w.Win("projects/alpha")))
             Dim ini As String = File.ReadAllText(w.Disk("projects/alpha/programs/s10.ini"))
             Assert.Contains("startscreen alpha.menu", ini)
             Assert.Contains("devassembly alpha", ini)
@@ -105,8 +108,9 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub Delta_transport_exports_a_zip_and_imports_it_with_a_backup()
+    Sub Delta_transport_exports_a_zip_and_imports_it_with_a_backup_keeping_the_case_of_names()
         Using w As New Workbench()
+            File.WriteAllText(w.Disk("projects/demo/classes/order/views.en/OrderList.html"), "<div></div>")
             Dim m As main = w.Start()
             Assert.True(w.Host.Run({"main.targetpath=" & w.Win("projects/live"), "main.menu_tools_delta_export"}))
             Assert.Contains("transport.export_parameters", w.Host.Screens)
@@ -119,10 +123,11 @@ Public Class JobTests
             Assert.Equal(zip, m.transport.dropdown_zipfilename)
             w.Host.Input("main.transport.zipfilename", zip)
             Assert.True(w.Click(m.transport, "do_import_show"))
-            Assert.Equal(5, m.transport.tf.Count)
+            Assert.Equal(6, m.transport.tf.Count)
             Assert.True(w.Click(m.transport, "do_import"))
             Assert.True(w.Said("info", "IMPORT_DONE"))
             Assert.Equal(File.ReadAllText(w.Disk("projects/demo/classes/order/order.class.txt")), File.ReadAllText(w.Disk("projects/live/classes/order/order.class.txt")))
+            Assert.Equal("<div></div>", File.ReadAllText(w.Disk("projects/live/classes/order/views.en/OrderList.html")))
             Assert.False(File.Exists(w.Disk("projects/live/import/" & zip)))
             Assert.True(File.Exists(w.Disk("projects/live/import/" & zip & ".bak")))
             Assert.True(File.Exists(w.Disk("projects/live/import/" & zip.Replace(".zip", ".uninstall.zip"))))
@@ -145,6 +150,33 @@ Public Class JobTests
             w.Host.Input("main.testenv.scripttext", "click(""order"");")
             Assert.True(w.Click(t, "save_script"))
             Assert.Equal("click(""order"");", File.ReadAllText(w.Disk("recorder/demo/customer.js")))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub Class_opened_from_its_tab_and_again_from_the_tree_stays_in_one_tab()
+        Using w As New Workbench()
+            Dim m As main = w.Start()
+            Assert.True(w.Host.Run({"main.menu_class_new", "main.newclassname=invoice", "main.save_new_class", "main.select_tab", "main.tree[0].build_subtree"}))
+            Assert.True(w.Click(Workbench.Node(CType(m.tree(0), treemain).nodetree, "invoice"), "on_click"))
+            Assert.Equal({"activatetab", "C1"}, {m.uicommand, m.tabid})
+            Assert.True(m.edit2.isEmpty)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub Recorder_reads_and_saves_the_script_of_the_name_given_each_time()
+        Using w As New Workbench()
+            Dim t As testenv = w.Start().testenv
+            Dim customer As String = File.ReadAllText(w.Disk("recorder/demo/customer.js"))
+            Assert.True(w.Host.Run({"main.menu_runtime_recorder", "main.testenv.save_script_as", "main.testenv.scriptname=order2", "main.testenv.scripttext=x", "main.testenv.dialog_save_script_as"}))
+            Assert.Equal("x", File.ReadAllText(w.Disk("recorder/demo/order2.js")))
+            Assert.True(w.Host.Run({"main.testenv.scriptname=customer.js", "main.testenv.read_script"}))
+            Assert.Equal(customer, t.scripttext)
+            ' A name that leads out of the recorder folder is refused.
+            Assert.True(w.Host.Run({"main.testenv.scriptname=../../escape.js", "main.testenv.dialog_save_script_as"}))
+            Assert.False(File.Exists(w.Disk("escape.js")))
+            Assert.Equal(customer, File.ReadAllText(w.Disk("recorder/demo/customer.js")))
         End Using
     End Sub
 

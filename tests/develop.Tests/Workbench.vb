@@ -8,7 +8,8 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' A run of the workbench as the start makes it: a copy of 002_develop/root in a temporary folder,
+''' A run of the workbench as the start makes it: a copy of 002_develop/root in a temporary folder
+''' (its name has capitals, as a user's path may),
 ''' the stand-in host on it with develop.dll, the user and the project from the input history.
 ''' </summary>
 Friend Class Workbench
@@ -18,7 +19,7 @@ Friend Class Workbench
     Public ReadOnly Host As Host
 
     Sub New(Optional project As String = "demo", Optional password As String = "s10")
-        Folder = Path.Combine(Path.GetTempPath(), "develop" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Folder = Path.Combine(Path.GetTempPath(), "Develop" & Guid.NewGuid().ToString("N").Substring(0, 8))
         CopyTree(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "root"), Folder)
         Dim o As New HostOptions With {.User = "administrator", .Password = password, .Out = Nothing}
         If project <> "" Then o.History.Add(New KeyValuePair(Of String, String)("main.project", Win("projects/" & project)))
