@@ -4,8 +4,10 @@
 ' records, their NormeLor wrappers and business objects (one Factory per class,
 ' SmaragdObject.OnCreate, Folder.OnCreate), fills the session record, calls parameterless
 ' business methods by name (SmaragdObject.CallByName), shows screens by running their on_init_
-' and on_enter_ methods, prints messages, and answers database and ERP calls as a host with no
-' connection. Tests use it in process through this class; the console program is a thin wrapper.
+' and on_enter_ methods, prints messages, hands a database read or update to the class's
+' DatabaseRead_/DatabaseUpdate_ method where it has one, and answers the other database and ERP
+' calls as a host with no connection. Tests use it in process through this class; the console
+' program is a thin wrapper.
 Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
@@ -440,16 +442,33 @@ Public Class Host
         If r.Wrapper Is Nothing OrElse index < 1 OrElse Not IsNull(r, index) Then Return
         Dim m As String = "build_" & r.Cls.SlotName(index)
         If Not HasMethod(r.Cls, m) Then Return
-        Dim key As String = r.Handle & ":" & index
-        If Not building.Add(key) Then Return
+        If CallOnce(r, m, r.Handle & ":" & index) AndAlso TypeOf Raw(r, index) Is HostFolder Then CType(Raw(r, index), HostFolder).IsNull = False
+    End Sub
+
+    ''' <summary>Runs a method by name unless it runs under the same key already (it reached itself again): False then.</summary>
+    Private Function CallOnce(r As Record, m As String, key As String) As Boolean
+        If Not building.Add(key) Then Return False
         Try
             Trace(r.Path() & "." & m)
             r.Wrapper.CallByName(m, -1)
-            If TypeOf Raw(r, index) Is HostFolder Then CType(Raw(r, index), HostFolder).IsNull = False
+            Return True
         Finally
             building.Remove(key)
         End Try
-    End Sub
+    End Function
+
+    ''' <summary>
+    ''' A database read or update of a record whose class has a DatabaseRead_/DatabaseUpdate_&lt;class&gt;
+    ''' method runs that method; the answer is the in-sync state the method reports (SetInSync).
+    ''' Without one, and for the record's own call inside its method, there is no database: False.
+    ''' </summary>
+    Friend Function DatabaseCall(r As Record, prefix As String, what As String) As Boolean
+        Dim m As String = prefix & r.Cls.Name
+        r.InSync = False
+        If HasMethod(r.Cls, m) AndAlso CallOnce(r, m, r.Handle & ":" & m) Then Return r.InSync
+        Trace(what & " (no connection)")
+        Return False
+    End Function
 
     ''' <summary>After input into a slot, the host runs its validate_&lt;slot&gt; method.</summary>
     Friend Sub AfterInput(r As Record, index As Integer)
@@ -731,10 +750,14 @@ Public Class Host
         Dim n As Integer = If(f Is Nothing, 0, f.Items.Count)
         If n = 0 Then Say("     | (no input rows)")
         For k As Integer = 0 To Math.Min(n, 10) - 1
-            Dim item As Record = f.Items(k)
-            Say("     | " & String.Join(" ", item.Values.Where(Function(kv) kv.Value IsNot Nothing).OrderBy(Function(kv) kv.Key).Select(Function(kv) item.Cls.SlotName(kv.Key) & "=" & Show(kv.Value))))
+            TraceRow(f.Items(k))
         Next
         If n > 10 Then Say("     | ... " & n & " rows")
+    End Sub
+
+    ''' <summary>In verbose mode, the slots of a record that hold a value: a row sent, a table read's key.</summary>
+    Friend Sub TraceRow(item As Record)
+        If Options.Verbose Then Say("     | " & String.Join(" ", item.Values.Where(Function(kv) kv.Value IsNot Nothing).OrderBy(Function(kv) kv.Key).Select(Function(kv) item.Cls.SlotName(kv.Key) & "=" & Show(kv.Value))))
     End Sub
 
     ''' <summary>

@@ -2,7 +2,8 @@
 ' repository) that the project binds with Declare ... Lib "smaragdwork.exe". Each one is a
 ' function here with the Declare's exact signature, registered with the native shim
 ' (shim/smaragdwork.c) through a delegate of that signature. The host's database and the ERP
-' cannot be had: their entries answer as a host with no connection does.
+' cannot be had: a database read or update goes to the class's own handler where it has one, the
+' other entries answer as a host with no connection does.
 Imports System.Globalization
 Imports System.Runtime.InteropServices
 
@@ -923,16 +924,22 @@ Friend Module Natives
 #Region "Database: no connection"
     Private Const NoDatabase As String = "No database connection (host stand-in)"
     Function S10db_read(rds As IntPtr, cache As Boolean) As Boolean
-        H.Trace("database read (no connection)")
-        Return False
+        Try
+            Return H.DatabaseCall(Rec(rds), "DatabaseRead_", "database read")
+        Catch e As Exception
+            Fault("S10db_read", e) : Return False
+        End Try
     End Function
     Function S10db_insert(rds As IntPtr) As Boolean
         H.Trace("database insert (no connection)")
         Return False
     End Function
     Function S10db_update(rds As IntPtr) As Boolean
-        H.Trace("database update (no connection)")
-        Return False
+        Try
+            Return H.DatabaseCall(Rec(rds), "DatabaseUpdate_", "database update")
+        Catch e As Exception
+            Fault("S10db_update", e) : Return False
+        End Try
     End Function
     Function S10db_delete(rds As IntPtr) As Boolean
         H.Trace("database delete (no connection)")
@@ -999,6 +1006,11 @@ Friend Module Natives
     End Function
     Function S10rfc_db_read(rds As IntPtr, cache As Boolean, deferred As Boolean, id As IntPtr) As Boolean
         H.Trace("ERP table read " & Cn(rds) & " (no connection)")
+        Try
+            H.TraceRow(Rec(rds))
+        Catch e As Exception
+            Fault("S10rfc_db_read", e)
+        End Try
         Return False
     End Function
     Function S10rfc_db_select(rds As IntPtr, command As IntPtr, deferred As Boolean, id As IntPtr) As Boolean

@@ -78,6 +78,21 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Sub Folder_cache_reads_back_the_folder_it_stored_and_not_under_another_key()
+        Using r As New JobRun()
+            Dim f As NormeLor.Folder = r.Main.rfc_input
+            CType(f.AddNew(), simplestring).content = "KG"
+            Assert.True(s10foldercache.Export(f, "meins"))
+            ' Late bound: Mono binds the host's entries when it compiles a method, this one before the host is up.
+            Dim c As Object = New s10foldercache
+            c.folderkey = "meins"
+            Assert.True(c.ic.DatabaseUpdate())
+            c.folderkey = "lgort"
+            Assert.False(c.ic.DatabaseRead(True))
+        End Using
+    End Sub
+
+    <Fact>
     Sub Christmas_entry_without_a_name_is_not_recorded()
         Using a As New App()
             Dim v As veltemex = a.Start()

@@ -90,6 +90,16 @@ Public Class ServiceDispatch
     End Sub
 
     <Fact>
+    Sub AcceptingAnOperationReadsTheStatusSchemeOfItsOrderType()
+        Using r As New JobRun()
+            r.Host.Run({"veltemex.myservice.myoperation.auart=SM02", "veltemex.myservice.myoperation.userstatcategory=new"})
+            Assert.False(r.Call("veltemex.myservice.accept_operation", "4000123:0010"))
+            Assert.Contains("(ERP table read t003o (no connection))" & Environment.NewLine & "     | auart=""SM02""", r.Log.ToString())
+            Assert.True(r.Said("error", "T003O: Operation scheme not found for order type SM02"))
+        End Using
+    End Sub
+
+    <Fact>
     Sub AbsenceIsCheckedAgainstTheConfirmedTimes()
         Using r As New JobRun("default /GUIXT/SIS002 8" & vbLf & "default MYPERNR 00001234" & vbLf & "service_lstarholiday URL")
             Assert.True(r.Call("veltemex.myservice.clear_absences"))
