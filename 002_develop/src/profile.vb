@@ -26,7 +26,7 @@ Public Class profile
           If line.StartsWith("//") Then
             cnt += 1
             ' The leading space marks a comment line, so save writes it back as it is.
-            arguments(" " & cnt.ToString) = line
+            arguments(" " & cnt.ToString("D10")) = line
           Else
             Dim key As String
             Dim value As String
@@ -46,6 +46,7 @@ Public Class profile
         reader.Close()
       End Using
     Catch ex As Exception
+      currentproject = Nothing
       Return False
     End Try
     Return True
