@@ -26,6 +26,7 @@ Public Class textelements
             Using sr As StreamReader = New StreamReader(filename)
                 Do
                     linefromfile = sr.ReadLine
+                    If linefromfile Is Nothing Then Exit Do
                     newtextitem = tab.addnew
                     newtextitem.mark = False
                     newtextitem.text = linefromfile
