@@ -215,6 +215,7 @@ Public Class transport
             ic.ErrorMessage("FILE_EXISTS_ALREADY", zipfilepath)
         End If
         Dim zip As ZipPackage = CType(Package.Open(zipfilepath, FileMode.Create, FileAccess.ReadWrite), ZipPackage)
+        Try
         Dim target As Uri
         Dim source As Uri
         Dim part As ZipPackagePart
@@ -237,7 +238,9 @@ Public Class transport
         Dim a As Encoding = Encoding.Default
         data = a.GetBytes(comment)
         part.GetStream.Write(data, 0, data.Length)
-        zip.Close()
+        Finally
+            zip.Close()
+        End Try
         fi = New FileInfo(zipfilepath)
         Dim sizeinkb As Integer = CInt((fi.Length + 512) / 1024)
         ic.InfoMessage("ZIP_FILE_WRITTEN", tf.count, zipfilepath, sizeinkb)
@@ -263,6 +266,7 @@ Public Class transport
         Dim importdirectoryname = Path.Combine(sourcesystem, "import")
         Dim zipfilepath = Path.Combine(importdirectoryname, zipfilename)
         Dim zip As ZipPackage = CType(Package.Open(zipfilepath, FileMode.Open, FileAccess.Read), ZipPackage)
+        Try
         tf.clear()
         Dim newfilename As String
         Dim fi As FileInfo
@@ -272,7 +276,7 @@ Public Class transport
             Dim zipstream As Stream = part.GetStream
             Dim buffer(-1) As Byte
             ReDim buffer(CInt(zipstream.Length - 1))
-            zipstream.Read(buffer, 0, zipstream.Length)
+            read_fully(zipstream, buffer)
             If newfilename = "\[mycomment].txt" Then
                 Dim a As Encoding = Encoding.Default
                 comment = a.GetString(buffer)
@@ -327,7 +331,9 @@ Public Class transport
             End If
         Next
         tf.sort("filename")
-        zip.Close()
+        Finally
+            zip.Close()
+        End Try
     End Sub
 
     Sub do_import()
@@ -339,6 +345,7 @@ Public Class transport
         Dim zipfilepath = Path.Combine(importdirectoryname, zipfilename)
         Dim zip As ZipPackage = CType(Package.Open(zipfilepath, FileMode.Open, FileAccess.Read), ZipPackage)
         Dim fi As FileInfo
+        Try
         For Each ci As filecompareinfo In tf
             If ci.exclude = False Then
                 fi = New FileInfo(sourcesystem + ci.filename)
@@ -352,7 +359,7 @@ Public Class transport
                     Dim zipstream As Stream = part.GetStream
                     Dim buffer(-1) As Byte
                     ReDim buffer(CInt(zipstream.Length - 1))
-                    zipstream.Read(buffer, 0, zipstream.Length)
+                    read_fully(zipstream, buffer)
                     Try
                         My.Computer.FileSystem.WriteAllBytes(fi.FullName, buffer, False)
                     Catch ex As Exception
@@ -362,7 +369,9 @@ Public Class transport
                 End If
             End If
         Next
-        zip.Close()
+        Finally
+            zip.Close()
+        End Try
         fi = New FileInfo(zipfilepath)
         fi.CopyTo(zipfilepath + ".bak", True)
         fi.Delete()
@@ -376,7 +385,7 @@ Public Class transport
     Sub generate_reverse_file()
         Dim importdirectoryname = Path.Combine(sourcesystem, "import")
         Dim zipfilepath = Path.Combine(importdirectoryname, zipfilename)
-        Dim reversepath = zipfilepath.Replace(".zip", ".uninstall.zip")
+        Dim reversepath = Path.ChangeExtension(zipfilepath, ".uninstall.zip")
         Dim reverse As ZipPackage = CType(Package.Open(reversepath, FileMode.Create, FileAccess.ReadWrite), ZipPackage)
         Dim sourcepath As String
         Dim target As Uri
@@ -402,6 +411,17 @@ Public Class transport
         data = a.GetBytes("U N I N S T A L L " + vbCrLf + comment)
         part.GetStream.Write(data, 0, data.Length)
         reverse.Close()
+    End Sub
+
+    Private Sub read_fully(stream As Stream, buffer() As Byte)
+        Dim offset As Integer = 0
+        While offset < buffer.Length
+            Dim count As Integer = stream.Read(buffer, offset, buffer.Length - offset)
+            If count = 0 Then
+                Exit While
+            End If
+            offset += count
+        End While
     End Sub
 
     Private Sub create_directory(path As String)
