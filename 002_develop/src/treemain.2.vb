@@ -101,9 +101,9 @@ Public Class treemain
                     Dim class_name As String = foldername.Substring(foldername.LastIndexOf("classes") + 8)
                     ' Example: "C:\app\classes\orders\views.web" gives "orders\views.web" after
                     ' skipping "classes" plus one separator, then "orders". The path must contain
-                    ' "views" after the class name, or Substring gets a negative length and
-                    ' throws.
-                    class_name = class_name.Substring(0, class_name.IndexOf("views") - 1)
+                    ' a separator and "views" after the class name, or Substring gets a negative
+                    ' length and throws.
+                    class_name = class_name.Substring(0, class_name.IndexOf(IO.Path.DirectorySeparatorChar & "views"))
 
                     nodef = CType(nodetree.AddNew, treemain)
                     nodef.nodestatus = 0
