@@ -112,6 +112,9 @@ Public Class tview
         Dim folderclass1 As IntPtr = Runtime.InteropServices.Marshal.StringToBSTR(folderclass)
         Dim into As IntPtr = Runtime.InteropServices.Marshal.StringToBSTR("classattributes")
         S10getclassattributes(tvobjectid, project, folderclass1, into)
+        Runtime.InteropServices.Marshal.FreeBSTR(project)
+        Runtime.InteropServices.Marshal.FreeBSTR(folderclass1)
+        Runtime.InteropServices.Marshal.FreeBSTR(into)
         selat.Clear()
         headcolor = ""
         For Each ades As ades In classattributes
@@ -270,7 +273,7 @@ Public Class tview
                 colselection = colselection + ele
             End If
         Next
-        If colselection = "" Then
+        If Not colselection.Contains(";@;") Then
             ic.ErrorMessage("VIEW_NO_FIELD_SELECTION")
         End If
         filename = folderpath + "\s10metadata"
@@ -481,17 +484,17 @@ Public Class tview
     ''' Removes the page, head, body and settings files. Each one is deleted only if it exists.
     ''' </summary>
     Sub delete_view()
-        Dim filename As String = projectpath + "\classes\" + classname + "\views." + ic.Session().Language + "\" + classname + "." + newviewname + ".html"
+        Dim filename As String = projectpath + "\classes\" + classname + "\views." + ic.Session().Language + "\" + classname + "." + viewname + ".html"
         Dim file As New FileInfo(filename)
         If file.Exists Then
             file.Delete()
         End If
-        filename = projectpath + "\classes\" + classname + "\views." + ic.Session().Language + "\" + classname + "." + newviewname + ".head.html"
+        filename = projectpath + "\classes\" + classname + "\views." + ic.Session().Language + "\" + classname + "." + viewname + ".head.html"
         file = New FileInfo(filename)
         If file.Exists Then
             file.Delete()
         End If
-        filename = projectpath + "\classes\" + classname + "\views." + ic.Session().Language + "\" + classname + "." + newviewname + ".body.html"
+        filename = projectpath + "\classes\" + classname + "\views." + ic.Session().Language + "\" + classname + "." + viewname + ".body.html"
         file = New FileInfo(filename)
         If file.Exists Then
             file.Delete()

@@ -170,18 +170,21 @@ Public Class MoreJobTests
             Dim m As main = w.Start()
             Assert.True(w.Host.Call("main.menu_view_tableview"))
             Dim views As List(Of tview) = m.tv.Cast(Of tview).OrderBy(Function(t) t.viewname).ToList()
+            Dim copy As tview = views(1)
+            ' The host's class reader fills classattributes; the stand-in leaves them as they are.
+            Dim d As ades = CType(copy.classattributes.AddNew(), ades)
+            d.name = "name" : d.type = "String"
             For Each v As tview In views
                 Assert.True(w.Click(v, "tv_copy"))
             Next
             Assert.Equal({"list.2", "list.4", "list.a.2"}, views.Select(Function(t) t.newviewname).ToArray())
-            Dim copy As tview = views(1)
             Assert.True(w.Click(copy, "continue_newviewfromfolder4"))
             Assert.Equal("list.4", copy.viewname)
             Assert.True(w.Click(copy, "generate_edittabview"))
             Assert.True(w.Said("info", "VIEW_CREATED(customer.list.4.html)"))
             Dim fn As String = w.Disk("projects/demo/classes/customer/s10metadata/list.4.viewsettings.txt")
-            ' Its columns come from the class's attributes, which the stand-in host gives none of.
-            Assert.StartsWith("A=tableview1;F=visitlist;C=visit;L=grid;H=300;v=2;", File.ReadAllText(fn))
+            ' Its columns are the class's attributes that the saved settings mark.
+            Assert.StartsWith("A=tableview1;F=visitlist;C=visit;L=grid;H=300;v=2;f=name;p=10;", File.ReadAllText(fn))
             ' Deleting the copy, once confirmed, removes its settings file.
             Assert.True(w.Click(copy, "tv_delete"))
             Assert.True(w.Click(copy, "delete_view"))
