@@ -299,6 +299,7 @@ Public Class Folder
             ' Every row, including the first, is preceded by the line delimiter, so the header is
             ' always the first piece.
             sb.Append(CStr(DELIMITER_LINE))
+            Dim firstfield As Boolean = True
             i = 1
             Do Until i <= 0
                 slot = entry.ic.SlotByIndex(i)
@@ -306,7 +307,8 @@ Public Class Folder
                     i = 0
                 Else
                     If slot.Type <> "Object" And slot.Type <> "Folder" Then
-                        If i > 1 Then sb.Append(CStr(DELIMITER_FIELD))
+                        If Not firstfield Then sb.Append(CStr(DELIMITER_FIELD))
+                        firstfield = False
                         If slot.IsNull = False Then sb.Append(slot.Value.ToString)
                     End If
                     i += 1
