@@ -396,6 +396,7 @@ Public Class Folder
             s.Append(CStr(DELIMITER_LINE))
 
             Dim j As Integer = 1
+            Dim firstfield As Boolean = True
             While j > 0
                 Dim field As Slot
                 field = entry.ic.SlotByIndex(j)
@@ -404,11 +405,12 @@ Public Class Folder
                     j = 0
                 Else
                     If Not field.Type = "Object" And Not field.Type = "Folder" Then
-                        ' The separator is written before every exported slot except slot 1. Three
-                        ' exported slots give a, sep, b, sep, c.
-                        If j > 1 Then
+                        ' The separator is written before every exported slot except the first
+                        ' exported one. Three exported slots give a, sep, b, sep, c.
+                        If Not firstfield Then
                             s.Append(CStr(DELIMITER_FIELD))
                         End If
+                        firstfield = False
                         ' A null field writes nothing between the delimiters. FromString turns
                         ' that back into SetNull.
                         If Not field.IsNull Then
