@@ -410,6 +410,7 @@ Public Class Folder
             End If
 
             result.Append(CStr(DELIMITER_LINE))
+            Dim firstfield As Boolean = True
 
             index = 1
             'first slot is Public _classname as String
@@ -421,7 +422,8 @@ Public Class Folder
                     If slot.Type <> "Object" And slot.Type <> "Folder" Then
                         ' Nulls are written as empty fields. For slots A = x, B null, C = 5 the
                         ' record is DELIMITER_LINE x DELIMITER_FIELD DELIMITER_FIELD 5.
-                        If index > 1 Then result.Append(CStr(DELIMITER_FIELD))
+                        If Not firstfield Then result.Append(CStr(DELIMITER_FIELD))
+                        firstfield = False
                         If Not slot.IsNull() Then result.Append(slot.Value.ToString)
                     End If
                     index += 1
@@ -435,8 +437,7 @@ Public Class Folder
         Dim lineas() As String = s.Split(DELIMITER_LINE)
         Dim Primera_Carpeta As String = ""
         Dim primera As Object = True
-        ' Clear runs before the header is checked, so a False return leaves the folder emptied
-        ' apart from the item added for the first record.
+        ' Clear runs before the header is checked, so a False return leaves the folder empty.
         Me.Clear()
         Dim slot As Slot
         Dim index, index2 As Integer
@@ -473,6 +474,7 @@ Public Class Folder
                     End While
 
                     If Primera_Carpeta <> texto.ToString.GetHashCode.ToString Then
+                        Me.RemoveAt(Me.Count - 1)
                         Return False
                     End If
                 End If

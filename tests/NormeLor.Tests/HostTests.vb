@@ -90,5 +90,6 @@ Public Class HostTests
         Assert.Equal(text, t.copies.ToString())
 
         Assert.False(t.copies.FromString("9" & text))
+        Assert.Equal(0, t.copies.Count)
     End Sub
 End Class
