@@ -30,12 +30,12 @@ Public Class MyWebClient
     ''' </summary>
     ''' <param name="address"></param>
     Protected Overrides Function GetWebRequest(ByVal address As System.Uri) As System.Net.WebRequest
-        ' Every request this client creates gets a fixed ten-minute timeout of 600000
-        ' milliseconds.
+        ' Every request this client creates gets the timeout property's value, or a
+        ' ten-minute timeout of 600000 milliseconds when none has been set.
         Const TIMEOUTMILLISECS As Integer = 600000 '10 minutes
         ' Late binding lets Timeout be set on whatever request type the base class returns.
         Dim w As Object = MyBase.GetWebRequest(address)
-        w.Timeout = TIMEOUTMILLISECS
+        w.Timeout = If(_timeout > 0, _timeout, TIMEOUTMILLISECS)
         Return w
     End Function
 
