@@ -272,7 +272,7 @@ Public Class RemoteSession
             Dim mycontentstring As String = get_response_string(response)
 
             ' The reply must begin with "ok:"; the remainder goes to S10inremote.
-            If mycontentstring.Substring(0, 3) = "ok:" Then
+            If mycontentstring.StartsWith("ok:") Then
                 Dim ptrIn2 As IntPtr = Marshal.StringToBSTR(mycontentstring.Substring(3))
                 bstr1 = Marshal.StringToBSTR(root)
                 status = S10inremote(bstr1, ptrIn2)
@@ -329,7 +329,7 @@ exit_:
         'UTF8-Codierung mit BOM beachten
         Dim mycontentstring As String = get_response_string(response).Trim
 
-        If mycontentstring.Substring(0, 3) = "ok:" Then
+        If mycontentstring.StartsWith("ok:") Then
             ' Reply entries are separated by ";", and only "imp:" and "msg:" entries are acted on.
             For Each part In mycontentstring.Substring(3).Split(New Char() {";"c})
                 part = part.Trim
@@ -362,6 +362,7 @@ exit_:
                 End If
             Next
         Else
+            AddMessage("E", "Remote execute failed", mycontentstring, 0)
             Me.Importlist.Clear()
             Return False
         End If
@@ -620,7 +621,7 @@ exit_:
                         Dim q As Object = part0.IndexOf("=")
                         If q > 0 Then
                             s = part0.Substring(0, q)
-                            colprops.Add(itemtype.GetProperty(s))
+                            colprops.Add(itemtype.GetProperty(s, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase))
                             value = HttpUtility.UrlDecode(part0.Substring(q + 1))
                             SetObjectValue(o(0), colprops.Item(row), value)
                         Else
@@ -648,7 +649,7 @@ exit_:
                 ' Parts without "=", or starting with "=", are ignored.
                 If q > 0 Then
                     Dim s1 As String = part.Substring(0, q)
-                    Dim p1 As Object = datatype2.GetProperty(s1)
+                    Dim p1 As Object = datatype2.GetProperty(s1, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     Dim s2 As String = HttpUtility.UrlDecode(part.Substring(q + 1))
                     SetObjectValue(o, p1, s2)
                 End If

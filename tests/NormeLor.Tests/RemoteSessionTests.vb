@@ -103,7 +103,7 @@ Public Class RemoteSessionTests
             rs.Login("u", "p")
             rs.RemoteCall("save")
             Assert.False(rs.Execute())
-            Assert.False(rs.AnyMessage())
+            Assert.Equal("Error: session expired", Assert.Single(rs.Messages).Explanation)
         End Using
     End Sub
 
