@@ -599,6 +599,7 @@ Public Class SmaragdObject
         If par8 IsNot Nothing Then b8 = Marshal.StringToBSTR(MyToString(par8))
         If par9 IsNot Nothing Then b9 = Marshal.StringToBSTR(MyToString(par9))
         Dim retval As Boolean = S10infomessage(Handle, b, b1, b2, b3, b4, b5, b6, b7, b8, b9)
+        Marshal.FreeBSTR(b)
         If b1 <> Nothing Then Marshal.FreeBSTR(b1)
         If b2 <> Nothing Then Marshal.FreeBSTR(b2)
         If b3 <> Nothing Then Marshal.FreeBSTR(b3)
@@ -649,6 +650,7 @@ Public Class SmaragdObject
         If b7 <> Nothing Then Marshal.FreeBSTR(b7)
         If b8 <> Nothing Then Marshal.FreeBSTR(b8)
         If b9 <> Nothing Then Marshal.FreeBSTR(b9)
+        Marshal.FreeBSTR(b)
         Return HttpUtility.HtmlDecode(Marshal.PtrToStringBSTR(retval))
     End Function
     Function MessageExplanation(msgid As String, Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As String Implements ISmaragdObject.MessageExplanation
@@ -673,6 +675,7 @@ Public Class SmaragdObject
         If b7 <> Nothing Then Marshal.FreeBSTR(b7)
         If b8 <> Nothing Then Marshal.FreeBSTR(b8)
         If b9 <> Nothing Then Marshal.FreeBSTR(b9)
+        Marshal.FreeBSTR(b)
         Return HttpUtility.HtmlDecode(Marshal.PtrToStringBSTR(retval))
     End Function
     ''' <summary>
@@ -700,6 +703,7 @@ Public Class SmaragdObject
         If b7 <> Nothing Then Marshal.FreeBSTR(b7)
         If b8 <> Nothing Then Marshal.FreeBSTR(b8)
         If b9 <> Nothing Then Marshal.FreeBSTR(b9)
+        Marshal.FreeBSTR(b)
         Return Marshal.PtrToStringBSTR(retval)
     End Function
     Private Function MessageExplanationHTML(msgid As String, Optional par1 As Object = Nothing, Optional par2 As Object = Nothing, Optional par3 As Object = Nothing, Optional par4 As Object = Nothing, Optional par5 As Object = Nothing, Optional par6 As Object = Nothing, Optional par7 As Object = Nothing, Optional par8 As Object = Nothing, Optional par9 As Object = Nothing) As String
@@ -724,6 +728,7 @@ Public Class SmaragdObject
         If b7 <> Nothing Then Marshal.FreeBSTR(b7)
         If b8 <> Nothing Then Marshal.FreeBSTR(b8)
         If b9 <> Nothing Then Marshal.FreeBSTR(b9)
+        Marshal.FreeBSTR(b)
         Return Marshal.PtrToStringBSTR(retval)
     End Function
     ''' <summary>
@@ -733,8 +738,8 @@ Public Class SmaragdObject
     Function SlotByName(name As String) As Slot Implements ISmaragdObject.SlotByName
         Dim b As IntPtr = Marshal.StringToBSTR(name)
         Dim ref As IntPtr = S10slotbyname(Handle, b)
-        If ref = IntPtr.Zero Then Return Nothing
         Marshal.FreeBSTR(b)
+        If ref = IntPtr.Zero Then Return Nothing
         Dim dataptr As IntPtr = Marshal.ReadIntPtr(ref, 0)
         Dim Index As Integer = Marshal.ReadInt32(ref, IntPtr.Size)
         Dim s As New Slot
