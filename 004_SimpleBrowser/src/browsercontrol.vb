@@ -73,11 +73,15 @@ Public Class browsercontrol
             r = t.TotalHours / 12 * 2 * Math.PI - Math.PI / 2
             x2 = wid + wid * Math.Cos(r) * 0.3
             y2 = hig + hig * Math.Sin(r) * 0.3
-            e.Graphics.DrawLine(New Pen(Color.Gray, 2), CType(wid, Single), CType(hig, Single), CType(x2, Single), CType(y2, Single))
+            Using hourPen As New Pen(Color.Gray, 2)
+                e.Graphics.DrawLine(hourPen, CType(wid, Single), CType(hig, Single), CType(x2, Single), CType(y2, Single))
+            End Using
             r = t.TotalMinutes / 60 * 2 * Math.PI - Math.PI / 2
             x2 = wid + wid * Math.Cos(r) * 0.5
             y2 = hig + hig * Math.Sin(r) * 0.5
-            e.Graphics.DrawLine(New Pen(Color.Black, 1), CType(wid, Single), CType(hig, Single), CType(x2, Single), CType(y2, Single))
+            Using minutePen As New Pen(Color.Black, 1)
+                e.Graphics.DrawLine(minutePen, CType(wid, Single), CType(hig, Single), CType(x2, Single), CType(y2, Single))
+            End Using
             r = t.TotalSeconds / 60 * 2 * Math.PI - Math.PI / 2
             x2 = wid + wid * Math.Cos(r) * 0.75
             y2 = hig + hig * Math.Sin(r) * 0.75
