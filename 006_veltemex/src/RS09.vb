@@ -106,7 +106,12 @@ Public Class rs09
         mysess.SetField("CORUF-AUFNR", myaufnr)
         mysess.SetField("CORUF-VORNR", myvornr)
 
-        enter("")
+        Try
+            enter("")
+        Catch
+            QuitSapgui()
+            Throw
+        End Try
 
         mysdia.check_element("AFRUD-PERNR", "")
 
@@ -127,7 +132,12 @@ Public Class rs09
         mysess.SetField("AFRUD-AUSOR", "")
 
         ' /11 is the F11 function code, which saves the confirmation.
-        enter("/11")
+        Try
+            enter("/11")
+        Catch
+            QuitSapgui()
+            Throw
+        End Try
 
         ' SAPLSPO screens are popups. Their title is the only error text available.
         If mysess.ScreenId.StartsWith("SAPLSPO") = True Then
