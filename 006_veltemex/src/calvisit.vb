@@ -17,7 +17,12 @@ Public Class calvisit
     Public Sub build_enddate()
         ' Writes back to ktaet, so a repeat call adds no further hour; "093000" becomes "103000".
         If ktaet = ktabt Then ' der Kunde hat keine Endezeit eingegeben...
-            ktaet = (CInt(ktabt.Substring(0, 2)) + 1).ToString("00") + ktaet.Substring(2, 4)
+            Dim endhour As Integer = CInt(ktabt.Substring(0, 2)) + 1
+            If endhour = 24 Then
+                endhour = 0
+                ktaen = ktaen.AddDays(1)
+            End If
+            ktaet = endhour.ToString("00") + ktaet.Substring(2)
         End If
         enddate = ktaen.ToString("yyyy-MM-dd") + " " + ktaet.Substring(0, 2) + ":" + ktaet.Substring(2, 2) + ":00"
     End Sub
