@@ -59,6 +59,7 @@ Public Class campaign
         campaigncustomerlist.Clear()
         clakunnr.Clear()
         clistcount = 0
+        clistcompleted = 0
 
         Dim alluserkunnr As New List(Of String)
 
@@ -235,9 +236,9 @@ Public Class campaign
     Public Sub build_classification_html()
 
         If myiclass.html_values.Trim = "" Then
-            Me.classification_html = "<div style='margin-left:10px;'>" & ic.MessageText("TEXT_NO_VALUES") & "<div>"
+            Me.classification_html = "<div style='margin-left:10px;'>" & ic.MessageText("TEXT_NO_VALUES") & "</div>"
         Else
-            Me.classification_html = "<div style='margin-left:10px;'>" & myiclass.html_values & "<div>"
+            Me.classification_html = "<div style='margin-left:10px;'>" & myiclass.html_values & "</div>"
         End If
 
     End Sub
