@@ -1266,6 +1266,7 @@ Partial Public Class cisconfig
         content &= "customersearch_lifsd_default " & customersearch_lifsd_default & vbNewLine
         content &= "customersearch_loevm_default " & customersearch_loevm_default & vbNewLine
         content &= "materialsearch_inquiry_default " & materialsearch_inquiry_default & vbNewLine
+        content &= "demo_default_kunnr " & demo_default_kunnr & vbNewLine
 
         content &= vbNewLine & vbNewLine
         content &= "// Specifies the type of customer hierarchy " & vbNewLine
