@@ -28,9 +28,7 @@ Public Class cisdictionary
             End If
         Next
 
-        dict.Add(
-           "USERNAME", ic.Session.User
-       )
+        dict("USERNAME") = ic.Session.User
 
         If dictionary.GetItem("AUARTVA01") = "" Then dict.Add(
            "AUARTVA01", "TA"
