@@ -93,8 +93,8 @@ Public Class customerhierarchy
         Return r1
     End Function
     Public Sub build_subnodes(nodeDepth As Integer, h1 As Dictionary(Of String, List(Of customerhierarchy)))
-        ' Limits the tree to ten levels. Without this limit, a lookup in which an account leads
-        ' back to itself would recurse until the stack overflows.
+        ' Limits the tree to ten levels. An account that leads back to a node above it is not
+        ' added again, so the tree holds no cycle.
         If nodeDepth > 10 Then
             Exit Sub
         End If
@@ -103,9 +103,17 @@ Public Class customerhierarchy
         Dim tempvkorg As String = kunnr & "." & vkorg
         If Not h1.ContainsKey(tempvkorg) Then Exit Sub
         For Each h2 As customerhierarchy In h1.Item(tempvkorg)
+            If h2 Is Me OrElse h2.contains_node(Me) Then Continue For
             Me.customerhierarchy.Add(h2)
             h2.build_subnodes(nodeDepth + 1, h1)
         Next
     End Sub
+
+    Private Function contains_node(node As customerhierarchy) As Boolean
+        For Each h1 As customerhierarchy In Me.customerhierarchy
+            If h1 Is node OrElse h1.contains_node(node) Then Return True
+        Next
+        Return False
+    End Function
 
 End Class
