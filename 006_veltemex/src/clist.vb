@@ -20,6 +20,7 @@ Public Class clist
         ic.RfcRequest("CIS.CLIST_READ", "S", rfc_input, rfc_output)
 
         titles.Clear()
+        title = ""
         Dim languages As String = mys10cis.myuser.mycisconfig.languages
         If languages = "" Then
             languages = UserSession.Language
