@@ -98,10 +98,10 @@ Public Class clistadmin
         Dim attributes As String = mys10cis.myuser.mycisconfig.search_attributes.Trim.ToUpper
         ' An empty setting sends no request and leaves classattributes empty.
         If (attributes = "") Then Exit Sub
-        ' Entries are passed exactly as split, e.g. "COLOR, SIZE" sends "COLOR" and " SIZE".
+        ' Entries are trimmed after the split, e.g. "COLOR, SIZE" sends "COLOR" and "SIZE".
         Dim attrlist() As String = attributes.Split(",")
         For Each atext As String In attrlist
-            build_classattribute_single(atext)
+            build_classattribute_single(atext.Trim)
         Next
     End Sub
 
