@@ -9,7 +9,7 @@ Public Class company
         address_small_html = html_text(firmenname)
         ' Empty parts add nothing, so no stray comma appears, e.g. "Name, Street 1, 12345 Town".
         address_small_html += add_string_cond(html_text(strasse))
-        address_small_html += add_string_cond(html_text(postleitzahl + " " + ort))
+        address_small_html += add_string_cond(html_text(Trim(postleitzahl + " " + ort)))
 
         ' The normal address string uses newlines
         address_normal_html = html_text(firmenname) + "<br>"
