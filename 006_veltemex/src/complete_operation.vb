@@ -166,7 +166,7 @@ Public Class complete_operation
 		sess.SetField("RV45A-KETDAT", mys10cis.formatDate(CStr(Date.Today)))
 
 		' Rows brought in by the copy are removed before the components are entered.
-		If sess.GetTableCell(1, "MABNR") <> "" Then
+		If sess.GetTableCell(0, "MABNR") <> "" Then
 			enter("=MKAL")
 			mys10cis.Skip_VA_PopUps("SAPMV45A.4001")
 			enter("=POLO")
@@ -401,7 +401,7 @@ Public Class complete_operation
 		' The first configured status is used normally and the last one when any component was
 		' reported lost. For "A, B" that is A or B. A single entry is used in both cases.
 		Dim mystats() As String = dictionary.GetItem("CONFIG_SERVICE_APPSTAT_CLS").Split(",")
-		If mystats.Length = 0 Then Exit Sub
+		If mystats.Length = 0 OrElse mystats(0).Trim = "" Then Exit Sub
 		Dim myuserstat As String = mystats(0).Trim
 		For Each mycomponent As rs10 In components
 			If mycomponent.action = "A3" Then myuserstat = mystats(mystats.Length - 1).Trim
