@@ -145,7 +145,7 @@ Public Class customerinquiry
 
             If isincludes = False Then
                 If dropdown_contn = "" Then
-                    dropdown_contn = contn
+                    dropdown_contn = contn & "->" & contn & "->X"
                 Else
                     dropdown_contn = dropdown_contn & "|" & contn & "->" & contn & "->X"
                 End If
@@ -504,7 +504,7 @@ Public Class customerinquiry
         End If
 
         If leads_userstatus.ToUpper = "OPEN" Then
-            sapgui.SetTableCell(1, "VBAP-PSTYV", "YTXT")
+            sapgui.SetTableCell(0, "VBAP-PSTYV", "YTXT")
         End If
 
         sapgui.SetField("VBKD-BSTKD", leads_prodh)
@@ -1197,7 +1197,7 @@ Public Class customerinquiry
         If bnddt.Year > 1900 AndAlso bnddt < minbnddt Then
             minbnddt = bnddt
         End If
-        If bstdk.Year <= 1900 AndAlso bnddt < bstdk Then
+        If bstdk.Year > 1900 AndAlso bnddt < bstdk Then
             minbnddt = bstdk
         End If
         minbnddt = New Date(minbnddt.Year, minbnddt.Month, 15)
@@ -1496,7 +1496,7 @@ Public Class customerinquiry
                         vtext = tv11t.vtext
                     End If
                 Next
-                dropdownitems.Add(vtext & "->" & vtext & "->" & checked)
+                dropdownitems.Add(vtext & "->" & vtext & "->" & If(vtext = leads_prodh, "X", ""))
             End If
         Next
         dropdownitems.Sort()
@@ -1623,7 +1623,7 @@ Public Class customerinquiry
                 mypos.awahr = ""
             Else
                 Dim intawahr As Integer = CInt(myawahr)
-                intawahr = CInt((intawahr + 2) / 5)
+                intawahr = (intawahr + 2) \ 5
                 intawahr = intawahr * 5
                 mypos.awahr = intawahr.ToString
                 If awahr = "" Then
