@@ -124,7 +124,7 @@ Public Class customeroffer
             Next
             If Not found_match Then
                 If dropdown_contn = "" Then
-                    dropdown_contn = contn
+                    dropdown_contn = contn & "->" & contn & "->X"
                 Else
                     dropdown_contn = dropdown_contn & "|" & contn & "->" & contn & "->X"
                 End If
@@ -719,6 +719,7 @@ Public Class customeroffer
         End If
 
         If poscount = 0 Then
+            QuitSapgui()
             ic.ErrorMessage("ERROR_NOPOS")
         End If
 
@@ -750,6 +751,7 @@ Public Class customeroffer
         End If
 
         If poscount = 0 Then
+            QuitSapgui()
             ic.ErrorMessage("ERROR_NOPOS")
         End If
 
