@@ -160,8 +160,8 @@ Public Class launchpad
 
 
     Public Sub TileToAttributes(t As tile, a As Dictionary(Of String, String))
+        a.Clear
         For Each p In t.GetType.GetProperties
-            a.Clear
             a.Add(p.Name, p.GetValue(t, Nothing).ToString)
         Next
     End Sub
@@ -769,7 +769,7 @@ Public Class launchpad
         mydate_von = Date.Today
         mydate_bis = Date.Today
 
-        mydate_von = mydate_von.AddDays(1 - mydate_von.DayOfWeek)
+        mydate_von = mydate_von.AddDays(-((CInt(mydate_von.DayOfWeek) + 6) Mod 7))
         mydate_bis = mydate_von.AddDays(6)
         mytile.info1 = "CW"   ' Zeiteinheit "CW - Calendar week"  G - all   DA - Day
         mytile.info2 = "1"   ' Zeiteinheit 1 - Tag / 2 - Woche  / 3 - Monat / 4 - Quartal
