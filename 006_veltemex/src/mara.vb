@@ -466,6 +466,7 @@ Inherits S10_mara
 
         ' Any other screen ends here, leaving plants as they were.
         If sapgui.ScreenId <> "SAPLATP4.0500" Then
+            veltemex.QuitSapgui()
             Exit Sub
         End If
 
