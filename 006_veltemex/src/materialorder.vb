@@ -163,6 +163,9 @@ Public Class materialorder
                 Dim wantedMaterials As New List(Of String)
                 Dim wantedMaterialsStock As New Dictionary(Of String, String)
                 For Each m As msku In allmsku
+                    If wantedMaterialsStock.ContainsKey(m.matnr) Then
+                        Continue For
+                    End If
                     wantedMaterials.Add(m.matnr)
                     Dim tmp As String = decformat(m.kulab)
                     ' Drops a trailing ".00" or ",00" so whole quantities show without decimals.
@@ -170,8 +173,7 @@ Public Class materialorder
                     If tmp.EndsWith(".00") OrElse tmp.EndsWith(",00") Then
                         tmp = tmp.Substring(0, tmp.Length - 3)
                     End If
-                    ' Keyed by material number. A second row for the same number makes
-                    ' Dictionary.Add throw.
+                    ' Keyed by material number. Only the first row for a number is kept.
                     wantedMaterialsStock.Add(m.matnr, tmp)
                 Next
                 ' SearchMaterials is fed at most 100 material numbers per call. Each round copies
@@ -793,7 +795,7 @@ Public Class materialorder
 
         Dim r02 As simplestring
         r02 = rfc_input.AddNew
-        r02.content = dictionary.GetItem("CONFIG_SERVICE_CARPLANT")
+        r02.content = dictionary.GetItem("CONFIG_SERVICE_DELIVERYPLANT")
 
         Dim r03 As simplestring
         r03 = rfc_input.AddNew
@@ -909,7 +911,12 @@ Public Class materialorder
                 ic.ErrorMessage("ERROR_MENGE_MISSING")
             End If
             If rsdat2ymd.Trim <> "" Then
-                rsdat2 = Date.ParseExact(rsdat2ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Try
+                    rsdat2 = Date.ParseExact(rsdat2ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Catch ex As FormatException
+                    QuitSapgui()
+                    Throw
+                End Try
             End If
             enter("/8")
             mydialog.check_element("RESB-MATNR")
@@ -931,7 +938,12 @@ Public Class materialorder
                 ic.ErrorMessage("ERROR_MENGE_MISSING")
             End If
             If rsdat3ymd.Trim <> "" Then
-                rsdat3 = Date.ParseExact(rsdat3ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Try
+                    rsdat3 = Date.ParseExact(rsdat3ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Catch ex As FormatException
+                    QuitSapgui()
+                    Throw
+                End Try
             End If
             enter("/8")
             mydialog.check_element("RESB-MATNR")
@@ -953,7 +965,12 @@ Public Class materialorder
                 ic.ErrorMessage("ERROR_MENGE_MISSING")
             End If
             If rsdat4ymd.Trim <> "" Then
-                rsdat4 = Date.ParseExact(rsdat4ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Try
+                    rsdat4 = Date.ParseExact(rsdat4ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Catch ex As FormatException
+                    QuitSapgui()
+                    Throw
+                End Try
             End If
             enter("/8")
             mydialog.check_element("RESB-MATNR")
@@ -975,7 +992,12 @@ Public Class materialorder
                 ic.ErrorMessage("ERROR_MENGE_MISSING")
             End If
             If rsdat5ymd.Trim <> "" Then
-                rsdat5 = Date.ParseExact(rsdat5ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Try
+                    rsdat5 = Date.ParseExact(rsdat5ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Catch ex As FormatException
+                    QuitSapgui()
+                    Throw
+                End Try
             End If
             enter("/8")
             mydialog.check_element("RESB-MATNR")
@@ -997,7 +1019,12 @@ Public Class materialorder
                 ic.ErrorMessage("ERROR_MENGE_MISSING")
             End If
             If rsdat6ymd.Trim <> "" Then
-                rsdat6 = Date.ParseExact(rsdat6ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Try
+                    rsdat6 = Date.ParseExact(rsdat6ymd.Trim, "yyyy-MM-dd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Catch ex As FormatException
+                    QuitSapgui()
+                    Throw
+                End Try
             End If
             enter("/8")
             mydialog.check_element("RESB-MATNR")

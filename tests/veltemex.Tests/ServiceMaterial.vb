@@ -49,14 +49,14 @@ Public Class ServiceMaterial
 
     <Fact>
     Sub MaterialOrderSendsTheFilledLinesAsPurchaseRequisition()
-        Using r As New JobRun("service_carplant 1100")
+        Using r As New JobRun("service_carplant 1100" & vbLf & "service_deliveryplant 1000")
             Assert.True(r.Call("veltemex.on_init_menu_matres"))
             r.Host.Run({"veltemex.mymaterialorder.matnr3=4711", "veltemex.mymaterialorder.menge3=2,5", "veltemex.mymaterialorder.meins3=ST", "veltemex.mymaterialorder.rsdat3ymd=2027-01-15"})
             Assert.True(r.Call("veltemex.mymaterialorder.matres_check_reservation"))
             Dim o As materialorder = r.Main.mymaterialorder
             Assert.Equal("4711", o.matnr1)
             Assert.Equal("", o.matnr3)
-            Assert.Equal({"X", "1100", "", "1100", "", "000000000000004711" & vbTab & "2.50" & vbTab & "ST" & vbTab & "20270115"}, JobRun.Rows(o.rfc_input))
+            Assert.Equal({"X", "1000", "", "1100", "", "000000000000004711" & vbTab & "2.50" & vbTab & "ST" & vbTab & "20270115"}, JobRun.Rows(o.rfc_input))
             Assert.Equal({"CIS.MATERIAL_CREATE_BANF"}, r.ErpCalls())
             Assert.True(r.Said("info", "BANF_CHECK_OK"))
         End Using
