@@ -1296,9 +1296,9 @@ Partial Public Class remoteservice
             Case "D7"
                 d1 = d1.AddDays(-7)
             Case "CW"
-                ' DayOfWeek runs from 0 for Sunday to 6 for Saturday. For a Wednesday (3), 1 - 3
-                ' moves two days back to Monday.
-                d1 = d1.AddDays(1 - d1.DayOfWeek)
+                ' DayOfWeek runs from 0 for Sunday to 6 for Saturday. For a Wednesday (3), (3 + 6)
+                ' Mod 7 moves two days back to Monday, and a Sunday moves six days back.
+                d1 = d1.AddDays(-((CInt(d1.DayOfWeek) + 6) Mod 7))
                 d2 = d1.AddDays(6)
             Case "CD"
 
@@ -2308,7 +2308,7 @@ Partial Public Class remoteservice
             Case "D7"
                 d1 = d1.AddDays(-7)
             Case "CW"
-                d1 = d1.AddDays(1 - d1.DayOfWeek)
+                d1 = d1.AddDays(-((CInt(d1.DayOfWeek) + 6) Mod 7))
                 d2 = d1.AddDays(6)
             Case "CD"
 
@@ -2368,7 +2368,7 @@ Partial Public Class remoteservice
             Case "D7"
                 d1 = d1.AddDays(-7)
             Case "CW"
-                d1 = d1.AddDays(1 - d1.DayOfWeek)
+                d1 = d1.AddDays(-((CInt(d1.DayOfWeek) + 6) Mod 7))
                 d2 = d1.AddDays(6)
             Case "CD"
 
@@ -3048,7 +3048,7 @@ Partial Public Class remoteservice
                 t01.Add(r1)
                 ' Suppressed persons are left out of both t01 and arbpldic, so their work centers
                 ' are not translated in build_t05.
-                arbpldic.Add(r1.arbpl, r1.arbid)
+                arbpldic(r1.arbpl) = r1.arbid
             End If
         Next
         rfc_input.Clear()
@@ -3294,7 +3294,7 @@ Partial Public Class remoteservice
                                             For Each s1 As String In attvalue.ToUpper.Split(","c)
                                                 If Not workgroupdic.ContainsKey(s1) Then
                                                     workgroupdic.Add(s1, stgroup)
-                                                Else
+                                                ElseIf Array.IndexOf(workgroupdic(s1).Split(","c), stgroup) = -1 Then
                                                     Dim s2 As String = workgroupdic(s1) & "," & stgroup
                                                     workgroupdic.Remove(s1)
                                                     workgroupdic.Add(s1, s2)
