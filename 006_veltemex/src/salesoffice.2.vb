@@ -79,13 +79,13 @@ Public Class salesoffice
     ''' City". Fills address_normal_html with a block of lines separated by &lt;br&gt;.
     ''' </summary>
     Public Sub build_companyaddress()
-        address_small_html = firmenname
-        address_small_html &= add_string_cond(strasse)
-        address_small_html &= add_string_cond(postleitzahl & " " & ort)
+        address_small_html = HttpUtility.HtmlEncode(firmenname)
+        address_small_html &= add_string_cond(HttpUtility.HtmlEncode(Trim(strasse)))
+        address_small_html &= add_string_cond(HttpUtility.HtmlEncode(Trim(postleitzahl & " " & ort)))
 
-        address_normal_html = firmenname & "<br>"
-        address_normal_html &= strasse & "<br>"
-        address_normal_html &= add_with_newline_cond(postleitzahl & " " & ort)
+        address_normal_html = HttpUtility.HtmlEncode(firmenname) & "<br>"
+        address_normal_html &= HttpUtility.HtmlEncode(strasse) & "<br>"
+        address_normal_html &= add_with_newline_cond(HttpUtility.HtmlEncode(postleitzahl & " " & ort))
         ' Adds a blank line between the postal address and the phone and fax lines.
         address_normal_html &= "<br>"
         ' Phone and fax lines appear only when full_phone_number_out returns a non-empty string.
