@@ -175,6 +175,8 @@ Public Class sapdialog
 
         screenarea = ""
         unhandled_nodes = ""
+        maxWidth = 1
+        maxHeight = 1
         LoopAreaElements(sapgui.GuiActiveWindow.findbyid("usr").children)
 
         ' The spacer is prepended after the loop because maxWidth and maxHeight are only known
@@ -672,7 +674,7 @@ Public Class sapdialog
             sapgui.Click(id_from_short(id))
 
         Catch ex As Exception
-            If recording_active Then mys10cis.ic.nextscreen("menu_administration")
+            If recording_active Then mys10cis.ic.nextscreen("menu_administration") Else ic.InfoMessage("", "Error: " + ex.Message)
         End Try
 
         ' Clears ids, so short IDs from the page just rendered stop being valid from here on.
@@ -689,7 +691,7 @@ Public Class sapdialog
         Try
             sapgui.Click(id_from_short(id))
         Catch ex As Exception
-            If recording_active Then mys10cis.ic.nextscreen("menu_administration")
+            If recording_active Then mys10cis.ic.nextscreen("menu_administration") Else ic.InfoMessage("", "Error: " + ex.Message)
         End Try
         initialize_screen_data()
     End Sub
