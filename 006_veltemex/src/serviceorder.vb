@@ -135,6 +135,7 @@ Public Class serviceorder
         Dim l() As String
         arbpl = arbid
         arbpltext = ""
+        SyncLock arbiddic
         If arbiddic.ContainsKey(arbid) Then
             l = arbiddic(arbid)
             arbpl = l(0)
@@ -152,6 +153,7 @@ Public Class serviceorder
             l = {arbpl, arbpltext}
             arbiddic.Add(arbid, l)
         End If
+        End SyncLock
     End Sub
 
     Public Sub build_confirmations()
