@@ -289,7 +289,7 @@ Public Class spesenzeile
                         Dim padding As Integer = 500 - pixel
                         If padding < 0 Then padding = 0
 
-                        set_slot_style("detail_" & i2.ToString, "font-size:13px; font-weight:bold; width:" & pixel.ToString & "px;margin-right:" & padding.ToString & "px;display:inline-block;")
+                        If i2 <= 9 Then set_slot_style("detail_" & i2.ToString, "font-size:13px; font-weight:bold; width:" & pixel.ToString & "px;margin-right:" & padding.ToString & "px;display:inline-block;")
                     End If
                     ' i2 advances for every entry except T706B1-SCEDT, so a T706B1-SCENT entry
                     ' uses up a detail number.
