@@ -302,7 +302,10 @@ Public Class user
                         Case "vkorg", "vtweg", "spart", "bukrs"
 
                             dictionary.Insert(sSplitted_(0).ToUpper(), sSplitted_(1))
-                            System.IO.File.AppendAllText("c:\temp\debug.txt", sSplitted_(0).ToUpper() + " " + sSplitted_(1) + vbCrLf)
+                            Try
+                                System.IO.File.AppendAllText("c:\temp\debug.txt", sSplitted_(0).ToUpper() + " " + sSplitted_(1) + vbCrLf)
+                            Catch ex As Exception
+                            End Try
                     End Select
                 End If
             Next
@@ -1101,7 +1104,7 @@ Public Class user
                     If steps > 0 Then
 
                         ' Assign value to weekly timefield
-                        Dim dayofweek As Integer = filedate.DayOfWeek - 1   ' dayofweek start with sunday=0, switch to monday=0
+                        Dim dayofweek As Integer = (filedate.DayOfWeek + 6) Mod 7   ' dayofweek start with sunday=0, switch to monday=0
                         Dim datekey As Date = filedate.AddDays(-dayofweek)
                         If diagramdate.Contains(datekey) Then
                             Dim index As Integer = diagramdate.IndexOf(datekey)
@@ -1214,12 +1217,17 @@ Public Class user
 
         build_ticketusers()
         Me.ticketuser = New cisuser()
+        If demoregister_email.IndexOf("@") < 0 Then
+            ic.ErrorMessage("ERROR_TICKET_NOVALIDEMAIL")
+        End If
         ticketuser.username = demoregister_email.Substring(0, demoregister_email.IndexOf("@"))
         ticketuser.email = demoregister_email
         Dim newuser As Boolean = False
         For Each u As cisuser In ticketusers
             If ticketuser.username.Trim() = u.username.Trim() AndAlso ticketuser.email.Trim() = u.email.Trim() Then
                 newuser = True
+            ElseIf String.Equals(ticketuser.username.Trim(), u.username.Trim(), StringComparison.OrdinalIgnoreCase) AndAlso Not String.Equals(ticketuser.email.Trim(), u.email.Trim(), StringComparison.OrdinalIgnoreCase) Then
+                ic.ErrorMessage("ERROR_TICKET_NOVALIDEMAIL")
             End If
         Next
         If Not newuser Then

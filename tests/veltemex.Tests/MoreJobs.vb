@@ -31,6 +31,10 @@ Public Class MoreJobs
             Assert.False(a.Host.Call("user.register"))
             Assert.True(a.Said("error", "EMAIL_SMTP_ERROR"))
             Assert.True(a.Said("log", "Registrierungsanfrage für CIS mobile Demo: Muster anna@example.com Muster AG"))
+            ' Another registrant with the same name before the "@" gets no ticket for that user.
+            a.Host.Run({"user.demoregister_email=anna@other.example"})
+            Assert.False(a.Host.Call("user.register"))
+            Assert.True(a.Said("error", "ERROR_TICKET_NOVALIDEMAIL"))
             ' The administrator sees the new user and his ticket of 60 days.
             a.Run("admin")
             Dim u As user = CType(a.Host.ClassRep("user"), user)
