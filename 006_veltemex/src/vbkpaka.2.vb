@@ -134,11 +134,11 @@ Class vbkpaka
             status_html += System.Web.HttpUtility.HtmlEncode(s3)
         End If
         If s1 <> "" Then
-            status_html += ", "
+            If s2 <> "" OrElse s3 <> "" Then status_html += ", "
             status_html += System.Web.HttpUtility.HtmlEncode(s1)
         End If
         If s4 <> "" Then
-            status_html += ", "
+            If s2 <> "" OrElse s3 <> "" OrElse s1 <> "" Then status_html += ", "
             status_html += System.Web.HttpUtility.HtmlEncode(s4)
         End If
         status_html += "</td></tr></table>"
