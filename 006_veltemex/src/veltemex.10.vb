@@ -294,10 +294,10 @@ Partial Public Class veltemex
                 Dim added As Boolean = False
                 For Each regio As String In regios
                     If regio = "*" Then
-                        report_customers.Add(cust)
+                        added = True
                     Else
                         If cust.regio = regio Then
-                            report_customers.Add(cust)
+                            added = True
                         End If
                     End If
 
@@ -574,10 +574,12 @@ Partial Public Class veltemex
             myequipments.matnr = ar(2).Trim
             myequipments.sernr = ar(3).Trim.TrimStart("0")
             myequipments.datab = parseDate(ar(4).Trim)
-            ' The two warranty date columns are read only when the row has more than five fields.
-            ' Otherwise they keep the values of a new element.
+            ' Each warranty date column is read only when the row contains that field.
+            ' Otherwise it keeps the value of a new element.
             If ar.Length > 5 Then
                 myequipments.gwldt = parseDate(ar(5).Trim)
+            End If
+            If ar.Length > 6 Then
                 myequipments.gwlen = parseDate(ar(6).Trim)
             End If
 
