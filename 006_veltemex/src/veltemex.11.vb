@@ -636,9 +636,11 @@ Partial Public Class veltemex
         Dim zeile() As String
         Dim p2 As viqmsm
 
+        allactivities.Clear()
+
         For Each p In rfc_output
             zeile = p.content.Split(vbTab)
-            ' The rows are appended to allactivities as it stands, and the change level is raised
+            ' The rows replace the previous contents of allactivities, and the change level is raised
             ' after loading.
             p2 = allactivities.AddNew
             p2.qmnum = zeile(0).Trim
