@@ -127,6 +127,11 @@ Partial Class veltemex
 
     Public Sub DisplayAttachmentAL(ByVal docid As String, ByVal crepid As String, ByVal filetype As String)
 
+        If Not IsServableFileType(filetype) Then
+            ic.InfoMessage("ATTACHMENT_NOT_FOUND")
+            Exit Sub
+        End If
+
         attachments_input.Clear()
         attachments_output.Clear()
 
@@ -192,6 +197,11 @@ Partial Class veltemex
         Dim crepid As String = docidparam.Split("."c)(1)
         Dim filetype As String = docidparam.Split("."c)(2)
 
+        If Not IsServableFileType(filetype) Then
+            ic.InfoMessage("ATTACHMENT_NOT_FOUND")
+            Exit Sub
+        End If
+
         Dim s As simplestring
         s = CType(attachments_input.AddNew(), simplestring)
         s.content = docid
@@ -242,6 +252,14 @@ Partial Class veltemex
         ic.OpenWindow(ic.Session().ClientUrl & "/" & macrofile, docidparam, "")
 
     End Sub
+
+    Private Shared Function IsServableFileType(ByVal filetype As String) As Boolean
+        For Each c As Char In filetype
+            If Not Char.IsLetterOrDigit(c) Then Return False
+        Next
+        Dim blocked() As String = {"asp", "aspx", "asa", "asax", "ascx", "ashx", "asmx", "axd", "cer", "cdx", "config", "cshtml", "vbhtml", "htr", "idc", "rem", "shtm", "shtml", "stm", "soap", "svc", "xamlx", "php", "jsp", "cgi", "pl", "py", "exe", "dll", "bat", "cmd"}
+        Return Array.IndexOf(blocked, filetype.ToLowerInvariant()) < 0
+    End Function
 
     Public Sub goto_upload_customerattachment()
         Me.mycustomerattachment.ic.Clear()
