@@ -93,7 +93,7 @@ Partial Public Class veltemex
         s = matpositions_input.AddNew
         ' The start date is yyyyMMdd, moved back by materials_years whole years. With
         ' materials_years = 3 in year Y, month 7, day 4, the content is (Y-3)0704.
-        s.content = (Today.Year - materials_years).ToString & Today.Month.ToString("00") & Today.Day.ToString("00")
+        s.content = Today.AddYears(-materials_years).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
 
         s = matpositions_input.AddNew
         s.content = matnr
@@ -578,7 +578,7 @@ Partial Public Class veltemex
 
         End If
 
-        If myuser.mycisconfig.leads_inquirytype = auart Then
+        If myuser.mycisconfig.leads_inquirytype.Split(CChar(",")).Contains(auart) Then
             mycustomerinquiry.init_change_lead(s)
 
             ic.NextScreen("customerlead")
