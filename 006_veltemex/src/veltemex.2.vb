@@ -317,7 +317,7 @@ Partial Public Class veltemex
         Dim BackupFromTodayExists As Boolean = False
         For Each f As String In files
             Dim creationtime As DateTime = File.GetCreationTime(f)
-            If Date.Now.Subtract(creationtime).Days = 0 Then
+            If creationtime.Date = Date.Today Then
                 BackupFromTodayExists = True
             End If
         Next
@@ -430,6 +430,7 @@ Partial Public Class veltemex
 
             .WriteStartElement("pdfsettings")
             .WriteAttributeString("username", myuser.username)
+            .WriteAttributeString("pdf_select_suche", pdf_select_suche.ToString)
             .WriteAttributeString("pdf_select_monitor", pdf_select_monitor.ToString)
             .WriteAttributeString("pdf_select_visits", pdf_select_visits.ToString)
             .WriteAttributeString("pdf_select_inquiries", pdf_select_inquiries.ToString)
