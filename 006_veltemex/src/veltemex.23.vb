@@ -173,8 +173,8 @@ Partial Public Class veltemex
 
         Dim umskzstring1 As String = ""
         ' An empty setting selects only items with no special G/L indicator, and "*" drops the
-        ' indicator condition entirely. A list such as "A,W" gives " AND umskz EQ SPACE OR ( umskz
-        ' EQ 'A' OR umskz EQ 'W' ) ".
+        ' indicator condition entirely. A list such as "A,W" gives " AND ( umskz EQ SPACE OR ( umskz
+        ' EQ 'A' OR umskz EQ 'W' ) ) ".
         Dim umskztext As String = myuser.mycisconfig.openitemumskzlist
         If umskztext <> "" Then
             If umskztext = "*" Then
@@ -200,7 +200,7 @@ Partial Public Class veltemex
                         End If
                     End If
                 Next
-                umskzstring1 = " AND umskz EQ SPACE OR ( " & umskzstring1 & " ) "
+                umskzstring1 = " AND ( umskz EQ SPACE OR ( " & umskzstring1 & " ) ) "
             End If
         Else
             umskzstring1 = " AND umskz EQ SPACE "
@@ -298,7 +298,7 @@ Partial Public Class veltemex
         If kunnr = kunnr_basic Then
             Exit Sub
         End If
-        kunnr_basic = kunnr
+        kunnr_basic = ""
         sapkna1.init_read_sapdata(kunnr, True)
         report_input_basic.Clear()
         report_output_basic.Clear()
@@ -520,6 +520,7 @@ Partial Public Class veltemex
                 Next
             Case "F"
                 Me.mycustomers_roundtrip_startcountry = mycompany.land
+                Me.mycustomers_roundtrip_startplz = ""
                 Me.mycustomers_roundtrip_startcity = mycompany.ort
                 Me.mycustomers_roundtrip_startstreet = mycompany.strasse
             Case "S"

@@ -80,7 +80,7 @@ Public Class ServiceMaterial
             Assert.True(r.Call("veltemex.on_init_menu_faktura"))
             Dim y As String = (Date.Today.Year - 10).ToString()
             Assert.Equal({"KUNNR = '0000004711' AND ( BUKRS EQ '1000' AND BUKRS NE '2000' ) AND GJAHR GT '" & y & "'",
-                          "KUNNR = '0000004711' AND ( BUKRS EQ '1000' AND BUKRS NE '2000' )  AND umskz EQ SPACE OR ( umskz EQ 'A' ) AND  AUGDT = '00000000'"}, r.Selects())
+                          "KUNNR = '0000004711' AND ( BUKRS EQ '1000' AND BUKRS NE '2000' )  AND ( umskz EQ SPACE OR ( umskz EQ 'A' ) ) AND  AUGDT = '00000000'"}, r.Selects())
             Assert.True(r.Main.faktura_loaded)
             Assert.Equal(0D, r.Main.openitems2_total)
             Assert.True(r.Request("BalancePeriodItems", "BALANCESBUKRS:1000", "BALANCESGJAHR:2026", "BALANCESMONAT:3"))
