@@ -744,9 +744,9 @@ Partial Public Class veltemex
     Shared Function dateSetTime(ByVal d As Date, ByVal time As String) As Date
         Dim newtime = parseTime(time)
         Dim t = newtime.Split(":")
-        ' New Date rejects hour 24 and minute 60, so times that parseTime clamps to those throw
-        ' here.
-        Return New Date(d.Year, d.Month, d.Day, t(0), t(1), t(2))
+        ' The parts are added to the day, so hour 24 and minute 60 that parseTime gives roll over
+        ' into the next day or hour.
+        Return New Date(d.Year, d.Month, d.Day).AddHours(t(0)).AddMinutes(t(1)).AddSeconds(t(2))
     End Function
 
     Shared Function parseDateTime(ByVal d As String) As Date
@@ -756,9 +756,9 @@ Partial Public Class veltemex
         Dim date_d = parseDate(d.Substring(0, p))
         Dim time_d = parseTime(d.Substring(p + 1))
         Dim t = time_d.Split(":")
-        ' An unparsable date part arrives as Date.MinValue and still takes the time; the hour 24
-        ' limit of dateSetTime applies too.
-        Return New Date(date_d.Year, date_d.Month, date_d.Day, t(0), t(1), t(2))
+        ' An unparsable date part arrives as Date.MinValue and still takes the time, which rolls
+        ' over as in dateSetTime.
+        Return New Date(date_d.Year, date_d.Month, date_d.Day).AddHours(t(0)).AddMinutes(t(1)).AddSeconds(t(2))
     End Function
 
 
