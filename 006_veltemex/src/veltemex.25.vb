@@ -113,15 +113,17 @@ Partial Public Class veltemex
     Public Sub reset_hidden_folders()
     End Sub
 
+    Private Shared ReadOnly measureUnitLock As New Object
+
     Public Shared Function getMeasureUnit(meins As String, Optional langu As String = "") As String
         ' caching
         Static cached_langu As String = ""
         Static cached_meins As String = ""
         Static cached_mseh3 As String = ""
-        If cached_langu = langu AndAlso cached_meins = meins Then Return cached_mseh3
-
-        cached_langu = langu
-        cached_meins = meins
+        Dim key_langu As String = If(langu = "", "*" & UserSession.SAPLanguageInt.ToString(), langu)
+        SyncLock measureUnitLock
+            If cached_langu = key_langu AndAlso cached_meins = meins Then Return cached_mseh3
+        End SyncLock
 
         Dim t As New t006a
         If langu = "" Then
@@ -132,13 +134,18 @@ Partial Public Class veltemex
 
         t.msehi = meins.ToUpper
 
+        Dim result As String
         If t.ic.DatabaseRead(True) Then
-            cached_mseh3 = t.mseh3
-            Return t.mseh3
+            result = t.mseh3
         Else
-            cached_mseh3 = meins
-            Return meins
+            result = meins
         End If
+        SyncLock measureUnitLock
+            cached_langu = key_langu
+            cached_meins = meins
+            cached_mseh3 = result
+        End SyncLock
+        Return result
     End Function
 
     Public Function material_convert_quantity(matnr As String, quantity As Decimal, unit1 As String, unit2 As String, Optional ByRef errmsg As String = Nothing) As Decimal
@@ -156,7 +163,7 @@ Partial Public Class veltemex
         End While
         DirectCast(rfc_input.AddNew(), simplestring).content = PadMatnr(matnr)
         DirectCast(rfc_input.AddNew(), simplestring).content = unit1.ToUpper
-        DirectCast(rfc_input.AddNew(), simplestring).content = Convert.ToInt32(q1).ToString
+        DirectCast(rfc_input.AddNew(), simplestring).content = Decimal.Truncate(q1).ToString(CultureInfo.InvariantCulture)
         DirectCast(rfc_input.AddNew(), simplestring).content = unit2.ToUpper
 
         ic.RfcRequest("CIS.MATERIAL_CONVERT_QUANTITY", "S", rfc_input, rfc_output, False, "")
@@ -240,8 +247,8 @@ Partial Public Class veltemex
 
     'html to text
     Public Shared Function HtmlToPlainText(html As String) As String
-        Const tagBreaks As String = "<(br|BR|div|DIV|p|P)(\s[^>]*)*>"
-        Const tagDIVBreaks = "<(div|DIV)(\s[^>]*)*><(br|BR)>"
+        Const tagBreaks As String = "<(br|BR|div|DIV|p|P)(\s[^>]*)?>"
+        Const tagDIVBreaks = "<(div|DIV)(\s[^>]*)?><(br|BR)>"
         Const tagWhiteSpace As String = "<[^>]*(>|$)"
         Const stripFormatting As String = "(>|$)(\W|\n|\r)+<"
 
@@ -359,7 +366,7 @@ Partial Public Class veltemex
         ss.content = tdlanguage
 
         Dim s1 As String = HtmlToPlainText(longtext).Trim
-        Dim aline() = s1.Split(vbCr(0))
+        Dim aline() = s1.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
 
         For i = 0 To aline.Length - 1
             Dim line As String = aline(i)
@@ -465,6 +472,9 @@ Partial Public Class veltemex
             Any.UserSession.ic.ErrorMessage("", ex.Message)
         Catch ex As Exception
             Any.UserSession.ic.ErrorMessage("", ex.Message)
+        Finally
+            mail.Dispose()
+            smtp.Dispose()
         End Try
     End Sub
 
