@@ -180,9 +180,9 @@ Partial Public Class veltemex
             If key = "CONFIG_EXCHANGE_PASSWORD" Then value = "********"
             If key = "CONFIG_EXCHANGE_CLIENT_SECRET" Then value = "********"
             If key <> "ADDON" Then
-                text.Append("<br>" + HtmlEncode(key) + ": " + value)
+                text.Append("<br>" + HtmlEncode(key) + ": " + HtmlEncode(value))
             Else
-                addontext = value
+                addontext = HtmlEncode(value)
             End If
         Next
 
