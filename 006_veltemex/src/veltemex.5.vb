@@ -37,6 +37,7 @@ Partial Public Class veltemex
             Dim mywait As Integer
             ' Every attribute of every element is read, whatever the element's name. If an
             ' attribute appears more than once, the last value read wins.
+            Try
             With xmlFile
                 While .Read
                     Select Case .NodeType
@@ -125,8 +126,10 @@ Partial Public Class veltemex
 
                     End Select
                 End While
-                .Close()
             End With
+            Finally
+                xmlFile.Close()
+            End Try
             mywait = 500
 
 
