@@ -265,6 +265,10 @@ Partial Public Class veltemex
 
                 i = CInt(visit.vtime.Substring(0, 2))
                 i = i + 1
+                If i > 23 Then
+                    i = 0
+                    visit.vdate2 = visit.vdate.AddDays(1)
+                End If
 
                 visit.vtime2 = i.ToString("00") & visit.vtime.Substring(2, 3)
 
@@ -293,6 +297,7 @@ Partial Public Class veltemex
             End If
 
             Dim is_deleted = False
+            Dim unchanged_upd As New List(Of customervisit)
 
             For Each vis As customervisit In myvisitscalendar_upd
                 If vis.visitid = visit.visitid Then
@@ -313,12 +318,16 @@ Partial Public Class veltemex
                             visit.is_changed = True
                             vis.is_added = True
                         Else
-                            myvisitscalendar_upd.Remove(vis)
+                            unchanged_upd.Add(vis)
                         End If
 
 
                     End If
                 End If
+            Next
+
+            For Each vis As customervisit In unchanged_upd
+                myvisitscalendar_upd.Remove(vis)
             Next
 
             If visit.is_calendar_relevant() AndAlso Not is_deleted Then
