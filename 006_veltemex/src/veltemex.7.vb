@@ -291,14 +291,15 @@ Partial Public Class veltemex
         myperformance_total_display_cust = myperformance_total_display
         ' The _cust counters describe the same page with that row left out. Example: total 50,
         ' page 21 to 40, row at position 5 gives 20 to 39 of 49. At position 30 only the end
-        ' drops, giving 21 to 39. At position 40 or later the page bounds stay as they are.
+        ' drops, giving 21 to 39, and the same at position 40. After position 40 the page bounds
+        ' stay as they are.
         If kunnr_index > 0 Then
             myperformance_total_display_cust -= 1
             If kunnr_index < myperformance_display_from Then
                 myperformance_display_from_cust -= 1
                 myperformance_display_to_cust -= 1
             Else
-                If kunnr_index < myperformance_display_to Then
+                If kunnr_index <= myperformance_display_to Then
                     myperformance_display_to_cust -= 1
                 End If
             End If
