@@ -246,7 +246,10 @@ Partial Public Class veltemex
     ''' into one average entry, and all sums are then divided by cnt and rounded to whole numbers.
     ''' </summary>
     Sub add_average_mycustomers_performance()
-        Dim cnt As Integer = mycustomers_performance_all.Count
+        Dim cnt As Integer = 0
+        For Each mycustomer As mycustomer In mycustomers_performance_all
+            If mycustomer.kunnr <> mycustomer.average_character Then cnt += 1
+        Next
         If cnt > 0 Then
             With mycustomers_performance_average
                 .revenue_12 = 0
@@ -311,7 +314,7 @@ Partial Public Class veltemex
         Dim revenuesum As Double = 0
         For Each mycustomer As mycustomer In mycustomers_performance_all
             mycustomer.revenue_performance = CDbl(mycustomer.revenue_12 + mycustomer.revenue_24 + mycustomer.revenue_36)
-            revenuesum += mycustomer.revenue_performance
+            If mycustomer.kunnr <> mycustomer.average_character Then revenuesum += mycustomer.revenue_performance
         Next
 
         mycustomers_performance_all.Sort("revenue_performance-")
@@ -320,6 +323,7 @@ Partial Public Class veltemex
         Dim abc As String = "A"
 
         For Each mycustomer As mycustomer In mycustomers_performance_all
+            If mycustomer.kunnr = mycustomer.average_character Then Continue For
             revenuesum_slowly += mycustomer.revenue_performance
             Dim percentage As Double = 0
             ' If every revenue is zero, percentage stays 0 and every customer remains class A.
@@ -569,7 +573,7 @@ Partial Public Class veltemex
                     ' overlap.
                     If newvisit.vtime <= visit.vtime2 Then
                         If newvisit.vtime2 >= visit.vtime Then
-                            If visit.contacts.Contains(sadresse) = False Then
+                            If visit.contacts.Contains(If(sadresse = "", newvisit.contacts, sadresse)) = False Then
                                 visit.contacts += ";" & newvisit.contacts
                             End If
                             Me.merge_myvisitscalendar()
@@ -584,7 +588,7 @@ Partial Public Class veltemex
         ' added contact is carried to merge_myvisitscalendar.
         For Each visit As customervisit In myvisitscalendar
             If newvisit.kunnr = visit.kunnr Then
-                If visit.is_holiday = True Then
+                If visit.is_deleted = True OrElse visit.is_holiday = True Then
                 ElseIf newvisit.vdate = visit.vdate Then
                     If newvisit.vtime <= visit.vtime2 Then
                         If newvisit.vtime2 >= visit.vtime Then
