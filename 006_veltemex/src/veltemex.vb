@@ -144,7 +144,7 @@ Partial Public Class veltemex
         End If
         Dim xmaspath As String = ic.Session.RootPath + "/users/" + "xmas_2013.txt"
         ' Columns are email, name, time, client IP, feedback and language, separated by tabs.
-        Dim loginfo As String = xmas_email + vbTab + xmas_name + vbTab + Now.ToString + vbTab + ic.Session.ClientIPAddress + vbTab + xmas_feedback + vbTab + ic.Session.Language + vbCrLf
+        Dim loginfo As String = xmas_field(xmas_email) + vbTab + xmas_field(xmas_name) + vbTab + Now.ToString + vbTab + ic.Session.ClientIPAddress + vbTab + xmas_field(xmas_feedback) + vbTab + ic.Session.Language + vbCrLf
         IO.File.AppendAllText(xmaspath, loginfo)
         ' The count covers every line in the file, including this entry, so the fifth entry shows
         ' 5. This holds only while no field contains a line break.
@@ -152,6 +152,12 @@ Partial Public Class veltemex
         ic.InfoMessage("TEXSTRING_XMAS_SOLVED", l)
         Xmas_issolved = True
     End Sub
+    Private Function xmas_field(s As String) As String
+        If s Is Nothing Then
+            Return ""
+        End If
+        Return s.Replace(vbCr, " ").Replace(vbLf, " ").Replace(vbTab, " ")
+    End Function
     Dim tcode_dictionary As New Dictionary(Of String, Boolean)
     Public Function check_tcode(tcode As String, Optional message As Boolean = True) As Boolean
         ' The cache is filled once per instance on first use. If the RFC returns no rows, Count
@@ -222,6 +228,7 @@ Partial Public Class veltemex
         If sapgui.Logon(msg) = False Then
             ic.LogEvent("Fehler bei SAP GUI Anmeldung: " + msg)
             ic.InfoMessage("", "Error: " + msg)
+            QuitSapgui()
             Exit Sub
         End If
         Try
@@ -231,8 +238,8 @@ Partial Public Class veltemex
         Catch ex As ErrorMessageException
             ic.LogEvent("Fehler bei SAP GUI Anmeldung: " + ex.msgid + " " + ex.msgtext + " " + ex.msgexplanation)
             ic.InfoMessage("", "Error: " + ex.msgid + " " + ex.msgtext + " " + ex.msgexplanation)
-            ' On this path the session reference is dropped without QuitSapgui. Only the success
-            ' path below calls it.
+            ' On this path the session is quit before the reference is dropped.
+            QuitSapgui()
             sapgui = Nothing
             Exit Sub
         End Try
@@ -370,9 +377,14 @@ Partial Public Class veltemex
     End Sub
 
     Public Sub ticket_sendNew()
-        ' A ticket with all four fields set is emailed without passing through ticket_saveNew, so
-        ' it is neither checked for a duplicate key nor added to myuser.tickets here.
-        If ticket.username = "" OrElse ticket.key = "" OrElse ticket.email = "" OrElse ticket.Slot.valid_days.IsNull() Then
+        ' A ticket that is not yet stored passes through ticket_saveNew before it is emailed.
+        Dim stored As Boolean = False
+        For Each t As ticket In myuser.tickets
+            If t Is ticket Then
+                stored = True
+            End If
+        Next
+        If stored = False OrElse ticket.username = "" OrElse ticket.key = "" OrElse ticket.email = "" OrElse ticket.Slot.valid_days.IsNull() Then
             ticket_saveNew()
         End If
         ticket.send_email(Me)
