@@ -311,9 +311,12 @@ Public Class ticket
       ic.ErrorMessage("", stex.Message)
     Catch ex As Exception
       ic.ErrorMessage("", ex.Message)
+    Finally
+      Message.Dispose()
+      Smtp.Dispose()
     End Try
-    ' The log entry is written whether or not Send succeeded, because send errors are caught
-    ' above.
+    ' The log entry is written only when Send succeeded, because ErrorMessage ends the call on
+    ' a send error.
     mys10cis.ticket_add_logevent("LOG_TICKET_EMAILSENT", username, key, email)
   End Sub
 
