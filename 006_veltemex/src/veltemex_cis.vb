@@ -9,7 +9,7 @@ Partial Public Class veltemex
 
         Dim vbeln = dictionary.GetItem("VBELN")
         Dim posnr = dictionary.GetItem("POSNR")
-        If vbeln = "" OrElse posnr = "" Then Exit Sub
+        If vbeln = "" OrElse posnr = "" Then QuitSapgui() : Exit Sub
 
         vbeln = PadZero(vbeln, 10)
         sapgui.Enter("/NVA03", True, False, False)
@@ -46,7 +46,7 @@ Partial Public Class veltemex
 
         Dim vbeln = dictionary.GetItem("VBELN")
         Dim posnr = dictionary.GetItem("POSNR")
-        If vbeln = "" OrElse posnr = "" Then Exit Sub
+        If vbeln = "" OrElse posnr = "" Then QuitSapgui() : Exit Sub
 
         vbeln = PadZero(vbeln, 10)
         sapgui.Enter("/NVA13", True, False, False)
@@ -62,7 +62,7 @@ Partial Public Class veltemex
         Dim done As Boolean = False
         While Not done And pos < 1000
             Dim nr = sapgui.GetTableCell(pos, "VBAP-POSNR")
-            If CInt(nr) = CInt(posnr) Then
+            If nr.Trim <> "" AndAlso posnr.Trim <> "" AndAlso CInt(nr) = CInt(posnr) Then
                 done = True
                 sapgui.DoubleClickTableCell(pos, "VBAP-POSNR")
                 sapgui.Enter("=T\05", True, False, True)
@@ -83,7 +83,7 @@ Partial Public Class veltemex
 
         Dim vbeln = dictionary.GetItem("VBELN")
         Dim posnr = dictionary.GetItem("POSNR")
-        If vbeln = "" OrElse posnr = "" Then Exit Sub
+        If vbeln = "" OrElse posnr = "" Then QuitSapgui() : Exit Sub
 
         vbeln = PadZero(vbeln, 10)
         sapgui.Enter("/NVA23", True, False, False)
@@ -99,7 +99,7 @@ Partial Public Class veltemex
         Dim done As Boolean = False
         While Not done And pos < 1000
             Dim nr = sapgui.GetTableCell(pos, "VBAP-POSNR")
-            If CInt(nr) = CInt(posnr) Then
+            If nr.Trim <> "" AndAlso posnr.Trim <> "" AndAlso CInt(nr) = CInt(posnr) Then
                 done = True
                 sapgui.DoubleClickTableCell(pos, "VBAP-POSNR")
                 sapgui.Enter("=T\05", True, False, True)
@@ -229,6 +229,7 @@ Partial Public Class veltemex
             X.Append("</div>")
         End If
 
+        X.Append("</div>")
         order_texts_html = X.ToString
         order_texts_changelevel += 1
     End Sub
@@ -473,6 +474,7 @@ Partial Public Class veltemex
             X.Append("</div>")
         End If
 
+        X.Append("</div>")
         offer_texts_html = X.ToString
         offer_texts_changelevel += 1
     End Sub
