@@ -354,6 +354,7 @@ Partial Public Class viqmel
                 ' In check mode, switching to /nQM02 leaves the creation screen without the "/11"
                 ' save.
                 enter(sapsession, "/nQM02")
+                QuitSapgui()
                 Exit Sub
             End If
             ' This Enter does not go through enter(), so a save error is caught by checking
@@ -470,6 +471,10 @@ Partial Public Class viqmel
     Sub save_notification()
         Dim validate_error As String = ""
         validate_error = validate_notification()
+        If validate_error <> "" Then
+            ic.InfoMessage("", ic.MessageText("TEXTSTRING_INPUT_MISSING") & ": " & validate_error)
+            Exit Sub
+        End If
         Dim onlyCheck As Boolean = False
         If qmnum.Trim = "" Then
             save_create_notification(onlyCheck)
