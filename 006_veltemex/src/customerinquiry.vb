@@ -1484,11 +1484,6 @@ Public Class customerinquiry
         End If
         dropdownitems.Add(" -> ->" & checked)
         For Each nexttv11 As t179 In all_t179
-            If nexttv11.prodh = leads_prodh Then
-                checked = "X"
-            Else
-                checked = ""
-            End If
             If nexttv11.stufe = leads_stufe And leads_stufe.Trim <> "" Then
                 Dim vtext As String = ""
                 For Each tv11t As t179t In all_t179t
