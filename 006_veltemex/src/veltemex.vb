@@ -238,9 +238,8 @@ Partial Public Class veltemex
         Catch ex As ErrorMessageException
             ic.LogEvent("Fehler bei SAP GUI Anmeldung: " + ex.msgid + " " + ex.msgtext + " " + ex.msgexplanation)
             ic.InfoMessage("", "Error: " + ex.msgid + " " + ex.msgtext + " " + ex.msgexplanation)
-            ' On this path the session is quit before the reference is dropped.
+            ' On this path the session is quit, which also drops the reference.
             QuitSapgui()
-            sapgui = Nothing
             Exit Sub
         End Try
         ic.InfoMessage("", "ok")
