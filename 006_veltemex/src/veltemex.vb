@@ -377,13 +377,7 @@ Partial Public Class veltemex
 
     Public Sub ticket_sendNew()
         ' A ticket that is not yet stored passes through ticket_saveNew before it is emailed.
-        Dim stored As Boolean = False
-        For Each t As ticket In myuser.tickets
-            If t Is ticket Then
-                stored = True
-            End If
-        Next
-        If stored = False OrElse ticket.username = "" OrElse ticket.key = "" OrElse ticket.email = "" OrElse ticket.Slot.valid_days.IsNull() Then
+        If Not myuser.tickets.Contains(ticket) OrElse ticket.username = "" OrElse ticket.key = "" OrElse ticket.email = "" OrElse ticket.Slot.valid_days.IsNull() Then
             ticket_saveNew()
         End If
         ticket.send_email(Me)
