@@ -147,7 +147,7 @@ Partial Public Class veltemex
         Dim loginfo As String = xmas_field(xmas_email) + vbTab + xmas_field(xmas_name) + vbTab + Now.ToString + vbTab + ic.Session.ClientIPAddress + vbTab + xmas_field(xmas_feedback) + vbTab + ic.Session.Language + vbCrLf
         IO.File.AppendAllText(xmaspath, loginfo)
         ' The count covers every line in the file, including this entry, so the fifth entry shows
-        ' 5. This holds only while no field contains a line break.
+        ' 5. xmas_field turns line breaks in the fields into spaces, so each entry is one line.
         Dim l As Integer = System.Linq.Enumerable.Count(IO.File.ReadAllLines(xmaspath))
         ic.InfoMessage("TEXSTRING_XMAS_SOLVED", l)
         Xmas_issolved = True
