@@ -13,6 +13,7 @@ Public Class addon
 
 	' Variable, um die Gui zwischenzuspeichern
 	Public Shared sapgui As guinet.sapguisession = Nothing ' global sapgui-Session
+	Private Shared ReadOnly sapguiLock As New Object ' eine Anfrage nach der anderen steuert die globale sapgui-Session
 	Public Function UserParameters(ByVal username As String) As Boolean
 		Dim pa As Boolean = False
 		Return pa
@@ -248,6 +249,7 @@ Public Class addon
 
 		ReadSapSettings(keys)
 
+		SyncLock sapguiLock
 		If sapgui Is Nothing Then
 			sapgui = New guinet.sapguisession(sapconnect, sapconnectclient, sapconnectuser, sapconnectpassword, sapconnectlanguage)
 			sapgui.Logon()
@@ -356,6 +358,7 @@ Public Class addon
 		InsertItem(keys, "RETURN_NEWCUSTOMERNUMBER", KUNNR)
 		ic.InfoMessage("SAVE_NEW_CUSTOMER_SUCCESS", KUNNR_unpadded)
 
+		End SyncLock
 	End Sub
 
 
@@ -460,6 +463,7 @@ Public Class addon
 
 		Dim kunnr As String = ""
 
+		SyncLock sapguiLock
 		If sapgui Is Nothing Then
 			sapgui = New guinet.sapguisession(sapconnect, sapconnectclient, sapconnectuser, sapconnectpassword, sapconnectlanguage)
 			sapgui.Logon()
@@ -544,6 +548,7 @@ LoopOverNewCustomer:
 			sapgui.Enter("/n", True, False, False, "")
 
 		End If
+		End SyncLock
 	End Sub
 
 	Public Function BuildVisitDetailAddon1(keys As Dictionary(Of String, String), ByRef buttons As String) As String
@@ -565,6 +570,7 @@ LoopOverNewCustomer:
 		Dim visitid As String = GetItem(addonKeys, "VISITID")
 		ReadSapSettings(keys)
 
+		SyncLock sapguiLock
 		If sapgui Is Nothing Then
 			sapgui = New guinet.sapguisession(sapconnect, sapconnectclient, sapconnectuser, sapconnectpassword, sapconnectlanguage)
 			sapgui.Logon()
@@ -760,6 +766,7 @@ LoopOverNewCustomer:
 
 		sapgui.Enter("/N")
 
+		End SyncLock
 	End Sub
 
 	Public Function MyUsers(keys As Dictionary(Of String, String), ByRef users() As String) As Boolean
@@ -2626,6 +2633,7 @@ LoopOverNewCustomer:
 
 		ReadSapSettings(keys)
 
+		SyncLock sapguiLock
 		If sapgui Is Nothing Then
 			sapgui = New guinet.sapguisession(sapconnect, sapconnectclient, sapconnectuser, sapconnectpassword, sapconnectlanguage)
 			sapgui.Logon()
@@ -2650,6 +2658,7 @@ LoopOverNewCustomer:
 		dic.Add("T024F-TXT", sapgui.GetField("T024F-TXT"))
 
 
+		End SyncLock
 	End Sub
 
 
