@@ -519,7 +519,16 @@ LoopOverNewCustomer:
 						Exit Sub
 					End If
 
-					sapgui.ClickGridCell(9, "COM_TYPE")
+					Dim row As Integer = 1
+					Do While row <= 20 AndAlso sapgui.GetGridCell(row, "COMM_TYPE").Trim <> "URI"
+						row = row + 1
+					Loop
+					If row > 20 Then
+						ic.InfoMessage("", "Fehler in Konfiguration: Homepage konnte nicht eingetragen werden (Customizing?)")
+						sapgui.Enter("/n", True, False, False, "")
+						Exit Sub
+					End If
+					sapgui.ClickGridCell(row, "COMM_TYPE")
 
 					sapgui.Enter("", True, False, False, "")
 					If Not msg.Trim = "" Then
