@@ -2698,11 +2698,11 @@ LoopOverNewCustomer:
 		' Vorgänge lesen und bereitstellen
 		Dim operation As bapi_order_operation1
 
-		Dim startDates(rfc_prodorder.operation.Count) As DateTime
-		Dim endDates(rfc_prodorder.operation.Count) As DateTime
-		Dim startLateDates(rfc_prodorder.operation.Count) As DateTime
-		Dim endLateDates(rfc_prodorder.operation.Count) As DateTime
-		Dim labels(rfc_prodorder.operation.Count) As String
+		Dim startDates(rfc_prodorder.operation.Count - 1) As DateTime
+		Dim endDates(rfc_prodorder.operation.Count - 1) As DateTime
+		Dim startLateDates(rfc_prodorder.operation.Count - 1) As DateTime
+		Dim endLateDates(rfc_prodorder.operation.Count - 1) As DateTime
+		Dim labels(rfc_prodorder.operation.Count - 1) As String
 		Dim i As Integer
 		i = rfc_prodorder.operation.Count - 1
 		For Each operation In rfc_prodorder.operation

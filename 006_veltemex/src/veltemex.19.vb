@@ -18,10 +18,9 @@ Partial Public Class veltemex
         ' an earlier file.
         Dim filename As String = DateTime.Now.Ticks.ToString()
         If orders.Count > 0 Then
-            ' The bound is the upper index, so these arrays hold orders.Count + 1 slots; the loop
-            ' fills indexes 0 to Count - 1 and the last slot keeps its default.
-            Dim dates(orders.Count) As DateTime
-            Dim vals(orders.Count) As Double
+            ' The bound is the upper index, so these arrays hold one slot per order.
+            Dim dates(orders.Count - 1) As DateTime
+            Dim vals(orders.Count - 1) As Double
             Dim zi As Integer = 0
             For Each o As order In orders
                 dates(zi) = o.erdat
@@ -67,8 +66,8 @@ Partial Public Class veltemex
         Directory.CreateDirectory(path)
         Dim filename As String = DateTime.Now.Ticks.ToString()
         If neworders.Count > 0 Then
-            Dim dates(neworders.Count) As DateTime
-            Dim vals(neworders.Count) As Double
+            Dim dates(neworders.Count - 1) As DateTime
+            Dim vals(neworders.Count - 1) As Double
             Dim zi As Integer = 0
             Dim waerk As String = ""
 

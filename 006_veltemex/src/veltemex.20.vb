@@ -161,11 +161,11 @@ Partial Public Class veltemex
         ' There is one scatter layer per document type, so the legend lists each type once with
         ' its own marker shape.
         For Each item As String In types
-            Dim x(inquiriesdict(item).Count) As Double
-            Dim y(inquiriesdict(item).Count) As Date
+            Dim x(inquiriesdict(item).Count - 1) As Double
+            Dim y(inquiriesdict(item).Count - 1) As Date
 
             Dim itemindex As Integer
-            itemindex = 0
+            itemindex = -1
             For Each it As KeyValuePair(Of Integer, Date) In inquiriesdict(item)
                 itemindex = itemindex + 1
                 ' The x value is the inquiry's position in the list, so each marker lands in the
@@ -332,11 +332,11 @@ Partial Public Class veltemex
 
         Dim types As New List(Of String)(inquiriesdict.Keys)
         For Each item As String In types
-            Dim x(inquiriesdict(item).Count) As Double
-            Dim y(inquiriesdict(item).Count) As Date
+            Dim x(inquiriesdict(item).Count - 1) As Double
+            Dim y(inquiriesdict(item).Count - 1) As Date
 
             Dim itemindex As Integer
-            itemindex = 0
+            itemindex = -1
             For Each it As KeyValuePair(Of Integer, Date) In inquiriesdict(item)
                 itemindex = itemindex + 1
                 x(itemindex) = it.Key

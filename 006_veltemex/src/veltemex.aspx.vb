@@ -396,11 +396,11 @@ Partial Public Class veltemex
         For Each akey As String In listkeys
 
 
-            ' Both arrays get one slot more than the group holds, and the loop below increments
-            ' the counter before writing, so the group's values are stored from index 1 onwards.
-            Dim listdatesArr(DataForVisit(akey).Count) As Double
-            Dim valuesarr(DataForVisit(akey).Count) As Date
-            Dim avdatscounter As Integer = 0
+            ' Both arrays get one slot per visit of the group; the loop below increments the
+            ' counter before writing, so it starts below the first index.
+            Dim listdatesArr(DataForVisit(akey).Count - 1) As Double
+            Dim valuesarr(DataForVisit(akey).Count - 1) As Date
+            Dim avdatscounter As Integer = -1
             For Each avd As KeyValuePair(Of Integer, Date) In DataForVisit(akey)
                 avdatscounter += 1
                 listdatesArr(avdatscounter) = avd.Key
