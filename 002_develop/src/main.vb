@@ -1634,7 +1634,7 @@ End Sub
 
  Sub logon()
   If ic.Session.User.ToLower = "administrator" Then
-   If ic.Session.Password.ToLower = "s10" Then
+   If ic.Session.Password = "s10" Then
     With ic.Session
      .Startscreen = "main.workspace"
      .Roles = "administrator,superuser"

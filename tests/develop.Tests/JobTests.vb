@@ -12,10 +12,12 @@ Public Class JobTests
             Assert.Equal("main.workspace", w.Host.Session.Startscreen)
             Assert.Equal("administrator,superuser", w.Host.Session.Roles)
         End Using
-        Using w As New Workbench(password:="x")
-            Assert.False(w.Host.Run({"main.logon"}))
-            Assert.True(w.Said("error", "NOT_AUTHORIZED"))
-        End Using
+        For Each password As String In {"x", "S10"}
+            Using w As New Workbench(password:=password)
+                Assert.False(w.Host.Run({"main.logon"}))
+                Assert.True(w.Said("error", "NOT_AUTHORIZED"))
+            End Using
+        Next
     End Sub
 
     <Fact>
