@@ -309,21 +309,21 @@ Partial Public Class veltemex
             End If
             ss = CType(iwviqmel_input.AddNew, simplestring)
 
-            If myuser.mycisconfig.notificationvkorglist <> "" Then
+            If myuser.mycisconfig.notificationvtweglist <> "" Then
                 ss.content = myuser.mycisconfig.notificationvtweglist
             Else
                 ss.content = dictionary.GetItem("VTWEG")
             End If
 
             ss = CType(iwviqmel_input.AddNew, simplestring)
-            If myuser.mycisconfig.notificationvkorglist <> "" Then
+            If myuser.mycisconfig.notificationspartlist <> "" Then
                 ss.content = myuser.mycisconfig.notificationspartlist
             Else
                 ss.content = dictionary.GetItem("SPART")
             End If
 
             ss = CType(iwviqmel_input.AddNew, simplestring)
-            If myuser.mycisconfig.notificationvkorglist <> "" Then
+            If myuser.mycisconfig.notificationqmartlist <> "" Then
                 ss.content = myuser.mycisconfig.notificationqmartlist
             Else
                 ss.content = dictionary.GetItem("CONFIG_DEFAULT_IWART")
@@ -743,21 +743,21 @@ Partial Public Class veltemex
             End If
 
             ss = CType(iwviqmel_input.AddNew, simplestring)
-            If myuser.mycisconfig.notificationvkorglist <> "" Then
+            If myuser.mycisconfig.notificationvtweglist <> "" Then
                 ss.content = myuser.mycisconfig.notificationvtweglist
             Else
                 ss.content = dictionary.GetItem("VTWEG")
             End If
 
             ss = CType(iwviqmel_input.AddNew, simplestring)
-            If myuser.mycisconfig.notificationvkorglist <> "" Then
+            If myuser.mycisconfig.notificationspartlist <> "" Then
                 ss.content = myuser.mycisconfig.notificationspartlist
             Else
                 ss.content = dictionary.GetItem("SPART")
             End If
 
             ss = CType(iwviqmel_input.AddNew, simplestring)
-            If myuser.mycisconfig.notificationvkorglist <> "" Then
+            If myuser.mycisconfig.notificationqmartlist <> "" Then
                 ss.content = myuser.mycisconfig.notificationqmartlist
             Else
                 ss.content = dictionary.GetItem("CONFIG_DEFAULT_IWART")

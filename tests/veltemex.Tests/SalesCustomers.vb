@@ -149,7 +149,7 @@ Public Class SalesCustomers
 
     <Fact>
     Sub MonitorStopsAtTheErpsTransactionCheck()
-        Using r As New JobRun()
+        Using r As New JobRun("notificationvkorglist 1000,2000")
             Assert.False(r.Call("veltemex.on_init_menu_monitor"))
             Assert.True(r.Said("error", "ERROR_NO_CUSTOMERNUMBER"))
             r.Main.kunnr = "0000012345"
@@ -157,6 +157,9 @@ Public Class SalesCustomers
             Assert.Equal({"VD03", "VAP3", "VA25", "VA05", "VC/2", "VC01N", "VA23", "VA01"}, JobRun.Rows(r.Main.tcode_input))
             Assert.Contains("CIS.TCODE_AUTHORIZATION", r.ErpCalls())
             Assert.True(r.Said("error", "ERROR_TCODE_NOT_FOUND(VD03"))
+            ' Only the configured notification list replaces the session's value.
+            Assert.True(r.Call("veltemex.notifications_update_list"))
+            Assert.Equal({"1000,2000", "10", "00"}, JobRun.Rows(r.Main.iwviqmel_input).Take(3))
         End Using
     End Sub
 
