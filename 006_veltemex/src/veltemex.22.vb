@@ -26,17 +26,17 @@ Partial Public Class veltemex
         ' URL-style, for the img src below.
         Dim chartdirectory As String = ic.Session().RootPath & "\" & ic.Session().TempPath & "\charts\" & ic.Session().User
 
-        Dim countcharts As Integer = 1
+        Dim countcharts As Integer = 0
 
-        ' The status characteristic is left out of the height count.
+        ' Long-text attributes get no chart, so they are left out of the height count.
         For Each iclassattr As iclassattr In mycampaign.myiclass.attributes
-            If Not iclassattr.atnam = myuser.mycisconfig.campaigns_charstatus Then
+            If Not mycampaign.myiclass.is_attr_longtext(iclassattr.atnam) Then
                 countcharts = countcharts + 1
             End If
         Next
-        ' Rows of three charts, rounded down. For example, four non-status attributes give 1 + 4 =
-        ' 5, and 5 / 3 rounds down to one row, so the canvas height is CHARTFAC * 260 * 1.
-        countcharts = Math.Floor(countcharts / 3)
+        ' Rows of three charts, rounded up. For example, four charted attributes give two rows,
+        ' so the canvas height is CHARTFAC * 260 * 2.
+        countcharts = Math.Ceiling(countcharts / 3)
         Dim c As New ChartDirector.MultiChart((CHARTFAC * 800), CHARTFAC * 260 * (countcharts))
         ' In ChartDirector a colour with alpha byte FF is fully transparent, so the canvas has no
         ' background of its own.

@@ -15,6 +15,10 @@ Public Class ServiceMarketing
             Assert.Equal({"77"}, JobRun.Rows(r.Main.mycampaign.rfc_input))
             Assert.Equal("0000004711", r.Main.mycampaign.kunnr)
             Assert.Equal({"CIS.CAMPAIGNS_COUNT", "CIS.CAMPAIGN_READ_DETAIL"}, r.ErpCalls())
+            ' One charted attribute gets a full row of the chart canvas.
+            CType(r.Main.mycampaign.myiclass.attributes.AddNew(), iclassattr).atnam = "FARBE"
+            Assert.True(r.Request("DiagramCampaignTotal", "CLINT:77"))
+            Assert.Contains("height:260px", r.Main.diagram_html)
         End Using
     End Sub
 
